@@ -1,0 +1,140 @@
+Imports System.Text
+Imports System.Text.RegularExpressions
+
+Partial Friend Module ReplaceDefaults
+
+    Public ListItems As List(Of ListViewItem)
+
+    ''' <summary>
+    ''' ShortOptionNames reuses the first entry and the last five entries of OptionNames. Keep both
+    ''' lists in step.
+    ''' </summary>
+    Public OptionNames() As String = {StringResolver.ResolveString(918893990), StringResolver.ResolveString(918894031), StringResolver.ResolveString(918894043), StringResolver.ResolveString(918928478), StringResolver.ResolveString(918894056), StringResolver.ResolveString(918894076), StringResolver.ResolveString(918893855), StringResolver.ResolveString(918893885), StringResolver.ResolveString(918893890), StringResolver.ResolveString(918893927)}
+    Public ShortOptionNames() As String = {StringResolver.ResolveString(918893990), StringResolver.ResolveString(918894076), StringResolver.ResolveString(918893855), StringResolver.ResolveString(918893885), StringResolver.ResolveString(918893890), StringResolver.ResolveString(918893927)}
+
+    ''' <summary>
+    ''' Members carry explicit values, so reordering them does not change their numbers.
+    ''' </summary>
+    Public Enum PasteDestination As Integer
+        None = 0
+        ReplaceFile = 1
+        NewFileInFolder = 2
+        ClipBoard = 3
+        ScratchPad = 4
+        NewFileName = 5
+    End Enum
+
+    Public Structure NamePair
+        Dim Key As String
+        Dim Value As String
+    End Structure
+
+    Public Enum SourceType As Integer
+        ScratchPad = 0
+        Clipboard = 1
+        Folder = 2
+        SingleFile = 3
+    End Enum
+
+    Public Structure QueuedOperation
+        Dim Operation As OperationState
+        Dim SourcePath As String
+        Dim TargetPath As String
+        Dim Attempts As Integer
+    End Structure
+
+    ''' <summary>
+    ''' This is a structure, so editing a copy taken from Rules() leaves the array element
+    ''' unchanged; write through Rules(i) instead. Matcher and Evaluator are references, so copies
+    ''' share them.
+    ''' </summary>
+    Public Structure RegexRule
+        Dim Index As Integer
+        Dim Pattern As String
+        Dim Replacement As String
+        Dim Prefix As String
+        Dim Suffix As String
+        Dim Label As String
+        Dim Options As System.Text.RegularExpressions.RegexOptions
+        Dim Matcher As Regex
+        Dim Priority As Integer
+        Dim IsEnabled As Boolean
+        Dim IsLiteral As Boolean
+        Dim StopsOnMatch As Boolean
+        Dim Evaluator As MatchEvaluator
+    End Structure
+
+    ''' <summary>
+    ''' Date cannot be Nothing, so HasStart and HasEnd say whether Start and End apply.
+    ''' </summary>
+    Public Structure TimeRange
+        Dim HasStart As Boolean
+        Dim HasEnd As Boolean
+        Dim Start As Date
+        ''' <summary>
+        ''' The brackets are needed because End is a keyword.
+        ''' </summary>
+        Dim [End] As Date
+        Dim IsRelative As Boolean
+        Dim Span As System.TimeSpan
+    End Structure
+
+    ''' <summary>
+    ''' Copies of this structure, such as the one held in QueuedOperation, get their own value
+    ''' fields. They still share Log, Output, Timer and the Rules array.
+    ''' </summary>
+    Public Structure OperationState
+
+        Dim Source As SourceType
+        Dim Destination As PasteDestination
+        Dim Scope As SearchScope
+        Dim IncludeSubfolders As Boolean
+        Dim IgnoreCase As Boolean
+        Dim UseRegex As Boolean
+        Dim KeepBackup As Boolean
+        Dim ConfirmEach As Boolean
+        Dim SkipHidden As Boolean
+        Dim StopOnError As Boolean
+        Dim ShowPreview As Boolean
+        Dim ReportProgress As Boolean
+        Dim Recursive As Boolean
+        Dim SearchText As String
+        Dim IsCaseSensitive As Boolean
+        Dim ReplaceText As String
+        Dim FolderPath As String
+        Dim ModifiedRange As TimeRange
+        Dim CreatedRange As TimeRange
+        Dim LastError As String
+        Dim IsPaused As Boolean
+        Dim CurrentFile As String
+        Dim OutputPath As String
+        Dim Options As MatchOptions
+        Dim IsDirty As Boolean
+        Dim MatchCount As Integer
+        Dim ReplaceCount As Integer
+        Dim IsFirstPass As Boolean
+        Dim IsLastPass As Boolean
+        Dim HasChanges As Boolean
+        Dim Rules() As RegexRule
+        Dim RuleCount As Integer
+        Dim ProcessedCount As Integer
+        Dim IsRunning As Boolean
+        Dim StatusText As String
+        Dim Log As StringBuilder
+        Dim Header As String
+        Dim LineCount As Integer
+        Dim ErrorCount As Integer
+        Dim Depth As Integer
+        Dim Timer As System.Diagnostics.Stopwatch
+        Dim IsCancelled As Boolean
+        Dim Session As ReplaceSession
+        Dim Buffer As String
+        Dim Output As StringBuilder
+        Dim Offset As Integer
+        Dim Length As Integer
+        Dim StartIndex As Integer
+        Dim EndIndex As Integer
+        Dim Marker As Integer
+    End Structure
+
+End Module

@@ -1,0 +1,628 @@
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports System.IO
+
+Module SearchController
+
+    Sub StartSearch(ByRef arguments As ReplaceDefaults.OperationState)
+        Try
+            ' Returns without a message and without setting Session.
+            If AppState.ReservedCount = 0 Then Exit Sub
+            AppState.ReservedFlagB = False
+
+            ReplaceDefaults.ListItems = New List(Of ListViewItem)
+
+            'Set up the start conditions of the thread
+            If Not ReadSearchOptions(arguments) Then Exit Sub
+
+            ' ReadSearchOptions resets IsDirty and sets it only for the changeFileNamePath scope,
+            ' so this block runs only for that scope.
+            If arguments.IsDirty Then
+                ' -1 marks the count as not yet computed. ReplaceCount takes whatever ApplyOptions
+                ' leaves here.
+                arguments.MatchCount = -1
+
+                If Not SearchEngine.ApplyOptions(arguments) Then
+                    If Not AppState.ArgSkipPreview Then
+                        MsgBox(StringResolver.ResolveString(918919701), MsgBoxStyle.Information, StringResolver.ResolveString(918919775))
+                    End If
+                    arguments.Session = ReplaceDefaults.ReplaceSession.StopDueToError
+                    Exit Sub
+                End If
+
+                arguments.ReplaceCount = arguments.MatchCount
+
+            End If
+
+
+            If arguments.Source <> ReplaceDefaults.SourceType.Folder Then
+                arguments.UseRegex = False
+            End If
+
+            ' Because And does not short-circuit, Rules(0) is read on every run, so
+            ' ReadSearchOptions must leave at least one rule. The prompt appears only when the
+            ' replacement Label is empty and no pattern-mode flag is set. Answering No returns
+            ' without setting Session.
+            If arguments.IncludeSubfolders And Not AppState.ArgSkipPreview And arguments.Rules(0).Label = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).IsEnabled Or arguments.Rules(0).IsLiteral Or arguments.Rules(0).StopsOnMatch) Then
+                If MsgBox(arguments.Rules(0).Prefix & StringResolver.ResolveString(918938661), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+            End If
+
+            If arguments.Source = ReplaceDefaults.SourceType.Folder Then
+                ' Values already present take precedence. The form fields fill only the ones that
+                ' are empty.
+                If arguments.SearchText = String.Empty Then arguments.SearchText = FormHost.AppForms.GetMainForm().LocationInput().Text
+                If arguments.ReplaceText = String.Empty Then arguments.ReplaceText = FormHost.AppForms.GetMainForm().PathInput().Text
+                If arguments.FolderPath = String.Empty Then arguments.FolderPath = FormHost.AppForms.GetMainForm().TitleInput().Text
+
+                If arguments.SearchText = String.Empty Then
+                    If Not AppState.ArgSkipPreview Then
+                        MsgBox(StringResolver.ResolveString(918938727), MsgBoxStyle.Information)
+                    End If
+                    arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                    Exit Sub
+                ElseIf arguments.ReplaceText = String.Empty Then
+                    If Not AppState.ArgSkipPreview Then
+                        MsgBox(StringResolver.ResolveString(918939010), MsgBoxStyle.Information)
+                    End If
+                    arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                    Exit Sub
+                End If
+
+                ' The global filter is used only when neither bound is set. A range with one bound
+                ' is kept as it is.
+                If Not arguments.ModifiedRange.HasEnd And Not arguments.ModifiedRange.HasStart Then arguments.ModifiedRange = AppState.FileFilter
+                If Not arguments.CreatedRange.HasEnd And Not arguments.CreatedRange.HasStart Then arguments.CreatedRange = AppState.FolderFilter
+
+            End If
+
+            If arguments.Source = ReplaceDefaults.SourceType.SingleFile Then
+                If arguments.SearchText = String.Empty Then arguments.SearchText = FormHost.AppForms.GetMainForm().GetInputBox().Text
+
+                ' For a single file, SearchText holds the file path.
+                If Not IO.File.Exists(arguments.SearchText) Then
+                    If Not AppState.ArgSkipPreview Then
+                        MsgBox(StringResolver.ResolveString(918939082), MsgBoxStyle.Information)
+                    End If
+                    arguments.Session = ReplaceDefaults.ReplaceSession.singleFileNotFound
+                    Exit Sub
+                End If
+                ' A one-element list (upper bound 0) in the same three-array layout the folder
+                ' branch builds. Offset and Length equal the entry count, as at the folder branch.
+                ClipboardReader.l_SingleFileNamePath = New String(0) {}
+                ClipboardReader.l_SingleFileIndex = New Integer(0) {}
+
+                ClipboardReader.l_StartList = New String(0) {}
+                ClipboardReader.l_SingleFileNamePath(0) = Path.GetFileName(arguments.SearchText)
+                ClipboardReader.l_SingleFileIndex(0) = 0
+                ClipboardReader.l_StartList(0) = Path.GetDirectoryName(arguments.SearchText) & StringResolver.ResolveString(918916597)
+
+                arguments.Offset = 1
+                arguments.Length = 1
+            End If
+
+            If arguments.Source = ReplaceDefaults.SourceType.Clipboard Then
+                If FormHost.AppForms.GetMainForm().UpdateClipboardStatus() = 0 Then
+                    If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939109), MsgBoxStyle.Information)
+                    arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                    Exit Sub
+                End If
+                ClipboardReader.l_SingleFileNamePath = New String(0) {}
+                ClipboardReader.l_SingleFileIndex = New Integer(0) {}
+                ClipboardReader.l_StartList = New String(0) {}
+                ClipboardReader.l_SingleFileNamePath(0) = StringResolver.ResolveString(918919653)
+                ClipboardReader.l_SingleFileIndex(0) = 0
+                ClipboardReader.l_StartList(0) = String.Empty
+                arguments.Offset = 1
+                arguments.Length = 1
+                ' The clipboard text is captured here on the UI thread, because the Windows Forms
+                ' Clipboard needs an STA thread and BackgroundWorker threads are not STA.
+                arguments.StatusText = Clipboard.GetText(TextDataFormat.UnicodeText)
+            End If
+
+            ' Each branch below fills Destination only while it is still None, so a destination
+            ' set beforehand is kept. Tabs are tried in the order log, clipboard, help.
+            If arguments.IncludeSubfolders Then
+                If FormHost.AppForms.GetMainForm().MainTabs().SelectedTab Is FormHost.AppForms.GetMainForm().LogTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
+                    If FormHost.AppForms.GetMainForm().OptionTwo().Checked Then
+                        arguments.Destination = ReplaceDefaults.PasteDestination.ReplaceFile
+                    ElseIf FormHost.AppForms.GetMainForm().OptionOne().Checked And Trim(FormHost.AppForms.GetMainForm().ContentInput().Text) = String.Empty Then
+                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938904), MsgBoxStyle.Information)
+                        arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
+                        Exit Sub
+                    ElseIf FormHost.AppForms.GetMainForm().OptionOne().Checked Then
+                        arguments.LastError = Trim(FormHost.AppForms.GetMainForm().ContentInput().Text)
+                        arguments.IsPaused = FormHost.AppForms.GetMainForm().CompressCheck().Checked
+                        arguments.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
+
+                    ElseIf FormHost.AppForms.GetMainForm().GetModeRadio().Checked Then
+                        arguments.Destination = ReplaceDefaults.PasteDestination.NewFileName
+                        arguments.CurrentFile = FormHost.AppForms.GetMainForm().GetNameTextBox().Text
+                        arguments.OutputPath = FormHost.AppForms.GetMainForm().GetPathTextBox().Text
+                        If arguments.CurrentFile = String.Empty And arguments.OutputPath = String.Empty Then
+                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938929), MsgBoxStyle.Information)
+                            arguments.Session = ReplaceDefaults.ReplaceSession.notAllowed
+                            Exit Sub
+                        End If
+                    End If
+                End If
+
+                'Make sure the folder gets created if it doesn't exist
+                If arguments.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
+                    ' The folder is created before the worker starts, so a bad path fails here
+                    ' with a message instead of partway through the run.
+                    If Not Directory.Exists(arguments.LastError) Then
+                        Try
+                            Directory.CreateDirectory(arguments.LastError)
+                        Catch ex As Exception
+                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918928685) & ex.Message, MsgBoxStyle.OkOnly)
+                            arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
+                            Exit Sub
+                        End Try
+                    End If
+                End If
+
+                If FormHost.AppForms.GetMainForm().MainTabs().SelectedTab Is FormHost.AppForms.GetMainForm().ClipboardTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
+                    arguments.Destination = ReplaceDefaults.PasteDestination.ClipBoard
+                    If arguments.Source <> ReplaceDefaults.SourceType.Clipboard Then
+                        ' The clipboard is left alone when it is also the source.
+                        If FormHost.AppForms.GetMainForm().AutoSaveCheck().Checked = True Then Clipboard.Clear()
+                    End If
+                End If
+
+                If FormHost.AppForms.GetMainForm().MainTabs().SelectedTab Is FormHost.AppForms.GetMainForm().HelpTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
+                    arguments.Destination = ReplaceDefaults.PasteDestination.ScratchPad
+                    If FormHost.AppForms.GetMainForm().ShowHiddenCheck().Checked Then
+                        FormHost.AppForms.GetScratchForm().ScratchPadText().Clear()
+                    End If
+                End If
+
+                ' A clipboard source may only write to the clipboard or the scratch pad. Any other
+                ' destination, None included, is rejected.
+                If arguments.Source = ReplaceDefaults.SourceType.Clipboard And Not (arguments.Destination = ReplaceDefaults.PasteDestination.ClipBoard Or arguments.Destination = ReplaceDefaults.PasteDestination.ScratchPad) Then
+                    If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938996), MsgBoxStyle.Information)
+                    arguments.Session = ReplaceDefaults.ReplaceSession.notAllowed
+                    Exit Sub
+                End If
+            End If
+
+
+            'Set up the Gui
+            With FormHost.AppForms.GetMainForm()
+
+                ' The GUI is reset only after every check has passed, so a rejected run leaves the
+                ' previous results on screen.
+                .HasConflict = False
+                ._isReady = False
+
+                .GetStatusLabelTwo().Text = String.Empty
+                .AutoStartCheckBox().Enabled = False
+                .StatusText().Text = String.Empty
+
+                .GetStatusLabel2().Visible = False
+
+                .GetStatusLabelOne().Text = StringResolver.ResolveString(918939361)
+                .StatusLabel().BackColor = Color.WhiteSmoke
+                .StatusLabel().Text = String.Empty
+                .ProgressLabel().Visible = True
+                .ProgressLabel().Text = String.Empty
+
+                FormHost.AppForms.GetMainForm().LogTextBox().Clear()
+                FormHost.AppForms.GetMainForm().SearchProgress().Style = ProgressBarStyle.Marquee
+                FormHost.AppForms.GetMainForm().LogTextBox().Font = AppState.PreviewFont
+                FormHost.AppForms.GetMainForm().StatusLabel().Text = String.Empty
+
+                ' For regex folder runs the result list is kept, because its checked items are
+                ' read below and the list is cleared only after that.
+                If Not arguments.UseRegex Then
+                    FormHost.AppForms.GetMainForm().ResultList().Items.Clear()
+                    FormHost.AppForms.GetMainForm().ResultList().Sorting = SortOrder.None
+                    FormHost.AppForms.GetMainForm().GetStatusLabelThree().Text = String.Empty
+                    FormHost.AppForms.GetMainForm().GetStatusLabelThree().Visible = False
+                    FormHost.AppForms.GetMainForm().ButtonPanel().Visible = False
+                    FormHost.AppForms.GetMainForm().AutoStartCheckBox().Checked = False
+                End If
+
+                FormHost.AppForms.GetMainForm().SetControlsEnabled(False)
+
+                ' List survives for regex folder runs and non-folder sources. Folder runs without
+                ' regex reset it to NotSet below.
+                arguments.Options = ReplaceDefaults.MatchOptions.List
+
+            End With
+
+
+            'Set up folder values for the thread
+            If arguments.UseRegex And arguments.Source = ReplaceDefaults.SourceType.Folder Then
+
+                Dim myIndex As Integer = 0
+
+                ' Each ReDim Preserve grows the three parallel arrays by one element. With no
+                ' checked items the loop never runs and Offset and Length become 0.
+                For Each myItem As ListViewItem In FormHost.AppForms.GetMainForm().ResultList().CheckedItems
+                    ReDim Preserve ClipboardReader.l_SingleFileNamePath(myIndex)
+                    ReDim Preserve ClipboardReader.l_SingleFileIndex(myIndex)
+                    ReDim Preserve ClipboardReader.l_StartList(myIndex)
+
+                    ClipboardReader.l_SingleFileNamePath(myIndex) = myItem.Text
+                    ClipboardReader.l_SingleFileIndex(myIndex) = myIndex
+                    ' Each checked item must have at least two subitems.
+                    ClipboardReader.l_StartList(myIndex) = myItem.SubItems(1).Text
+                    myIndex += 1
+                Next
+
+                AppState.ReservedFlagD = False
+                arguments.Offset = myIndex
+                arguments.Length = myIndex
+
+                FormHost.AppForms.GetMainForm().ResultList().Items.Clear()
+                FormHost.AppForms.GetMainForm().ResultList().Sorting = SortOrder.None
+
+            ElseIf arguments.Source = ReplaceDefaults.SourceType.Folder Then
+                'reset it for processing
+                arguments.Options = ReplaceDefaults.MatchOptions.NotSet
+            End If
+
+            ' Timing starts here, so it covers the worker run and not the checks above.
+            arguments.Timer = New Stopwatch
+            arguments.Timer.Start()
+
+            FormHost.AppForms.GetMainForm().Thumbnail().Image = ImageResources.GetBitmap02()
+
+            FormHost.AppForms.GetMainForm().GetToolTip().SetToolTip(FormHost.AppForms.GetMainForm().Thumbnail(), StringResolver.ResolveString(918939149))
+
+            AppState.IsSearching = True
+            AppState.RecentFilterOptions = arguments
+
+            ' Started last, after all state is in place. RunWorkerAsync throws if the worker is
+            ' still busy, and that lands in the catch below as OtherError.
+            FormHost.AppForms.GetMainForm().Worker().RunWorkerAsync(arguments)
+
+        Catch ex As Exception
+            ' Controls disabled above are not re-enabled on this path.
+            FormHost.AppForms.GetMainForm().Cursor = Cursors.Arrow
+            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939164) & Err.Description, MsgBoxStyle.Exclamation)
+            arguments.Session = ReplaceDefaults.ReplaceSession.OtherError
+        End Try
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Returns False when the run must stop. Most failures set Session to emptyBox. A missing
+    ''' ExtraFilters and a rejected pattern return False without touching Session.
+    ''' </summary>
+    Function ReadSearchOptions(ByRef arguments As ReplaceDefaults.OperationState) As Boolean
+
+        Try
+            'Set up values for the search
+            arguments.MatchCount = 0
+            arguments.IsDirty = False
+            arguments.ProcessedCount = 0
+            arguments.RuleCount = 0
+            arguments.IsCaseSensitive = AppState.ScanSubs
+            arguments.Scope = FormHost.AppForms.GetMainForm().GetTabControlTwo().SelectedIndex
+            arguments.ReportProgress = FormHost.AppForms.GetMainForm().ReportProgressCheck().Checked
+            arguments.Log = New StringBuilder
+            arguments.Output = New StringBuilder
+            arguments.ShowPreview = AppState.KeepTimeStamps
+            If AppState.ArgReplaceRequested Then
+                arguments.IgnoreCase = False
+            Else
+                arguments.IgnoreCase = AppState.ConfirmReplaceCount
+            End If
+
+            ' Any other index leaves Source at its previous value. Index 1 with UseRegex set does
+            ' the same.
+            Select Case FormHost.AppForms.GetMainForm().GetMainTabs().SelectedIndex
+                Case 0
+                    arguments.Source = ReplaceDefaults.SourceType.Folder
+                Case 1
+
+                    If Not arguments.UseRegex Then
+                        arguments.Source = ReplaceDefaults.SourceType.SingleFile
+                    End If
+
+                Case 2
+                    arguments.Source = ReplaceDefaults.SourceType.Clipboard
+            End Select
+
+            If arguments.Source = ReplaceDefaults.SourceType.Folder Or arguments.Source = ReplaceDefaults.SourceType.SingleFile Then
+
+                If FormHost.AppForms.GetMainForm().FilterTabs().SelectedTab Is FormHost.AppForms.GetMainForm().ExtraTab() Then
+                    arguments.ConfirmEach = FormHost.AppForms.GetMainForm().GetShowHintCheck().Checked
+
+                    If arguments.ConfirmEach Then
+                        arguments.SkipHidden = False
+                    Else
+                        arguments.SkipHidden = FormHost.AppForms.GetMainForm().GetAutoSaveCheck().Checked
+                    End If
+
+                Else
+                    arguments.ConfirmEach = True
+                    arguments.SkipHidden = False
+                    arguments.LineCount = Convert.ToInt32(FormHost.AppForms.GetMainForm().GetTimeoutInput().Value)
+
+                    If FormHost.AppForms.GetMainForm().GetEnableLogCheck().Checked Then
+                        arguments.ErrorCount = Convert.ToInt32(FormHost.AppForms.GetMainForm().GetLimitInput().Value)
+
+                        'Check the values are set OK
+                        If arguments.LineCount > arguments.ErrorCount Then
+                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939193), MsgBoxStyle.Exclamation)
+                            arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                            Return False
+                        End If
+                    Else
+                        arguments.ErrorCount = 0
+                    End If
+
+                End If
+            End If
+
+            If arguments.Scope = ReplaceDefaults.SearchScope.prune Then
+                ' Val reads leading digits, so "12abc" gives 12 and "abc" gives 0. With no combo
+                ' selection, RuleCount becomes 0.
+                arguments.ProcessedCount = CInt(Val(FormHost.AppForms.GetMainForm().NameInput().Text))
+                arguments.IsRunning = FormHost.AppForms.GetMainForm().EnableCheck().Checked
+                arguments.RuleCount = FormHost.AppForms.GetMainForm().FilterCombo().SelectedIndex + 1
+            End If
+
+
+            Select Case arguments.Scope
+
+                Case ReplaceDefaults.SearchScope.filter
+                    If FormHost.AppForms.GetMainForm().FindInput().Text = String.Empty Then
+                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939216), MsgBoxStyle.Information)
+                        arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                        Return False
+                    End If
+                    If arguments.ConfirmEach AndAlso (FormHost.AppForms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or FormHost.AppForms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916561))) Then
+                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939535), MsgBoxStyle.Information)
+                        arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                        Return False
+                    End If
+                    ' A fresh single rule each time, so no flags or matcher carry over from an
+                    ' earlier run.
+                    ReDim arguments.Rules(0)
+                    arguments.Rules(0).Prefix = FormHost.AppForms.GetMainForm().FindInput().Text
+                    ' Suffix is copied before ConvertPatternForMode rewrites Prefix through ByRef,
+                    ' so Suffix keeps the text as typed.
+                    arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
+
+                    arguments.Rules(0).Label = FormHost.AppForms.GetMainForm().ReplaceInput().Text
+                    ' Indexes above 4 also select a pattern mode. For example, index 6 gives mode
+                    ' 2 (IsLiteral) and is also passed whole below as replaceCase 6.
+                    If FormHost.AppForms.GetMainForm().PageSelector().SelectedIndex > 4 Then
+                        ApplyPatternMode(arguments.Rules(0), FormHost.AppForms.GetMainForm().PageSelector().SelectedIndex - 4)
+                    End If
+
+
+                    If ConvertPatternForMode(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, FormHost.AppForms.GetMainForm().ConfirmCheck().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxTwo().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxThree().Checked, FormHost.AppForms.GetMainForm().PageSelector().SelectedIndex) Then
+
+                        ' An invalid pattern makes the Regex constructor throw, and the outer
+                        ' catch reports it.
+                        arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).Prefix, arguments.Rules(0).Options)
+                    Else
+                        Return False
+                    End If
+
+
+                Case ReplaceDefaults.SearchScope.transform
+                    If FormHost.AppForms.GetMainForm().TransformFindInput().Text = String.Empty Then
+                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939571), MsgBoxStyle.Information)
+                        arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                        Return False
+                    End If
+                    ' This check is skipped when RegExIndented is set.
+                    If arguments.ConfirmEach And Not AppState.RegExIndented Then
+                        If FormHost.AppForms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or FormHost.AppForms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916561)) Then
+                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939628), MsgBoxStyle.Information)
+                            arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                            Return False
+                        End If
+                    End If
+                    ReDim arguments.Rules(0)
+                    arguments.Rules(0).Prefix = FormHost.AppForms.GetMainForm().TransformFindInput().Text
+                    arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
+                    arguments.Rules(0).Label = FormHost.AppForms.GetMainForm().GetTextBoxTwo().Text
+
+                    ApplyPatternMode(arguments.Rules(0), FormHost.AppForms.GetMainForm().GetThemeCombo().SelectedIndex)
+
+                    If BuildRegexOptions(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, FormHost.AppForms.GetMainForm().GetCheckBoxFour().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxSix().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxFive().Checked, False) Then
+
+                        arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).Prefix, arguments.Rules(0).Options)
+                    Else
+                        Return False
+                    End If
+
+
+                Case ReplaceDefaults.SearchScope.prune
+                    If FormHost.AppForms.GetMainForm().SearchInput().Text = String.Empty Then
+                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939412), MsgBoxStyle.Information)
+                        arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+                        Return False
+                    End If
+                    ReDim arguments.Rules(0)
+                    arguments.Rules(0).Prefix = FormHost.AppForms.GetMainForm().SearchInput().Text
+                    arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
+
+                Case ReplaceDefaults.SearchScope.changeFileNamePath
+                    If AppState.ExtraFilters Is Nothing Then
+                        Return False
+                    End If
+                    ' Clone gives Rules its own array, so resizing or reassigning Rules leaves
+                    ' ExtraFilters as it was. IsDirty makes StartSearch call ApplyOptions.
+                    arguments.Rules = DirectCast(AppState.ExtraFilters.Clone, ReplaceDefaults.RegexRule())
+                    arguments.IsDirty = True
+            End Select
+
+
+        Catch ex As Exception
+            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939459) & ex.Message)
+            arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
+            Return False
+        End Try
+
+        Return True
+
+    End Function
+
+    ''' <summary>
+    ''' Only ever sets flags to True and never clears them, so it expects a freshly ReDim'd rule.
+    ''' Modes 3 to 5 install a match evaluator. Any other value sets Priority alone.
+    ''' </summary>
+    Sub ApplyPatternMode(ByRef arguments As ReplaceDefaults.RegexRule, ByVal myCase As Integer)
+        arguments.Priority = myCase
+        Select Case arguments.Priority
+
+            Case 1
+                arguments.IsEnabled = True
+
+            Case 2
+                arguments.IsLiteral = True
+
+            Case 3
+                arguments.Evaluator = AddressOf RegexTextHelper.LowerMatchValue
+                arguments.StopsOnMatch = True
+
+            Case 4
+                arguments.Evaluator = AddressOf RegexTextHelper.UpperMatchValue
+                arguments.StopsOnMatch = True
+
+            Case 5
+                arguments.Evaluator = AddressOf RegexTextHelper.ProperCaseMatchValue
+                arguments.StopsOnMatch = True
+
+        End Select
+    End Sub
+
+    Function BuildRegexOptions(ByRef myPattern As String, _
+                                ByRef myReplaceString As String, _
+                                ByRef optionsCombination As RegexOptions, _
+                                ByVal ignoreCaseCheck As Boolean, _
+                                ByVal singleLineCheck As Boolean, _
+                                ByVal multiLineCheck As Boolean, _
+                                ByVal usingGlobalString As Boolean) As Boolean
+        myPattern = RegexTextHelper.StripMarkers(myPattern)
+        myReplaceString = RegexTextHelper.ApplyReplacementRules(myReplaceString)
+
+        optionsCombination = RegexOptions.Compiled
+
+        ' The flag is inverted: IgnoreCase is added when the box is unchecked. For example, False,
+        ' True, False gives Compiled Or IgnoreCase Or Singleline.
+        If Not ignoreCaseCheck Then
+            optionsCombination = optionsCombination Or RegexOptions.IgnoreCase 'insensitive case
+        End If
+
+        If singleLineCheck Then
+            'The period (.) matches any character, \n included
+            optionsCombination = optionsCombination Or RegexOptions.Singleline
+        End If
+
+        If multiLineCheck Then
+            ' ^ will match right after any \n and $ will match right before a \n
+            optionsCombination = optionsCombination Or RegexOptions.Multiline
+        End If
+
+        If AppState.RegExCultureInvariant Then
+            optionsCombination = optionsCombination Or RegexOptions.CultureInvariant
+        End If
+
+        ' In .NET, ECMAScript may only be combined with IgnoreCase, Multiline and Compiled. With
+        ' Singleline or CultureInvariant also set, the Regex constructor throws
+        ' ArgumentOutOfRangeException, which the catch in ReadSearchOptions reports.
+        If AppState.RegExEcmaScript Then
+            'Does ECMA compliant JavaScript style matching
+            optionsCombination = optionsCombination Or RegexOptions.ECMAScript
+        End If
+
+        ' With a global string the pattern is not validated.
+        If usingGlobalString Then
+            'global string specified by the user
+            Return True
+        Else
+            Return RegexTextHelper.IsValidPattern(myPattern)
+        End If
+
+
+    End Function
+
+    'Does the preliminary work with the pattern and replacement strings
+    Function ConvertPatternForMode(ByRef myPattern As String, _
+                        ByRef myReplaceString As String, _
+                        ByRef theseOptions As RegexOptions, _
+                        ByVal prettyPrint As Boolean, _
+                        ByVal wrapPattern As Boolean, _
+                        ByVal matchCase As Boolean, _
+                        ByVal replaceCase As Integer) As Boolean
+
+        Dim tempString As String
+        Dim myIndex As Integer
+
+        If prettyPrint = True Then
+
+            tempString = myPattern.Replace(StringResolver.ResolveString(918939515), String.Empty)
+            myPattern = String.Empty
+
+            ' An empty pattern skips the loop and stays empty. A pattern of n characters gets n-1
+            ' separators.
+            For myIndex = 0 To tempString.Length - 1
+                If myIndex < tempString.Length - 1 Then
+                    myPattern = myPattern & tempString(myIndex) & StringResolver.ResolveString(918939506)
+                Else
+                    myPattern = myPattern & tempString(myIndex)
+                End If
+            Next
+        End If
+
+        myPattern = RegexTextHelper.EscapeRegexText(myPattern)
+
+        If prettyPrint = True Then
+            ' Runs after escaping, so it works on the escaped form of the pattern.
+            myPattern = myPattern.Replace(StringResolver.ResolveString(918937736), StringResolver.ResolveString(918939506))
+        End If
+
+
+        If wrapPattern = True Then
+            myPattern = StringResolver.ResolveString(918917102) & myPattern & StringResolver.ResolveString(918917102)
+        End If
+
+        ' A Nothing replacement is left as Nothing here. In cases 1 and 2, concatenating it with a
+        ' string still yields a string.
+        If myReplaceString IsNot Nothing Then myReplaceString = myReplaceString.Replace(StringResolver.ResolveString(918937756), StringResolver.ResolveString(918937748))
+
+        ' replaceCase is the page index. Values of 0 or above 6 leave the replacement as it is.
+        Select Case replaceCase
+
+            Case 1
+                myPattern = StringResolver.ResolveString(918937771) + myPattern + StringResolver.ResolveString(918937763)
+                myReplaceString = myReplaceString + StringResolver.ResolveString(918937787)
+
+            Case 2
+                myPattern = StringResolver.ResolveString(918937771) + myPattern + StringResolver.ResolveString(918937763)
+                myReplaceString = StringResolver.ResolveString(918937787) + myReplaceString
+
+            Case 3
+                myReplaceString = String.Empty
+
+            Case 4
+                ' Len counts the pattern after escaping, wrapping and case 1 or 2 additions, so a
+                ' final pattern of 7 characters gives 7 spaces.
+                myReplaceString = Space(Len(myPattern))
+
+            Case 5, 6
+                myReplaceString = String.Empty
+        End Select
+
+        ' Only Compiled and IgnoreCase are applied on this path. The global CultureInvariant and
+        ' ECMAScript settings are not.
+        theseOptions = RegexOptions.Compiled
+
+        If Not matchCase Then
+            theseOptions = theseOptions Or RegexOptions.IgnoreCase 'insensitive case
+        End If
+
+        Return RegexTextHelper.IsValidPattern(myPattern)
+    End Function
+
+
+End Module

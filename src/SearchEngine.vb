@@ -1,0 +1,928 @@
+Imports System.Runtime.InteropServices
+Imports System.ComponentModel
+Imports System.Text.RegularExpressions
+Imports System.Text
+Imports System.IO
+
+Module SearchEngine
+
+	'Searching---------------------------------------------------------------------------------------------------------------------------------------
+
+	Private _previewBox As RichTextBox
+	''' <summary>
+	''' Per-file flags indexed like ClipboardReader.FileNames. They live at module level, so a flag
+	''' set in one RunSearch call still skips that file in later calls.
+	''' </summary>
+	Public _fileSkipped() As Boolean
+
+    ''' <summary>
+    ''' Mirrors the shell's SHFILEINFO layout; 260 and 80 are the fixed buffer sizes of the display
+    ''' and type names. Auto charset must match the Auto Declare so both use the same character
+    ''' width.
+    ''' </summary>
+    <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Auto)> _
+    Private Structure ShellFileInfo
+        Public IconHandle As IntPtr
+        Public IconIndex As Integer
+        Public Attributes As Integer
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> Public DisplayName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> Public TypeName As String
+    End Structure
+
+    Private Declare Auto Function SHGetFileInfo Lib "shell32.dll" Alias "SHGetFileInfo" (ByVal path As String, ByVal fileAttributes As Int32, ByRef info As ShellFileInfo, ByVal infoSize As Int32, ByVal flags As Int32) As IntPtr
+
+    Private _fileInfo As ShellFileInfo = Nothing
+    ''' <summary>
+    ''' Extension of the last file looked up; _fileInfo is refreshed only when it changes.
+    ''' </summary>
+    Private _lastExtension As String = StringResolver.ResolveString(918920170)
+
+    ''' <summary>
+    ''' Splits a "from-to" value on '-' and parses one side as an exact invariant-culture date. If
+    ''' the side is missing or does not parse, the result is Date.MinValue.
+    ''' </summary>
+    Private Function ParseRangeDate(value As String, first As Boolean) As Date
+
+        Try
+            If first Then
+                value = value.Split("-"c)(0)
+            Else
+                value = value.Split("-"c)(1)
+            End If
+
+            ParseRangeDate = Date.ParseExact(value, StringResolver.ResolveString(918920162), System.Globalization.CultureInfo.InvariantCulture)
+
+        Catch
+            ParseRangeDate = Date.MinValue
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Reads rules from state.MatchCount + 1 onward as option directives and copies their settings
+    ''' into state. It returns True on reaching either stop keyword, leaving MatchCount on that
+    ''' rule. It returns False once the rules run out.
+    ''' </summary>
+    Public Function ApplyOptions(ByRef state As ReplaceDefaults.OperationState) As Boolean
+
+        ApplyOptions = False
+
+        Dim rule As ReplaceDefaults.RegexRule
+
+        ' On a resumed call, first skip a run of rules whose Pattern is the first stop keyword,
+        ' then step back one so the main loop reads the first other rule. Example: MatchCount 2,
+        ' rules 3 and 4 are that keyword, rule 5 is not; this ends at 4 and the loop below starts
+        ' at 5.
+        If state.MatchCount > -1 Then
+
+            While state.MatchCount < state.Rules.Length - 1
+                state.MatchCount += 1
+                rule = state.Rules(state.MatchCount)
+                If rule.Pattern <> StringResolver.ResolveString(918924685) Then
+                    state.MatchCount -= 1
+                    Exit While
+                End If
+            End While
+
+        End If
+
+        ' The Not ApplyOptions test ends the loop right after a stop keyword, so later directives
+        ' wait for the next call.
+        While state.MatchCount < state.Rules.Length - 1 And Not ApplyOptions
+
+            state.MatchCount += 1
+            rule = state.Rules(state.MatchCount)
+
+            Select Case rule.Pattern
+
+                Case StringResolver.ResolveString(918924685)
+                    ApplyOptions = True
+
+                Case StringResolver.ResolveString(918920179)
+                    ApplyOptions = True
+
+                Case StringResolver.ResolveString(918924716)
+                    state.SearchText = rule.Replacement
+                    state.Source = ReplaceDefaults.SourceType.Folder
+                    state.HasChanges = True
+
+                Case StringResolver.ResolveString(918924757)
+                    state.ReplaceText = rule.Replacement
+                    state.HasChanges = True
+
+                Case StringResolver.ResolveString(918924550)
+                    state.FolderPath = rule.Replacement
+                    state.HasChanges = True
+
+                Case StringResolver.ResolveString(918924595)
+                    state.IsCaseSensitive = True
+                    state.HasChanges = True
+
+                Case StringResolver.ResolveString(918924647)
+                    state.IsCaseSensitive = False
+                    state.HasChanges = True
+
+                Case StringResolver.ResolveString(918924953)
+                    state.SearchText = rule.Replacement
+                    state.Source = ReplaceDefaults.SourceType.SingleFile
+                    state.HasChanges = True
+
+                Case StringResolver.ResolveString(918925002)
+                    Try
+                        ' Both the IsActive and IsAltActive rules for a range write the same
+                        ' FromDate and ToDate, so the last such rule read decides the dates.
+                        state.ModifiedRange.IsActive = True
+                        ' ParseRangeDate returns Date.MinValue instead of throwing for a missing
+                        ' or malformed end, so the range is still switched on.
+                        state.ModifiedRange.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.ModifiedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                    Catch
+                        state.ModifiedRange.IsActive = False
+                    End Try
+
+                Case StringResolver.ResolveString(918924829)
+                    Try
+                        state.ModifiedRange.IsAltActive = True
+                        state.ModifiedRange.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.ModifiedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                    Catch
+                        state.ModifiedRange.IsAltActive = False
+                    End Try
+
+                Case StringResolver.ResolveString(918924911)
+                    Try
+                        state.CreatedRange.IsActive = True
+                        state.CreatedRange.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.CreatedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                    Catch
+                        state.CreatedRange.IsActive = False
+                    End Try
+
+                Case StringResolver.ResolveString(918925246)
+                    Try
+                        state.CreatedRange.IsAltActive = True
+                        state.CreatedRange.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.CreatedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                    Catch
+                        state.CreatedRange.IsAltActive = False
+                    End Try
+
+                Case StringResolver.ResolveString(918925151)
+                    state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923402)
+                    state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
+                    state.LastError = rule.Replacement
+                    state.IsPaused = False
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923467)
+                    state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
+                    state.LastError = rule.Replacement
+                    state.IsPaused = True
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923291)
+                    ' An empty value leaves the destination unchanged. The part before the comma
+                    ' becomes a name prefix and the optional part after it a suffix; any further
+                    ' parts are ignored.
+                    If Not rule.Replacement = String.Empty Then
+
+                        state.Destination = ReplaceDefaults.PasteDestination.NewFileName
+
+                        Dim parts As String() = rule.Replacement.Split(","c)
+                        state.CurrentFile = parts(0)
+
+                        If UBound(parts) > 0 Then
+                            state.OutputPath = parts(1)
+                        End If
+
+                        state.IsLastPass = True
+
+                    End If
+
+                Case StringResolver.ResolveString(918923736)
+                    state.SkipHidden = True
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923533)
+                    state.SkipHidden = False
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923552)
+                    state.ConfirmEach = True
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923609)
+                    state.ConfirmEach = False
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923632)
+                    state.ConfirmEach = True
+                    ' A non-numeric value makes CInt throw out of ApplyOptions.
+                    state.LineCount = CInt(rule.Replacement)
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923937)
+                    state.ConfirmEach = True
+                    state.ErrorCount = CInt(rule.Replacement)
+                    state.IsLastPass = True
+
+                Case StringResolver.ResolveString(918923356)
+                    state.ShowPreview = True
+
+                Case StringResolver.ResolveString(918923670)
+                    state.ShowPreview = False
+
+                Case StringResolver.ResolveString(918925068)
+                    state.IsFirstPass = True
+
+            End Select
+
+        End While
+
+    End Function
+
+    ''' <summary>
+    ''' Walks files from state.Depth to state.Offset - 1 and stops early once AppState.ReservedFlagB
+    ''' is set. Depth is left one past the last file visited.
+    ''' </summary>
+    Sub RunSearch(ByRef worker As BackgroundWorker, ByRef state As ReplaceDefaults.OperationState)
+
+        Dim progressInfo As ReplaceDefaults.NamePair = Nothing
+        Dim filePath As String = String.Empty
+        Dim found As Integer
+        Dim percent As Integer
+        Dim lastReport As Date = Now
+        Dim interval As TimeSpan = TimeSpan.FromSeconds(0.5)
+
+        ' The preview box exists only under this condition. SearchFile touches _previewBox only
+        ' under the same two flags, so both tests must stay in step.
+        If AppState.PreviewAll = True And state.ReportProgress = True Then
+            _previewBox = New RichTextBox
+            _previewBox.Font = AppState.PreviewFont
+        End If
+
+        While state.Depth <= state.Offset - 1 And AppState.ReservedFlagB = False
+
+            ' Progress is throttled to at most one report per half second.
+            If Now - lastReport > interval Then
+
+                ' Offset 1 would make the divisor zero, and CInt cannot convert the resulting
+                ' infinity.
+                If state.Offset = 1 Then
+                    percent = 100
+                Else
+                    ' Example: Depth 49 with Offset 100 gives 49 / 99 * 100 = 49.49, reported as
+                    ' 49.
+                    percent = CInt((state.Depth / (state.Offset - 1)) * 100)
+                End If
+
+                If state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And state.IncludeSubfolders = True Then
+                    progressInfo.Key = StringResolver.ResolveString(918919938) & state.Marker & StringResolver.ResolveString(918919954) & state.StartIndex & StringResolver.ResolveString(918919975)
+                    worker.ReportProgress(percent, progressInfo)
+                Else
+                    progressInfo.Key = StringResolver.ResolveString(918919993) & state.Depth & StringResolver.ResolveString(918920008) & state.Offset & StringResolver.ResolveString(918920029) & state.Marker & StringResolver.ResolveString(918919954) & state.StartIndex & StringResolver.ResolveString(918919975)
+                    worker.ReportProgress(percent, progressInfo)
+                End If
+
+                lastReport = Now
+
+            End If
+
+            If Not _fileSkipped(state.Depth) = True Then
+                Try
+
+                    If Not state.Source = ReplaceDefaults.SourceType.Clipboard Then
+                        filePath = System.IO.Path.Combine(ClipboardReader.FolderNames(ClipboardReader.FolderIndexes(state.Depth)), ClipboardReader.FileNames(state.Depth))
+                        progressInfo.Value = ClipboardReader.FileNames(state.Depth)
+                        ' -99 is not a percentage; it carries only the current file name in
+                        ' progressInfo.Value.
+                        worker.ReportProgress(-99, progressInfo)
+                    End If
+
+                    ' SearchFile starts its rule scan at MatchCount, so each file starts again
+                    ' from the same rule.
+                    state.MatchCount = state.ReplaceCount
+                    found = SearchFile(filePath, state, True)
+
+                    If found > 0 Then
+                        state.Marker += found
+                        state.StartIndex += 1
+                    Else
+
+                        ' A file without matches is flagged so later calls pass over it.
+                        If state.IncludeSubfolders = True And state.UseRegex = False Then
+                            _fileSkipped(state.Depth) = True
+                        End If
+
+                    End If
+
+                Catch
+                    ' Any failure flags the file and logs its path to Buffer, and the loop moves
+                    ' on.
+                    _fileSkipped(state.Depth) = True
+                    state.Buffer += StringResolver.ResolveString(918920039) & filePath & StringResolver.ResolveString(918927034)
+                End Try
+            End If
+
+            state.Depth += 1
+
+        End While
+
+        If state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And state.IncludeSubfolders = True Then
+            progressInfo.Key = StringResolver.ResolveString(918938763) & state.Depth & StringResolver.ResolveString(918926406) & state.Offset
+            worker.ReportProgress(100, progressInfo)
+        Else
+            progressInfo.Key = StringResolver.ResolveString(918919993) & state.Depth & StringResolver.ResolveString(918926406) & state.Offset
+            worker.ReportProgress(100, progressInfo)
+        End If
+
+        ' The collected preview is handed back as RTF before the box is disposed.
+        If AppState.PreviewAll = True And state.ReportProgress = True Then
+            state.Header = _previewBox.Rtf
+            _previewBox.Dispose()
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Returns the match count for one file or clipboard text. It returns -1 on an unexpected error
+    ''' and 0 when ReservedFlagB stops the search; a count of 0 means no write takes place.
+    ''' </summary>
+    Public Function SearchFile(ByRef filePath As String, ByRef state As ReplaceDefaults.OperationState, ByVal addToList As Boolean) As Integer
+
+        Dim fileEncoding As Encoding = Nothing
+        Dim item As ListViewItem
+        Dim text As String = String.Empty
+        Dim matches As New StringBuilder
+        Dim info As FileInfo = Nothing
+        Dim failed As Boolean = False
+        Dim line As String
+        Dim lineEnding As String
+        Dim encodingName As String = String.Empty
+        Dim found As Integer = 0
+        Dim countBefore As Integer = 0
+        Dim lineNumber As Integer
+        Dim moreRules As Boolean
+        Dim ruleIndex As Integer
+        Dim expression As String
+        Dim moreLineRules As Boolean
+        Dim ruleMatched() As Boolean
+        Dim lineExpression As String
+        Dim allMatched As Boolean
+        Dim lastCount As Integer
+        Dim firstLine As Integer = 0
+        Dim previewStart As Integer = 0
+
+        Try
+
+            ' Clipboard text needs no file; it comes from state.StatusText and info stays Nothing.
+            If state.Source = ReplaceDefaults.SourceType.Folder Or state.Source = ReplaceDefaults.SourceType.SingleFile Then
+
+                If System.IO.File.Exists(filePath) Then
+                    info = New FileInfo(filePath)
+                Else
+                    failed = True
+                    state.Buffer += StringResolver.ResolveString(918938778) & filePath & StringResolver.ResolveString(918927034)
+                End If
+            End If
+
+            If failed = False Then
+
+                ' ConfirmEach False searches the whole text at once; True reads line by line
+                ' within LineCount..ErrorCount.
+                If state.ConfirmEach = False Then
+
+                    If state.Source = ReplaceDefaults.SourceType.Clipboard Then
+                        text = state.StatusText
+                    Else
+                        If state.SkipHidden = True Then
+                            ' SkipHidden switches both reading and the later write to the binary
+                            ' helpers.
+                            text = FileIO2.ReadBinaryFile(filePath, failed)
+                            encodingName = StringResolver.ResolveString(918938789)
+                        Else
+                            text = FileIO2.ReadTextFile(filePath, fileEncoding, encodingName, failed, Nothing)
+                        End If
+                    End If
+
+                    ruleIndex = state.MatchCount
+                    moreRules = True
+                    lastCount = 0
+                    If failed = False Then
+
+                        Do Until ruleIndex > UBound(state.Rules) Or moreRules = False Or AppState.ReservedFlagB = True
+
+                            ' A rule with an empty Prefix ends the group that began at MatchCount.
+                            If state.Rules(ruleIndex).Prefix <> String.Empty Then
+                                If state.KeepBackup = True Then
+                                    If state.RuleCount > 0 Then
+                                        expression = TextSearch.BuildSearchExpression(text, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                        ' An empty built expression means this rule adds nothing
+                                        ' for this text.
+                                        If expression <> String.Empty Then
+                                            found += RegexTextHelper.CollectMatches(text, expression, RegexOptions.IgnoreCase, matches)
+                                        End If
+                                    Else
+                                        found += RegexTextHelper.CollectMatches(text, state.Rules(ruleIndex).Prefix, state.Rules(ruleIndex).Options, matches)
+                                    End If
+                                Else
+                                    If state.RuleCount = 0 Then
+                                        found += state.Rules(ruleIndex).Matcher.Matches(text).Count
+                                    Else
+                                        found += TextSearch.CountMatches(text, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                    End If
+                                End If
+
+                                ' Replacements change text rule by rule, so each rule counts on
+                                ' text already altered by the rules before it.
+                                If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+
+                                    If state.Rules(ruleIndex).StopsOnMatch = True Then
+                                        ' StopsOnMatch rules replace through their Evaluator; the
+                                        ' others use Label as a fixed replacement string.
+                                        text = state.Rules(ruleIndex).Matcher.Replace(text, state.Rules(ruleIndex).Evaluator)
+                                    Else
+                                        If state.Source = ReplaceDefaults.SourceType.Clipboard Then
+                                            If state.Rules(ruleIndex).IsEnabled = True Or state.Rules(ruleIndex).IsLiteral = True Then
+                                                ' info is Nothing for clipboard text, so a fixed
+                                                ' label is used here in place of a file name.
+                                                state.Rules(ruleIndex).Label = StringResolver.ResolveString(918919653)
+                                            End If
+                                        Else
+                                            If state.Rules(ruleIndex).IsEnabled = True Then
+                                                state.Rules(ruleIndex).Label = info.Name
+                                            End If
+
+                                            ' Checked after IsEnabled, so IsLiteral wins and the
+                                            ' full path replaces the name. Label is stored back on
+                                            ' the rule and carries over to later files.
+                                            If state.Rules(ruleIndex).IsLiteral = True Then
+                                                state.Rules(ruleIndex).Label = filePath
+                                            End If
+                                        End If
+
+                                        text = state.Rules(ruleIndex).Matcher.Replace(text, state.Rules(ruleIndex).Label)
+
+                                    End If
+
+                                End If
+
+                                ruleIndex += 1
+
+                            Else
+                                moreRules = False
+                            End If
+
+                            ' With IsFirstPass, any iteration that adds no matches zeroes the
+                            ' count and stops, so every rule in the group has to match at least
+                            ' once.
+                            If state.IsFirstPass = True Then
+                                If found = lastCount Then
+                                    found = 0
+                                    Exit Do
+                                Else
+                                    lastCount = found
+                                End If
+                            End If
+
+                        Loop
+
+                    End If
+
+                Else
+
+                    'Search file by lines
+                    lineNumber = 0
+                    ' Indexed by absolute rule position, not by position within the group.
+                    ReDim ruleMatched(state.Rules.Length - 1)
+                    Dim output As New StringBuilder
+                    lineEnding = String.Empty
+
+                    Try
+
+                        ' Detected up front because the StreamReader below needs the encoding, and
+                        ' the later write reuses it.
+                        fileEncoding = FileIO2.DetectEncoding(filePath, encodingName)
+
+                        If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+                            ' ReadLine drops line terminators, so one detected ending is appended
+                            ' after every line when output is rebuilt.
+                            lineEnding = FileIO2.DetectLineEnding(filePath, fileEncoding)
+                        End If
+
+                        ' FileShare.ReadWrite allows reading while another process holds the file
+                        ' open for writing.
+                        Using reader As New StreamReader(New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), fileEncoding)
+
+                            Do While reader.Peek > -1 And AppState.ReservedFlagB = False
+
+                                line = reader.ReadLine()
+                                lineNumber += 1
+
+                                ' Only lines LineCount..ErrorCount are searched; ErrorCount 0
+                                ' means no upper bound.
+                                If lineNumber >= state.LineCount And (lineNumber <= state.ErrorCount Or state.ErrorCount = 0) Then
+
+                                    ruleIndex = state.MatchCount
+                                    moreLineRules = True
+                                    While ruleIndex <= UBound(state.Rules) And moreLineRules = True
+
+                                        If state.Rules(ruleIndex).Prefix <> String.Empty Then
+                                            countBefore = found
+                                            If state.KeepBackup = True Then
+                                                If state.RuleCount > 0 Then
+                                                    lineExpression = TextSearch.BuildSearchExpression(line, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                                    If lineExpression <> String.Empty Then
+                                                        found += RegexTextHelper.CollectMatches(line, lineExpression, RegexOptions.IgnoreCase, matches)
+                                                    End If
+                                                Else
+                                                    found += RegexTextHelper.CollectMatches(line, state.Rules(ruleIndex).Prefix, state.Rules(ruleIndex).Options, matches)
+                                                End If
+                                            Else
+                                                If state.RuleCount = 0 Then
+                                                    found += state.Rules(ruleIndex).Matcher.Matches(line).Count
+                                                Else
+                                                    found += TextSearch.CountMatches(line, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                                End If
+                                            End If
+
+                                            If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+
+                                                If state.Rules(ruleIndex).StopsOnMatch = True Then
+                                                    line = state.Rules(ruleIndex).Matcher.Replace(line, state.Rules(ruleIndex).Evaluator)
+                                                Else
+
+                                                    If state.Rules(ruleIndex).IsEnabled = True Then
+                                                        state.Rules(ruleIndex).Label = info.Name
+                                                    End If
+
+                                                    If state.Rules(ruleIndex).IsLiteral = True Then
+                                                        state.Rules(ruleIndex).Label = filePath
+                                                    End If
+
+                                                    line = state.Rules(ruleIndex).Matcher.Replace(line, state.Rules(ruleIndex).Label)
+
+                                                End If
+                                            End If
+
+                                            If state.IsFirstPass = True Then
+                                                If found > countBefore Then
+                                                    ruleMatched(ruleIndex) = True
+                                                End If
+                                            End If
+
+                                            ruleIndex += 1
+
+                                        Else
+                                            moreLineRules = False
+                                        End If
+
+                                    End While
+
+                                    ' found is cumulative, so this is the first line in range with
+                                    ' any match.
+                                    If firstLine = 0 AndAlso found > 0 Then
+                                        firstLine = lineNumber
+                                    End If
+
+                                End If
+
+                                ' Every line is appended, in range or not, so a rewrite keeps the
+                                ' whole file.
+                                If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+                                    output.Append(line)
+                                    output.Append(lineEnding)
+                                End If
+
+                            Loop
+
+                        End Using
+
+                        ' Line mode requires every rule in the array with a non-empty Prefix to
+                        ' have matched on some line; otherwise the file counts as zero.
+                        If state.IsFirstPass = True And found > 0 Then
+                            allMatched = True
+                            Dim lastRule As Integer = UBound(state.Rules)
+                            For i As Integer = 0 To lastRule
+                                If state.Rules(i).Prefix <> String.Empty And ruleMatched(i) = False Then
+                                    allMatched = False
+                                    Exit For
+                                End If
+                            Next
+
+                            If allMatched = False Then
+                                found = 0
+                            End If
+                        End If
+
+                    Catch
+                        failed = True
+                    End Try
+
+                    ' text stays empty otherwise, which is why the preview step re-reads the file
+                    ' in line mode.
+                    If state.IncludeSubfolders = True Then
+                        text = output.ToString
+                    End If
+
+                End If
+
+            End If
+
+            ' Returning here skips both the write and the list entry.
+            If AppState.ReservedFlagB = True Then
+                SearchFile = 0
+                Exit Function
+            End If
+
+            If state.IncludeSubfolders = True And found > 0 And state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And failed = False Then
+
+                If state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile Or state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Or state.Destination = ReplaceDefaults.PasteDestination.NewFileName Then
+
+                    ' A read-only file is never overwritten in place but can still be written to a
+                    ' new location.
+                    If Not (info.IsReadOnly = True And state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile) Then
+                        Dim originalTime As Date
+                        ' The original write time must be read before the file is moved or deleted
+                        ' below.
+                        If state.ShowPreview = True Then
+                            originalTime = info.LastWriteTime
+                        End If
+
+                        If state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile Then
+
+                            If AppState.KeepBackups = True Then
+                                Dim backupPath As String
+                                ' Tests the fourth character from the end. On a match the last
+                                ' four characters give way to the backup suffix; for a
+                                ' 12-character path it tests character 9 and keeps characters 1 to
+                                ' 8.
+                                If Mid(filePath, Len(filePath) - 3, 1) = StringResolver.ResolveString(918925794) Then
+                                    backupPath = Left(filePath, Len(filePath) - 4) & StringResolver.ResolveString(918938801)
+                                Else
+                                    backupPath = filePath & StringResolver.ResolveString(918938801)
+                                End If
+
+                                ' Appending the suffix again keeps the Move below from targeting
+                                ' the file itself.
+                                If backupPath = filePath Then
+                                    backupPath = backupPath & StringResolver.ResolveString(918938801)
+                                End If
+
+                                ' File.Move throws if the target exists, so an older backup is
+                                ' removed first.
+                                If System.IO.File.Exists(backupPath) Then
+                                    System.IO.File.Delete(backupPath)
+                                End If
+
+                                ' Moving before writing means a failed write still leaves the
+                                ' original as the backup.
+                                System.IO.File.Move(filePath, backupPath)
+                            Else
+                                System.IO.File.Delete(filePath)
+                            End If
+
+                        End If
+
+                        Dim outputPath As String
+                        If state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
+                            If state.IsPaused = True Then
+                                outputPath = BuildMirroredPath(filePath, state.LastError)
+                            Else
+                                outputPath = System.IO.Path.Combine(state.LastError, System.IO.Path.GetFileName(filePath))
+                            End If
+                        ElseIf state.Destination = ReplaceDefaults.PasteDestination.NewFileName Then
+                            ' Example: prefix "new_" and suffix "_v2" turn C:\a\report.txt into
+                            ' C:\a\new_report_v2.txt in the same folder.
+                            outputPath = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(filePath), state.CurrentFile & System.IO.Path.GetFileNameWithoutExtension(filePath) & state.OutputPath & System.IO.Path.GetExtension(filePath))
+                        Else
+                            outputPath = filePath
+                        End If
+
+                        If state.SkipHidden = True Then
+                            FileIO2.WriteBinaryFile(outputPath, text)
+                        Else
+                            ' Text detected under this encoding name is written as UTF-8 without
+                            ' BOM when WriteUtf8IfAnsi is set. Otherwise a configured
+                            ' DefaultEncoding above 0 overrides the detected one.
+                            If AppState.WriteUtf8IfAnsi And encodingName = StringResolver.ResolveString(918938822) Then
+                                fileEncoding = FileIO2.Utf8NoBom
+                            ElseIf AppState.DefaultEncoding > 0 Then
+                                fileEncoding = FileIO2.GetConfiguredEncoding()
+                            End If
+
+                            FileIO2.WriteTextFile(outputPath, text, fileEncoding)
+                        End If
+
+                        state.Output.AppendLine(StringResolver.ResolveString(918926651) & found & StringResolver.ResolveString(918938843) & outputPath)
+
+                        ' Restores the pre-write modification time so the change does not show as
+                        ' a newer file.
+                        If state.ShowPreview = True Then
+                            System.IO.File.SetLastWriteTime(outputPath, originalTime)
+                        End If
+
+                        '--Fix 03/12/2015: Caused crash if source and destination file encodings were different and the binary search and replace option was selected. After the writer was
+                        '--disposed, the icon retrieval process would try to reacquire the icon and crash.
+                        info = New FileInfo(filePath)
+                    Else
+                        ' Read-only files skipped in place are logged and counted in EndIndex.
+                        state.Buffer += StringResolver.ResolveString(918938834) & filePath & StringResolver.ResolveString(918927034)
+                        state.EndIndex += 1
+                    End If
+
+                ElseIf state.Destination = ReplaceDefaults.PasteDestination.ClipBoard Or state.Destination = ReplaceDefaults.PasteDestination.ScratchPad Then
+                    ' For these destinations the changed text is collected in Log instead of being
+                    ' written to disk.
+                    If state.Log.Length > 0 Then
+                        state.Log.AppendLine(text)
+                    Else
+                        state.Log.Append(text)
+                    End If
+                End If
+
+            End If
+
+        Catch
+            state.Buffer += StringResolver.ResolveString(918938872) & filePath & StringResolver.ResolveString(918927034)
+            found = -1
+            failed = True
+        End Try
+
+        Try
+            ' ShowAll 3 lists every file, 1 only files with matches, 2 only files without.
+            ' UseRegex lists all, and failures are always listed.
+            If (addToList = True And (AppState.ShowAll = 3 Or (found > 0 And AppState.ShowAll = 1) Or (found = 0 And AppState.ShowAll = 2) Or state.UseRegex = True)) Or failed = True Then
+
+                If AppState.PreviewAll = True AndAlso (state.ReportProgress = True And found > 0) Then
+
+                    ' Line mode kept no text unless rewriting, so the file is read again for
+                    ' highlighting.
+                    If state.ConfirmEach = True Then
+
+                        text = FileIO2.ReadTextFile(filePath, fileEncoding, encodingName, failed, Nothing)
+
+                    End If
+
+                    If failed = False Then
+
+                        If state.IncludeSubfolders = True Then
+                            If state.Options = ReplaceDefaults.MatchOptions.PreviewReplace Or (state.IgnoreCase = False And state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace) Then
+                                ' previewStart marks where this file's section begins in the
+                                ' preview. It is saved in the item's Tag so the row can find it
+                                ' later.
+                                previewStart = _previewBox.SelectionStart
+                                state.Recursive = True
+                                firstLine = TextSearchHelper.SearchAndHighlight(text, filePath, state, True, _previewBox, found)
+                                state.Recursive = False
+                            End If
+                        Else
+                            previewStart = _previewBox.SelectionStart
+                            firstLine = TextSearchHelper.SearchAndHighlight(text, filePath, state, True, _previewBox, found)
+                        End If
+                    End If
+                End If
+
+                ' 1024 requests only the type name. The lookup is skipped while consecutive files
+                ' share an extension, reusing _fileInfo.
+                If _lastExtension <> System.IO.Path.GetExtension(filePath) Then
+                    SHGetFileInfo(filePath, 0, _fileInfo, Marshal.SizeOf(_fileInfo), 1024)
+                    _lastExtension = System.IO.Path.GetExtension(filePath)
+                End If
+
+                If state.Source = ReplaceDefaults.SourceType.Clipboard Then
+                    item = New ListViewItem(StringResolver.ResolveString(918919653), 0)
+                    item.SubItems.Add(String.Empty)
+                    item.SubItems.Add(found)
+                    item.SubItems(2).Tag = firstLine
+                    ' Clipboard size is the character count, not a byte count.
+                    item.SubItems.Add(AppState.FormatFileSize(Len(text)))
+                    item.SubItems(3).Tag = Len(text)
+                    item.SubItems.Add(String.Empty)
+                    item.SubItems.Add(String.Empty)
+                    item.SubItems.Add(StringResolver.ResolveString(918938650))
+                Else
+                    item = New ListViewItem(System.IO.Path.GetFileName(filePath))
+                    item.SubItems.Add(System.IO.Path.GetDirectoryName(filePath))
+
+                    ' Columns are name, folder, count (Tag = first matching line), size (Tag =
+                    ' bytes), created, modified, type, encoding, attributes.
+                    If failed = False Then
+
+                        item.SubItems.Add(found)
+                        item.SubItems(2).Tag = firstLine
+                        item.SubItems.Add(AppState.FormatFileSize(info.Length))
+                        item.SubItems(3).Tag = info.Length
+                        item.SubItems.Add(info.CreationTime.ToString)
+                        item.SubItems.Add(info.LastWriteTime.ToString)
+                        item.SubItems.Add(_fileInfo.TypeName)
+                        item.SubItems.Add(encodingName)
+
+                        Dim attributes As String = String.Empty
+                        If info.IsReadOnly = True Then
+                            attributes = StringResolver.ResolveString(918927476)
+                        End If
+                        If (info.Attributes And FileAttributes.Hidden) = FileAttributes.Hidden Then
+                            attributes += StringResolver.ResolveString(918927412)
+                        End If
+                        If (info.Attributes And FileAttributes.System) = FileAttributes.System Then
+                            attributes += StringResolver.ResolveString(918927580)
+                        End If
+                        If (info.Attributes And FileAttributes.Archive) = FileAttributes.Archive Then
+                            attributes += StringResolver.ResolveString(918927572)
+                        End If
+                        item.SubItems.Add(attributes)
+
+                        ' Red marks a read-only file that an in-place replace skipped.
+                        If state.IncludeSubfolders = True And state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) And info.IsReadOnly = True Then
+                            item.ForeColor = Color.Red
+                        End If
+
+                    Else
+
+                        ' Failed rows keep the same column count, with Tag 0 on the count and size
+                        ' cells so those columns always carry a numeric Tag.
+                        item.SubItems.Add(StringResolver.ResolveString(918914355))
+                        item.SubItems(2).Tag = 0
+                        item.SubItems.Add(String.Empty)
+                        item.SubItems(3).Tag = 0
+                        item.SubItems.Add(String.Empty)
+                        item.SubItems.Add(String.Empty)
+                        item.SubItems.Add(_fileInfo.TypeName)
+                        item.SubItems.Add(String.Empty)
+                        item.SubItems.Add(String.Empty)
+                        item.ForeColor = Color.Red
+
+                    End If
+
+                    If state.ReportProgress = True And AppState.PreviewAll = True Then
+                        item.Tag = CStr(previewStart)
+                    End If
+
+                    If state.UseRegex = True Then
+                        item.Checked = True
+                    End If
+
+                End If
+
+                ReplaceDefaults.ListItems.Add(item)
+
+            End If
+
+            ' Match text gathered by CollectMatches goes to Log, headed by the path when
+            ' ExtractFileNames is set.
+            If state.KeepBackup = True And found > 0 Then
+
+                If AppState.ExtractFileNames = True Then
+                    state.Log.AppendLine(filePath)
+                End If
+
+                state.Log.Append(matches)
+
+            End If
+
+            ' Drops the reference to a possibly large file text before returning.
+            text = String.Empty
+        Catch
+        End Try
+
+        SearchFile = found
+
+    End Function
+
+    ''' <summary>
+    ''' Rebuilds sourcePath's folders under targetFolder, creating any that are missing, and returns
+    ''' the new file path there.
+    ''' </summary>
+    Private Function BuildMirroredPath(ByRef sourcePath As String, ByRef targetFolder As String) As String
+
+        Dim parts() As String
+
+        ' parts(0), the root, and the last part, the file name, are skipped. With four parts,
+        ' folders 1 and 2 are created.
+        parts = Split(sourcePath.Replace(StringResolver.ResolveString(918916992), StringResolver.ResolveString(918916597)), System.IO.Path.DirectorySeparatorChar)
+        Dim fileName As String = System.IO.Path.GetFileName(sourcePath)
+        Dim index As Integer = 1
+
+        BuildMirroredPath = targetFolder
+        ' A trailing separator is trimmed so joins below do not double it.
+        If Right(BuildMirroredPath, 1) = System.IO.Path.DirectorySeparatorChar Then
+            BuildMirroredPath = Left(BuildMirroredPath, Len(BuildMirroredPath) - 1)
+        End If
+
+        Do Until index = UBound(parts)
+            BuildMirroredPath = BuildMirroredPath & System.IO.Path.DirectorySeparatorChar & parts(index)
+            If Not System.IO.Directory.Exists(BuildMirroredPath) Then
+                System.IO.Directory.CreateDirectory(BuildMirroredPath)
+            End If
+            index += 1
+        Loop
+
+        BuildMirroredPath = System.IO.Path.Combine(BuildMirroredPath, fileName)
+
+    End Function
+
+End Module

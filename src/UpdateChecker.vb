@@ -1,0 +1,44 @@
+Imports System.Net
+
+Module UpdateChecker
+
+    Private latestVersion As String
+
+    Public Sub DownloadLatestVersion()
+        Try
+            Using client As New WebClient()
+                ServicePointManager.Expect100Continue = True
+                ' This sets TLS 1.2 for every later request in the process, not just this client.
+                ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+                latestVersion = client.DownloadString(StringResolver.ResolveString(918925729))
+            End Using
+        Catch ex As Exception
+            ' An empty value makes CheckForUpdate show nothing, even when not silent.
+            latestVersion = String.Empty
+        End Try
+    End Sub
+
+    Public Sub CheckForUpdate(ByVal silent As Boolean)
+        Try
+            ' VB treats Nothing as equal to String.Empty, so this also skips when no download ran.
+            If latestVersion <> String.Empty Then
+                ' Build is left out, so Revision sits in the third field.
+                Dim currentVersion As String = CStr(FormHost.AppRunner.Info.Version.Major) & StringResolver.ResolveString(918925794) & CStr(FormHost.AppRunner.Info.Version.Minor) & StringResolver.ResolveString(918925794) & CStr(FormHost.AppRunner.Info.Version.Revision)
+                Dim current As New Version(Trim(currentVersion))
+                Dim latest As New Version(Trim(latestVersion))
+                If current < latest Then
+                    If MsgBox(StringResolver.ResolveString(918925818) & latestVersion & StringResolver.ResolveString(918925575), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        Dim url As String = StringResolver.ResolveString(918925600) & currentVersion
+                        AppState.OpenPath(url)
+                    End If
+                ElseIf Not silent Then
+                    MsgBox(StringResolver.ResolveString(918925666), MsgBoxStyle.Information)
+                End If
+            End If
+        Catch ex As Exception
+            ' Parse errors from Version reach here and are shown even when silent.
+            MsgBox(StringResolver.ResolveString(918925960) & ex.Message, MsgBoxStyle.OkOnly)
+        End Try
+    End Sub
+
+End Module
