@@ -572,7 +572,7 @@ Module MainMod
         Try
             ' With the .NET Framework default of shell execute, a URL opens in the user's default
             ' handler. Any failure is reported together with the URL.
-            Process.Start(url)
+            System.Diagnostics.Process.Start(url)
         Catch ex As Exception
             MsgBox("Error viewing " & url & vbCrLf & ex.Message)
         End Try

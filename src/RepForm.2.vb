@@ -86,7 +86,7 @@ Partial Class RepForm
 
         'Display splash screen if option is selected
         If My.Settings.ShowSplash Then
-            frmAbout.ShowDialog()
+            AboutForm.ShowDialog()
         End If
     End Sub
 

@@ -172,7 +172,7 @@ Partial Friend Class RepForm
 
 
     Public Sub mAbout_Click(eventSender As Object, eventArgs As System.EventArgs) Handles mAbout.Click
-        frmAbout.ShowDialog()
+        AboutForm.ShowDialog()
     End Sub
 
 

@@ -11,7 +11,7 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.MainWindow
+            Me.MainForm = My.Forms.RepForm
         End Sub
 
     End Class
