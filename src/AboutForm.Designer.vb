@@ -38,7 +38,7 @@ Partial Class AboutForm
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AboutForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(AboutForm))
         Me._toolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.CloseButton = New System.Windows.Forms.Button()

@@ -22,7 +22,7 @@ Partial Class AboutForm2
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AboutForm2))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(AboutForm2))
         Me.CloseButton = New System.Windows.Forms.Button()
         Me.LogoPicture = New System.Windows.Forms.PictureBox()
         Me.InfoPanel = New System.Windows.Forms.Panel()

@@ -22,7 +22,7 @@ Partial Class ActivationForm
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ActivationForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(ActivationForm))
         Me.OkButton = New System.Windows.Forms.Button()
         Me.SubmitButton = New System.Windows.Forms.Button()
         Me.CodeTextBox = New System.Windows.Forms.TextBox()

@@ -22,7 +22,7 @@ Partial Class CopyFiles
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CopyFiles))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(CopyFiles))
         Me.ListBox1 = New System.Windows.Forms.ListBox
         Me.CopyBtn = New System.Windows.Forms.Button
         Me.CancelBtn = New System.Windows.Forms.Button

@@ -40,7 +40,7 @@ Public Class CopyFiles
             'Add files to the listbox
             If Me.SelFilesRb.Checked Then
                 'Fill the Listbox with the selected files to be either copied, moved or deleted
-                For Each fileviewitem As ListViewItem In MainForm.FilesListView.SelectedItems
+                For Each fileviewitem As ListViewItem In RepForm.ListView1.SelectedItems
                     ' The second column holds the folder and the item text holds the file name.
                     ' For example, "C:\docs" and "a.txt" give "C:\docs\a.txt".
                     FileN = IO.Path.Combine(fileviewitem.SubItems(1).Text, fileviewitem.Text)
@@ -50,7 +50,7 @@ Public Class CopyFiles
                     selIndexes(idx) = fileviewitem.Index 'record the index in the Listview
                 Next
             Else 'Fill the Listbox with the marked (checked) files to be either copied, moved or deleted
-                For Each FileItem As ListViewItem In MainForm.FilesListView.CheckedItems
+                For Each FileItem As ListViewItem In RepForm.ListView1.CheckedItems
                     FileN = IO.Path.Combine(FileItem.SubItems(1).Text, FileItem.Text)
                     Me.ListBox1.Items.Add(FileN)
                     idx += 1
@@ -186,7 +186,7 @@ nextFile:
                     Dim NbF As Integer = 0 'Counter of moved files
                     ' Set before any FilesListView update. The reset after the Try runs even when
                     ' an error is caught.
-                    GlobalVars.Cbl = True 'Prevents EndEdit during MainForm.refreshListfromFolder call
+                    AppState.MovePause = True 'Prevents EndEdit during MainForm.refreshListfromFolder call
                     For Each item As String In Me.ListBox1.Items
                         Dim strsource As String = item
                         ItemIdx += 1
@@ -224,14 +224,14 @@ nextitem:
                     ' These indexes were recorded when the list was filled, so they only point at
                     ' the right rows while FilesListView keeps the same order.
                     For idx As Integer = 0 To selIndexes.Length - 1
-                        If selIndexes(idx) > -1 Then MainForm.FilesListView.Items(selIndexes(idx)).SubItems(1).Text = DestP
+                        If selIndexes(idx) > -1 Then RepForm.ListView1.Items(selIndexes(idx)).SubItems(1).Text = DestP
                     Next
                     MsgBox(CStr(NbF) & " file(s) moved to " & DestP, MsgBoxStyle.Information, "Move Files")
                     Me.Close()
                 Catch ex As Exception
                     MsgBox("Unexpected error encoutered: " & ex.Message)
                 End Try
-                GlobalVars.Cbl = False 'permit again EndEdit during MainForm.refreshListfromFolder call
+                AppState.MovePause = False 'permit again EndEdit during MainForm.refreshListfromFolder call
             End If
         End If
     End Sub
@@ -255,7 +255,7 @@ nextitem:
         If selIndexes.Length > 0 Then
             If MsgBox("Do you wish to delete " & CStr(Me.ListBox1.Items.Count) & " file(s) to this folder?", MsgBoxStyle.OkCancel, "Delete files") = MsgBoxResult.Ok Then
                 Try
-                    GlobalVars.Cbl = True 'Prevents EditEnd exception during MainForm.refreshListfromFolder call
+                    AppState.MovePause = True 'Prevents EditEnd exception during MainForm.refreshListfromFolder call
                     Dim NbF As Integer = 0 'Counter of moved to recycle bin files
                     For Each item As String In Me.ListBox1.Items
                         Dim strsource As String = item
@@ -274,15 +274,15 @@ nextitem:
                     ' valid while no row has been removed.
                     For idx As Integer = 0 To selIndexes.Length - 1
                         If selIndexes(idx) > -1 Then
-                            MainForm.FilesListView.Items(selIndexes(idx)).SubItems(1).Text = "DELETED"
-                            MainForm.FilesListView.Items(selIndexes(idx)).Font = New System.Drawing.Font(MainForm.FilesListView.Font, FontStyle.Strikeout)
+                            RepForm.ListView1.Items(selIndexes(idx)).SubItems(1).Text = "DELETED"
+                            RepForm.ListView1.Items(selIndexes(idx)).Font = New System.Drawing.Font(RepForm.ListView1.Font, FontStyle.Strikeout)
                         End If
                     Next
                     ' Walk backwards so that removing a row does not shift the indexes of rows not
                     ' yet visited. Any row whose folder column reads "DELETED" is removed.
-                    For idx As Integer = MainForm.FilesListView.Items.Count - 1 To 0 Step -1
-                        If MainForm.FilesListView.Items(idx).SubItems(1).Text = "DELETED" Then
-                            MainForm.FilesListView.Items(idx).Remove()
+                    For idx As Integer = RepForm.ListView1.Items.Count - 1 To 0 Step -1
+                        If RepForm.ListView1.Items(idx).SubItems(1).Text = "DELETED" Then
+                            RepForm.ListView1.Items(idx).Remove()
                         End If
                     Next
                     MsgBox(CStr(NbF) & " file(s) moved to Recycle Bin", MsgBoxStyle.Information, "Delete Files")
@@ -290,7 +290,7 @@ nextitem:
                 Catch ex As Exception
                     MsgBox("Unexpected error encoutered: " & ex.Message)
                 End Try
-                GlobalVars.Cbl = False 'permit again EndEdit during MainForm.refreshListfromFolder call
+                AppState.MovePause = False 'permit again EndEdit during MainForm.refreshListfromFolder call
             End If
         End If
     End Sub

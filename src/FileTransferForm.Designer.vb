@@ -22,7 +22,7 @@ Partial Class FileTransferForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FileTransferForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(FileTransferForm))
         Me.FileList = New System.Windows.Forms.ListBox()
         Me.CopyButton = New System.Windows.Forms.Button()
         Me.CancelFormButton = New System.Windows.Forms.Button()

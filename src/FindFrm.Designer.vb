@@ -22,7 +22,7 @@ Partial Class FindFrm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FindFrm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(FindFrm))
         Me.FindTxt = New System.Windows.Forms.TextBox
         Me.FindBtn = New System.Windows.Forms.Button
         Me.CloseBtn = New System.Windows.Forms.Button

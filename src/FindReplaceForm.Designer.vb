@@ -20,7 +20,7 @@ Partial Class FindReplaceForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FindReplaceForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(FindReplaceForm))
         Me.HelpTips = New System.Windows.Forms.ToolTip(Me.components)
         Me.BrowseButton = New System.Windows.Forms.Button()
         Me.AutoSearchCheck = New System.Windows.Forms.CheckBox()

@@ -23,7 +23,7 @@ Partial Class FolderPickerForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FolderPickerForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(FolderPickerForm))
         Me.FolderTree = New System.Windows.Forms.TreeView()
         Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.OkButton = New System.Windows.Forms.Button()

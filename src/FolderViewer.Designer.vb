@@ -23,7 +23,7 @@ Partial Class FolderViewer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FolderViewer))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(FolderViewer))
         Me.MyTreeView = New System.Windows.Forms.TreeView
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.Button1 = New System.Windows.Forms.Button

@@ -7,7 +7,7 @@ Public Class FolderViewer
 
     Private Sub FolderViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            App.mainForm.Cursor = Cursors.WaitCursor
+            RepForm.Cursor = Cursors.WaitCursor
 
             MyTreeView.Nodes.Clear()
             FolderSelLbl.Text = My.Resources.id_1088745598
@@ -28,7 +28,7 @@ Public Class FolderViewer
             Next
 
             'load the selected folders if under existing nodes
-            Dim paths() As String = Split(App.mainForm.FolderComboBox.Text, My.Resources.id_1264847416)
+            Dim paths() As String = Split(RepForm.StartDir.Text, My.Resources.id_1264847416)
             Dim cd As String = String.Empty
             For Each path As String In paths
                 cd = Trim(path)
@@ -49,7 +49,7 @@ Public Class FolderViewer
             MsgBox(My.Resources.id_297040127 & ex.Message)
         End Try
         ' Sits outside the Try, so the cursor is restored after an error too.
-        App.mainForm.Cursor = Cursors.Default
+        RepForm.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -125,7 +125,7 @@ Public Class FolderViewer
         GetNodes(MyTreeView.Nodes, res)
 
         ' Uses the same separator Load splits on, so the list can be read back in.
-        App.mainForm.FolderComboBox.Text = res
+        RepForm.StartDir.Text = res
 
         Me.Hide()
     End Sub

@@ -16,7 +16,7 @@ Partial Class MainForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(MainForm))
         Me._toolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.tlpTop = New System.Windows.Forms.TableLayoutPanel()
         Me.cmbSelectNumber = New System.Windows.Forms.ComboBox()

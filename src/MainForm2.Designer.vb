@@ -17,7 +17,7 @@ Partial Class MainForm2
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm2))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(MainForm2))
         Me.Hints = New System.Windows.Forms.ToolTip(Me.components)
         Me.Editor = New System.Windows.Forms.RichTextBox()
         Me.EditMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)

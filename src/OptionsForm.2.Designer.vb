@@ -7,7 +7,7 @@ Partial Friend NotInheritable Class OptionsForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent() Handles MyBase.Load
         Me._componentsContainer = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(OptionsForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(OptionsForm))
         Me._helpToolTip = New System.Windows.Forms.ToolTip(Me._componentsContainer)
         Me.AddShortcutButton = New System.Windows.Forms.Button()
         Me.ResetLayoutButton = New System.Windows.Forms.Button()

@@ -23,7 +23,7 @@ Partial Class RegExLibFrm
 	'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RegExLibFrm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(RegExLibFrm))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.RegExList = New System.Windows.Forms.ListView
         Me.GroupBox1 = New System.Windows.Forms.GroupBox

@@ -20,7 +20,7 @@
 	<System.Diagnostics.DebuggerStepThrough()> _
 	Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RegExTestFrm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(RegExTestFrm))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.LoadTxt = New System.Windows.Forms.Button()
         Me.DynUpdChk = New System.Windows.Forms.CheckBox()

@@ -7,7 +7,7 @@ Partial Class RepForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RepForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(RepForm))
         Me.LogoPic = New System.Windows.Forms.Panel()
         Me.VLabel = New System.Windows.Forms.Label()
         Me.MainMenu1 = New System.Windows.Forms.MenuStrip()

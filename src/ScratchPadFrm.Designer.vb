@@ -26,7 +26,7 @@ Imports System.ComponentModel
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ScratchPadFrm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(ScratchPadFrm))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.SaveBtn = New System.Windows.Forms.Button()
         Me.ClearButton = New System.Windows.Forms.Button()

@@ -27,7 +27,7 @@ Partial Class frmOptions
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container
-		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOptions))
+		Dim resources As System.ComponentModel.ComponentResourceManager = New PlaceholderResources(GetType(frmOptions))
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
 		Me.DblClick_AppBtn = New System.Windows.Forms.Button
 		Me.CmdApply = New System.Windows.Forms.Button

@@ -1,0 +1,30 @@
+''' <summary>
+''' Stand-in for the program's .resx resources, which are not part of this source. Strings come
+''' back as the number in their name (not decoded); images and icons come back as blank
+''' placeholders made here, and image lists as a list of blank images.
+''' </summary>
+Friend Class PlaceholderResources
+    Inherits System.ComponentModel.ComponentResourceManager
+
+    Public Sub New(ByVal t As Type)
+        MyBase.New(t)
+    End Sub
+
+    Public Overrides Function GetString(ByVal name As String, ByVal culture As Globalization.CultureInfo) As String
+        Return New String(name.Where(Function(c) Char.IsDigit(c)).ToArray())
+    End Function
+
+    Public Overrides Function GetObject(ByVal name As String, ByVal culture As Globalization.CultureInfo) As Object
+        If name.EndsWith("Icon") OrElse name = My.Resources.id_1554559443 Then
+            Return New Icon(SystemIcons.Application, 16, 16)
+        ElseIf name.EndsWith("ImageStream") OrElse name = My.Resources.id_797483873 Then
+            Dim List As New ImageList()
+            For i As Integer = 0 To 7
+                List.Images.Add(New Bitmap(16, 16))
+            Next
+            Return List.ImageStream
+        End If
+        Return New Bitmap(16, 16)
+    End Function
+
+End Class
