@@ -10,6 +10,14 @@ Friend Class PlaceholderResources
         MyBase.New(t)
     End Sub
 
+    Public Overrides Function GetString(ByVal name As String) As String
+        Return GetString(name, Nothing)
+    End Function
+
+    Public Overrides Function GetObject(ByVal name As String) As Object
+        Return GetObject(name, Nothing)
+    End Function
+
     Public Overrides Function GetString(ByVal name As String, ByVal culture As Globalization.CultureInfo) As String
         Return New String(name.Where(Function(c) Char.IsDigit(c)).ToArray())
     End Function
