@@ -88,6 +88,7 @@ Friend Module AppState
     Public PendingArgA As String = String.Empty
     Public PendingArgB As String = String.Empty
 
+#If FINDF_FORM Then ' These drive the FindF form, which is not in this build (see README).
     ''' <summary>
     ''' Applies command-line switches to FindF's controls. LoadSettings writes several of the same
     ''' controls (cboFind, cboDir and the tab indices), so whichever of the two runs later decides
@@ -841,6 +842,7 @@ Friend Module AppState
             MsgBox(String_SettingsSaveErr & ex.Message)
         End Try
     End Sub
+#End If
 
 
     ''' <summary>
@@ -939,6 +941,7 @@ Friend Module AppState
         End Try
     End Sub
 
+#If FINDF_FORM Then ' Closes every form but Form1, the FindF generation's main window (see README).
     Public Sub CloseOpenForms(ByVal IncludePopups As Boolean)
         Dim i As Integer
         Dim li_form As Form
@@ -963,6 +966,7 @@ Friend Module AppState
             End If
         Next
     End Sub
+#End If
 
     ''' <summary>
     ''' t is in seconds. It is rounded by CInt, which uses banker's rounding (2.5 gives 2), and must
