@@ -1,0 +1,17 @@
+Namespace My.Resources
+
+    ''' <summary>
+    ''' Stand-in for hidden resource strings asked of My.Resources, whose .resx is not part of this
+    ''' source. It decodes nothing: each member gives its own resource name as text.
+    ''' </summary>
+    Friend Module HiddenResources
+
+        Friend ReadOnly Property HelpFileName1 As String
+            Get
+                Return NameOf(HelpFileName1)
+            End Get
+        End Property
+
+    End Module
+
+End Namespace
