@@ -140,7 +140,7 @@ Module FindReplace
     Public Function SetLineEndings(ByVal txt As String) As String
         ' Case 0 expects bare LF input, since an existing CRLF would become CR CR LF. Values other
         ' than 0 to 2 leave the text unchanged.
-        Select Case LineEndType
+        Select Case MainMod.LineEndType
             Case 0
                 Return txt.Replace(vbLf, vbCrLf)
             Case 1

@@ -186,7 +186,7 @@ Module Preview_Text
                     ' Before starting a new line, finish the previous match's line up to its first
                     ' newline. The first shown match has no previous line.
                     If iPrev > LineStart - 1 Then
-                        MatchString = Mid(FileText, PrevCurlineStart + 1, EndPreview)
+                        MatchString = Mid(FileText, PrevCurlineStart + 1, MainMod.EndPreview)
                         MatchString = CurlineOnly(MatchString)
                         With RTB
                             .SelectionColor = PrevColour
@@ -205,14 +205,14 @@ Module Preview_Text
                         RTB.SelectedText = "  "
                         RTB.SelectionFont = FontNm
                     End If
-                    If m.Index < EndPreview Then
+                    If m.Index < MainMod.EndPreview Then
                         EndPr = 1
                         StartPr = m.Index
                     Else
                         ' Takes the EndPreview characters just before the match. With index 100
                         ' and EndPreview 40, Mid starts at 61 and covers 61..100.
-                        EndPr = CInt(m.Index - (EndPreview - 1))
-                        StartPr = EndPreview
+                        EndPr = CInt(m.Index - (MainMod.EndPreview - 1))
+                        StartPr = MainMod.EndPreview
                     End If
 
                     MatchString = Mid(FileText, EndPr, StartPr)
@@ -233,12 +233,12 @@ Module Preview_Text
                         ' Long gaps between matches on one line are cut to half of MidPreview on
                         ' each side. With MidPreview 40, that is 20 characters, then " ... ", then
                         ' 20 more.
-                        If StartPr > MidPreview Then
+                        If StartPr > MainMod.MidPreview Then
                             MatchString = Mid(FileText, EndPr, StartPr)
 
-                            Dim LeftPart As String = Strings.Left(MatchString, CInt(MidPreview / 2))
+                            Dim LeftPart As String = Strings.Left(MatchString, CInt(MainMod.MidPreview / 2))
                             LeftPart = CurlineOnly(LeftPart, True)
-                            Dim RightPart As String = Strings.Right(MatchString, CInt(MidPreview / 2))
+                            Dim RightPart As String = Strings.Right(MatchString, CInt(MainMod.MidPreview / 2))
                             RightPart = CurlineOnly(RightPart)
 
                             RTB.SelectionColor = PrevColour
@@ -338,7 +338,7 @@ Module Preview_Text
             Next
 
             ' Trailing context after the last shown match, cut at the next newline.
-            MatchString = Mid(FileText, PrevCurlineStart + 1, EndPreview)
+            MatchString = Mid(FileText, PrevCurlineStart + 1, MainMod.EndPreview)
             MatchString = CurlineOnly(MatchString)
 
             RTB.SelectionBackColor = Color.Transparent

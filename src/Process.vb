@@ -226,12 +226,12 @@ Module Process
                     ' get_cache stays True only when a valid cached list is reused; it only adds a
                     ' note to the status text.
                     get_cache = True
-                    If UseFileCache = False Then
-                        PathLogger.LogPath(StartDir, ScanSubs, Filter, exclu)
+                    If MainMod.UseFileCache = False Then
+                        PathLogger.LogPath(StartDir, MainMod.ScanSubs, Filter, exclu)
                         get_cache = False
                         FileCacheValid = True
                     ElseIf FileCacheValid = False Then
-                        PathLogger.LogPath(StartDir, ScanSubs, Filter, exclu)
+                        PathLogger.LogPath(StartDir, MainMod.ScanSubs, Filter, exclu)
                         FileCacheValid = True
                         get_cache = False
                     End If
@@ -453,7 +453,7 @@ Module Process
                     If (ShowAllFiles = 3) Or (Process_a_file > 0 And ShowAllFiles = 1) Or (Process_a_file = 0 And ShowAllFiles = 2) Or MarkedFiles = True Then
                         ' Index 0 is unused, so Length 2 means exactly one term; batch runs get no
                         ' preview.
-                        If (ft.Length = 2) And (PreviewAll) And (Process_a_file > 0) Then
+                        If (ft.Length = 2) And (MainMod.PreviewAll) And (Process_a_file > 0) Then
                             ' During a two-pass replace the preview is built on the counting pass,
                             ' not on the pass that writes.
                             If Rep = True And RepChkStatus = 1 Then
@@ -524,7 +524,7 @@ Module Process
                                 ' A positive DefaultEncoding overrides the encoding detected on
                                 ' read; otherwise the file is written back with the encoding it
                                 ' was read in.
-                                If DefaultEncoding > 0 Then enc = ReadWriteFiles.SetEncoding()
+                                If MainMod.DefaultEncoding > 0 Then enc = ReadWriteFiles.SetEncoding()
                                 ReadWriteFiles.WriteTextFile(InpFile, s, enc)
                             End If
                             If TimeStampKeep Then File.SetLastWriteTime(InpFile, FileDT)

@@ -91,7 +91,7 @@ Optional ByRef EncName As String = "", Optional ByRef ReadError As Boolean = Fal
     ''' encoding. Choice 2 writes a BOM and choice 3 does not.
     ''' </summary>
     Public Function SetEncoding() As System.Text.Encoding
-        Select Case DefaultEncoding
+        Select Case MainMod.DefaultEncoding
             Case 1 : Return System.Text.Encoding.ASCII
             Case 2 : Return System.Text.Encoding.UTF8
             Case 3 : Return UTF8WithoutBom

@@ -208,7 +208,7 @@ Partial Class RepForm
 
         'Not programmed for displaying all lines.  A truly large lines all displayed can take up several GB in RAM
         'Since all files are stored in memory
-        If (ListView1.Items.Count > 0) And (Not PreviewAll) Then
+        If (ListView1.Items.Count > 0) And (Not MainMod.PreviewAll) Then
 
             ' Steps back one page. For example, with LinePrevAmt 50 and LineStart 101, the new
             ' range is 51 to 100.
@@ -223,7 +223,7 @@ Partial Class RepForm
     Private Sub LineFwdButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LineFwdBtn.Click
 
 
-        If (ListView1.Items.Count > 0) And (Not PreviewAll) Then
+        If (ListView1.Items.Count > 0) And (Not MainMod.PreviewAll) Then
 
             ' Steps forward one page. For example, with LinePrevAmt 50 and LineStart 1, the new
             ' range is 51 to 100.
@@ -299,7 +299,7 @@ Partial Class RepForm
                 Exit Sub
             End If
 
-            If (ListView1.Items.Count > 0) And (Not PreviewAll) And (Not eventArgs.Shift) Then
+            If (ListView1.Items.Count > 0) And (Not MainMod.PreviewAll) And (Not eventArgs.Shift) Then
 
                 Preview_Text.LineStart = 1
                 Preview_Text.LineEnd = LinePrevAmt

@@ -18,7 +18,7 @@ Partial Friend Class RepForm
 
         If ListView1.Items.Count > 0 And ListView1.SelectedItems.Count = 1 Then
 
-            If PreviewAll = False Then
+            If MainMod.PreviewAll = False Then
                 Preview_Text.LineStart = 1
                 Preview_Text.LineEnd = LinePrevAmt
                 Preview_Text.ShowPreview("", "", RegexOptions.None)
@@ -180,9 +180,9 @@ Partial Friend Class RepForm
 
         ' Turning this on clears RTB1 and shows a notice. The text is only filled by the next
         ' search. Turning it off rebuilds the single-file preview straight away.
-        PreviewAll = Not PreviewAll
-        mAllFound.Checked = PreviewAll
-        If PreviewAll = True Then
+        MainMod.PreviewAll = Not MainMod.PreviewAll
+        mAllFound.Checked = MainMod.PreviewAll
+        If MainMod.PreviewAll = True Then
             PreviewLbl.Text = ""
             RTB1.Clear()
             RTB1.Font = FontNm
@@ -212,7 +212,7 @@ Partial Friend Class RepForm
                 mShowNoMatch.Checked = True
 
         End Select
-        mAllFound.Checked = PreviewAll
+        mAllFound.Checked = MainMod.PreviewAll
     End Sub
 
     ''' <summary>

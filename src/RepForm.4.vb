@@ -181,9 +181,9 @@ Partial Friend Class RepForm
     Private Sub FileCacheChk_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles FileCacheChk.CheckedChanged
         If FileCacheChk.CheckState = CheckState.Checked Then
-            UseFileCache = True
+            MainMod.UseFileCache = True
         Else
-            UseFileCache = False
+            MainMod.UseFileCache = False
         End If
         ' Switching the cache either way forces a rescan. Turning it on therefore never reuses a
         ' list built while it was off.
@@ -364,9 +364,9 @@ Partial Friend Class RepForm
    Handles ScanSubsChk.CheckedChanged
 
         If ScanSubsChk.CheckState = CheckState.Checked Then
-            ScanSubs = True
+            MainMod.ScanSubs = True
         Else
-            ScanSubs = False
+            MainMod.ScanSubs = False
         End If
         ' Including subfolders changes which files qualify, so the cached list is dropped.
         FileCacheValid = False

@@ -12,8 +12,8 @@ Partial Friend Class frmOptions
 	Private Sub frmOptions_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 		HppTxt.Text = LinePrevAmt
-		EndPrevTxt.Text = EndPreview
-		BetPrevTxt.Text = MidPreview
+		EndPrevTxt.Text = MainMod.EndPreview
+		BetPrevTxt.Text = MainMod.MidPreview
 
 		hiliteBackBtn.BackColor = HiLiteBackColour
 		HilitecolorBtn.BackColor = HiLiteForeColour
@@ -43,7 +43,7 @@ Partial Friend Class frmOptions
 
 		' The index follows the designer item order CRLF, LF, CR, so LineEndType must be 0 to 2.
 		' Any other value makes SelectedIndex throw.
-		LineEndTypeCombo.SelectedIndex = LineEndType
+		LineEndTypeCombo.SelectedIndex = MainMod.LineEndType
 
 		OWAppTxt.Text = LastOWFile
 		If DblClick_Default = True Then
@@ -79,7 +79,7 @@ Partial Friend Class frmOptions
 
 			' If the index is outside 0 to 5, SelectedIndex throws and the Catch shows the message
 			' instead.
-			EncOpts.SelectedIndex = DefaultEncoding
+			EncOpts.SelectedIndex = MainMod.DefaultEncoding
 
 		Catch ex As Exception
 			MsgBox("Error populating Encodings list.")
@@ -114,8 +114,8 @@ Partial Friend Class frmOptions
 		' These texts are numeric because the TextChanged and LostFocus handlers rewrite them
 		' through Val.
 		LinePrevAmt = HppTxt.Text
-		EndPreview = EndPrevTxt.Text
-		MidPreview = BetPrevTxt.Text
+		MainMod.EndPreview = EndPrevTxt.Text
+		MainMod.MidPreview = BetPrevTxt.Text
 		ComboMax = MaxComboTxt.Text
 
 		'Hilite colors
@@ -135,7 +135,7 @@ Partial Friend Class frmOptions
 		ReplaceSpecial = ReplaceSpecialChk.Checked
 
 		' Stored as an index: 0 = CRLF, 1 = LF, 2 = CR.
-		LineEndType = LineEndTypeCombo.SelectedIndex
+		MainMod.LineEndType = LineEndTypeCombo.SelectedIndex
 
 		' Double click behaviour
 		DblClick_Default = RadioButtonOpenDefault.Checked
@@ -143,7 +143,7 @@ Partial Friend Class frmOptions
 		DblClick_Params = DblClick_AppParamsTxt.Text
 
 		' Same six-entry index order that ListEncodings builds.
-		DefaultEncoding = EncOpts.SelectedIndex
+		MainMod.DefaultEncoding = EncOpts.SelectedIndex
 
 		If createBakChk.Checked = True Then
 			CreateBaks = True
@@ -177,7 +177,7 @@ Partial Friend Class frmOptions
 
 		My.Settings.ShowSplash = splashChk.Checked
 
-		If PreviewAll = False Then
+		If MainMod.PreviewAll = False Then
 			Preview_Text.ShowPreview("", "", System.Text.RegularExpressions.RegexOptions.None)
 		End If
 
