@@ -41,7 +41,6 @@ Friend NotInheritable Class AboutForm
 
     Private Sub Neustart()
         Me.Close()
-        Main.DisposeTrayIcon()
     End Sub
     Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
         Neustart()
@@ -57,7 +56,7 @@ Friend NotInheritable Class AboutForm
     End Sub
 
     Private Sub PurchaseButton_Click(sender As Object, e As EventArgs) Handles PurchaseButton.Click
-        ucEdition.ShowDialog(Me)
+        ' ucEdition, the edition dialog this opened, is not part of this source (see README).
     End Sub
 
     Private Sub ActivateLabel_Click(sender As Object, e As EventArgs) Handles ActivateLabel.Click
