@@ -6,6 +6,21 @@ Friend Module AppState
     Public ResourceKeyA As String = "\"
     Public ResourceKeyB As String = "/"
 
+    ' The same texts MainMod writes in Numeric2Bytes, AddToCombo and ShowPage.
+    Private Const String_bytes As String = "Bytes"
+    Private Const String_kB As String = "KB"
+    Private Const String_MB As String = "MB"
+    Private Const String_GB As String = "GB"
+    Private Const String_TB As String = "TB"
+    Private Const String_Empty As String = "0 Bytes"
+    Private Const String_1byte As String = "1 Byte"
+    Private Const String_LblBracketOpen As String = " "
+    Private Const String_FormatNumOne As String = "0.0"
+    Private Const String_FormatNumTwo As String = "0.00"
+    Private Const String_AddToHistErr As String = "Error adding to Combobox:"
+    Private Const String_OpenLinkErr As String = "Error viewing "
+    Private Const String_Error As String = vbCrLf
+
     Public ScanSubs As Boolean
     Public KeepBackups As Boolean
     Public ClearTextExtract As Boolean
@@ -79,6 +94,7 @@ Friend Module AppState
     Public ExtraFilters() As ReplaceDefaults.RegexRule
     Public OpenFailed As Boolean
     Public ReservedNumberB As Integer
+    Public MovePause As Boolean
 
     Public ArgsHandled As Boolean = False
     Public ArgFindRequested As Boolean = False
@@ -88,6 +104,7 @@ Friend Module AppState
     Public PendingArgA As String = String.Empty
     Public PendingArgB As String = String.Empty
 
+#If FINDF_FORM Then ' These drive the FindF form, which is not in this build (see README).
     ''' <summary>
     ''' Applies command-line switches to FindF's controls. LoadSettings writes several of the same
     ''' controls (cboFind, cboDir and the tab indices), so whichever of the two runs later decides
@@ -841,6 +858,7 @@ Friend Module AppState
             MsgBox(String_SettingsSaveErr & ex.Message)
         End Try
     End Sub
+#End If
 
 
     ''' <summary>
@@ -939,6 +957,7 @@ Friend Module AppState
         End Try
     End Sub
 
+#If FINDF_FORM Then ' Closes every form but Form1, the FindF generation's main window (see README).
     Public Sub CloseOpenForms(ByVal IncludePopups As Boolean)
         Dim i As Integer
         Dim li_form As Form
@@ -963,6 +982,7 @@ Friend Module AppState
             End If
         Next
     End Sub
+#End If
 
     ''' <summary>
     ''' t is in seconds. It is rounded by CInt, which uses banker's rounding (2.5 gives 2), and must
