@@ -499,7 +499,7 @@ Partial Class MainForm
         Me.btnAdd.AutoSize = True
         Me.tlpMain.SetColumnSpan(Me.btnAdd, 2)
         Me.btnAdd.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.btnAdd.Image = CType(ImageResources.GetBitmap01(), System.Drawing.Image)
+        Me.btnAdd.Image = CType(ImageResources.Bitmap01, System.Drawing.Image)
         Me.btnAdd.Location = New System.Drawing.Point(157, 446)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(184, 30)

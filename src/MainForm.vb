@@ -35,7 +35,7 @@ Friend NotInheritable Class MainForm
     ''' <summary>
     ''' At most one preview window, bound to either txtFind or txtReplace.
     ''' </summary>
-    Private largeTextForm As PreviewForm
+    Private largeTextForm As ZoomText
 
     ''' <summary>
     ''' The flag stays set until Shown, so check changes during setup are not vetoed.
@@ -65,7 +65,7 @@ Friend NotInheritable Class MainForm
                                     Handles MyBase.FormClosing
 
         ' FindReplaceForm is shown with this form as owner and is hidden when this one closes.
-        If FormHost.AppForms.FindReplaceForm.Visible Then FormHost.AppForms.FindReplaceForm.Hide()
+        If FindReplaceForm.Visible Then FindReplaceForm.Hide()
     End Sub
 
     ''' <summary>
@@ -93,12 +93,12 @@ Friend NotInheritable Class MainForm
             prepareBottomButtonPanel()
 
             txtFind.Items.Clear()
-            For Each text As String In FormHost.AppForms.MainForm3.GetTextBoxOne.Items
+            For Each text As String In RepForm.RE_FindCombo.Items
                 txtFind.Items.Add(text)
             Next
 
             txtReplace.Items.Clear()
-            For Each text As String In FormHost.AppForms.MainForm3.GetTextBoxTwo.Items
+            For Each text As String In RepForm.RE_ReplaceCombo.Items
                 txtReplace.Items.Add(text)
             Next
 
@@ -143,7 +143,7 @@ Friend NotInheritable Class MainForm
 
             cmbActionType.SelectedIndex = 0
 
-            btnFindReplace.Image = FormHost.AppForms.MainForm3.NextButton.Image
+            btnFindReplace.Image = RepForm.RETestBtn.Image
 
         Catch ex As Exception
             MsgBox("An error occured while creating new task window. Error message: " + ex.Message)
@@ -278,8 +278,9 @@ Friend NotInheritable Class MainForm
             End If
         End If
 
-        ' Clearing ExtraFilters leaves no prepared filters from the old list.
+        ' Clearing ExtraFilters and BatchFT leaves no prepared filters from the old list.
         AppState.ExtraFilters = Nothing
+        MainMod.BatchFT = Nothing
         _hasUnsavedChanges = False
         loadedFile = String.Empty
         lvTasks.Items.Clear()
@@ -288,10 +289,10 @@ Friend NotInheritable Class MainForm
 
         Me.Text = "Task list - <No name>"
 
-        With FormHost.AppForms.MainForm3
-            .GetLabelThree.Text = "<No name>"
-            .GetTabControlTwo.SelectedIndex = 3
-            .UpdateControlStates()
+        With RepForm
+            .BatchLbl.Text = "<No name>"
+            .TabControl2.SelectedIndex = 3
+            .UpdateButtonStates()
         End With
 
     End Sub
@@ -1137,8 +1138,8 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub UpdateLargeText(ByRef comboBox As EnterSubmitComboBox)
-        If largeTextForm IsNot Nothing AndAlso largeTextForm.Visible And largeTextForm.TargetComboBox Is comboBox Then
-            largeTextForm.PreviewBox.Text = comboBox.Text
+        If largeTextForm IsNot Nothing AndAlso largeTextForm.Visible And largeTextForm.LinkedControl Is comboBox Then
+            largeTextForm.EditText.Text = comboBox.Text
         End If
     End Sub
 
@@ -1151,7 +1152,7 @@ Friend NotInheritable Class MainForm
 
         If largeTextForm Is Nothing Then
             isNewForm = True
-        ElseIf largeTextForm.TargetComboBox IsNot comboBox Then
+        ElseIf largeTextForm.LinkedControl IsNot comboBox Then
             isNewForm = True
             If largeTextForm.Visible Then
                 largeTextForm.Close()
@@ -1163,8 +1164,8 @@ Friend NotInheritable Class MainForm
         End If
 
         If isNewForm Then
-            largeTextForm = New PreviewForm
-            largeTextForm.TargetComboBox = comboBox
+            largeTextForm = New ZoomText
+            largeTextForm.LinkedControl = comboBox
             largeTextForm.Show(Me)
         End If
     End Sub
@@ -1401,36 +1402,38 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub btnSavedSearches_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSavedSearches.Click
-        FormHost.AppForms.LibraryForm.txtFind.Text = txtFind.Text
-        FormHost.AppForms.LibraryForm.txtReplace.Text = txtReplace.Text
-        FormHost.AppForms.LibraryForm.cbWordBegining.Checked = cbWordBegining.Checked
-        FormHost.AppForms.LibraryForm.cbAllVariations.Checked = cbAllVariations.Checked
-        FormHost.AppForms.LibraryForm.cbWholeWord.Checked = cbWholeWord.Checked
-        FormHost.AppForms.LibraryForm.cbSkipControl.Checked = cbSkipControl.Checked
-        FormHost.AppForms.LibraryForm.cbMatchCase.Checked = cbMatchCase.Checked
-        FormHost.AppForms.LibraryForm.cbMatchCharacters.Checked = cbMatchCharacters.Checked
-        FormHost.AppForms.LibraryForm.lvItems.MultiSelect = True
+        RegExLibFrm.REtxt.Text = txtFind.Text
+        RegExLibFrm.RepTxt.Text = txtReplace.Text
+        RegExLibFrm.RE_CS_Chk.Checked = cbWordBegining.Checked
+        RegExLibFrm.RE_Multi_Chk.Checked = cbAllVariations.Checked
+        RegExLibFrm.RE_SL_Chk.Checked = cbWholeWord.Checked
+        RegExLibFrm.WholeWordsChk.Checked = cbSkipControl.Checked
+        RegExLibFrm.RegExModeChk.Checked = cbMatchCase.Checked
+        RegExLibFrm.RegExList.MultiSelect = True
 
-        AppState.ReservedTextB = Nothing
-        AppState.ReservedTextC = Nothing
-        AppState.ReservedTextD = Nothing
+        MainMod.RegExSel = Nothing
+        MainMod.RegExRep = Nothing
+        MainMod.RegExName = Nothing
 
-        FormHost.AppForms.LibraryForm.ShowDialog(Me)
+        RegExLibFrm.ShowDialog(Me)
 
         ' Strings compare with Nothing as empty, so an empty returned find text counts as no pick.
-        ' The Reserved values were cleared above for this test.
-        If AppState.ReservedTextB <> Nothing Then
+        ' The returned values were cleared above for this test.
+        If MainMod.RegExSel <> Nothing Then
             ' Several picks are appended as tasks. The new items are unchecked, so PrepareFilters
             ' skips them until checked, and they carry no Tag, which reads as the plain text
             ' variation.
-            If FormHost.AppForms.LibraryForm.lvItems.SelectedItems.Count > 1 Then
-                If MsgBox("Do you want to add " & FormHost.AppForms.LibraryForm.lvItems.SelectedItems.Count & " selected items to the task list?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    For Each selectedItem As ListViewItem In FormHost.AppForms.LibraryForm.lvItems.SelectedItems
+            If RegExLibFrm.RegExList.SelectedItems.Count > 1 Then
+                If MsgBox("Do you want to add " & RegExLibFrm.RegExList.SelectedItems.Count & " selected items to the task list?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
+                    For Each selectedItem As ListViewItem In RegExLibFrm.RegExList.SelectedItems
                         Dim newItem As New ListViewItem
                         newItem.Text = CStr(lvTasks.Items.Count)
+                        ' Library columns are name, find, replace and flags; the flags are not
+                        ' turned into option letters, so each task starts with none.
+                        newItem.SubItems.Add("Plain text")
                         newItem.SubItems.Add(selectedItem.SubItems(1))
                         newItem.SubItems.Add(selectedItem.SubItems(2))
-                        newItem.SubItems.Add(selectedItem.SubItems(3))
+                        newItem.SubItems.Add(String.Empty)
                         newItem.SubItems.Add(selectedItem.Text)
                         lvTasks.Items.Add(newItem)
                     Next
@@ -1440,20 +1443,19 @@ Friend NotInheritable Class MainForm
                     prepareBottomButtonPanel()
                 End If
             Else
-                txtFind.Text = AppState.ReservedTextB
-                txtReplace.Text = AppState.ReservedTextC
-                txtFindDescr.Text = AppState.ReservedTextD
-                cbWordBegining.Checked = FormHost.AppForms.LibraryForm.cbWordBegining.Checked
-                cbAllVariations.Checked = FormHost.AppForms.LibraryForm.cbAllVariations.Checked
-                cbWholeWord.Checked = FormHost.AppForms.LibraryForm.cbWholeWord.Checked
-                cbSkipControl.Checked = FormHost.AppForms.LibraryForm.cbSkipControl.Checked
-                cbMatchCharacters.Checked = FormHost.AppForms.LibraryForm.cbMatchCharacters.Checked
-                cbMatchCase.Checked = FormHost.AppForms.LibraryForm.cbMatchCase.Checked
+                txtFind.Text = MainMod.RegExSel
+                txtReplace.Text = MainMod.RegExRep
+                txtFindDescr.Text = MainMod.RegExName
+                cbWordBegining.Checked = RegExLibFrm.RE_CS_Chk.Checked
+                cbAllVariations.Checked = RegExLibFrm.RE_Multi_Chk.Checked
+                cbWholeWord.Checked = RegExLibFrm.RE_SL_Chk.Checked
+                cbSkipControl.Checked = RegExLibFrm.WholeWordsChk.Checked
+                cbMatchCase.Checked = RegExLibFrm.RegExModeChk.Checked
             End If
         End If
 
         ' Multi-select is on only for this dialog.
-        FormHost.AppForms.LibraryForm.lvItems.MultiSelect = False
+        RegExLibFrm.RegExList.MultiSelect = False
     End Sub
 
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
@@ -1478,7 +1480,7 @@ Friend NotInheritable Class MainForm
             Me.Cursor = Cursors.WaitCursor
             isFormLoadAllowItemCallFromControls = True
 
-            fileEncoding = FileIO2.DetectEncoding(file, String.Empty)
+            fileEncoding = ReadWriteFiles.GetFileEncoding(file, String.Empty)
             ' FileShare.ReadWrite lets the file be read while another program has it open for
             ' writing.
             reader = New IO.StreamReader(New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), fileEncoding)
@@ -1696,20 +1698,20 @@ Friend NotInheritable Class MainForm
                             AppState.ExtraFilters(index).Label = String.Empty
 
                             If isPlainText Then
-                                SearchController.ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex)
+                                ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex)
                             Else
                                 ' With match case off the index counts in OptionNames, which runs
                                 ' 4 ahead of ShortOptionNames; subtracting 4 brings it back.
-                                SearchController.ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex - 4)
+                                ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex - 4)
                             End If
                         Else
                             AppState.ExtraFilters(index).Label = lvsi.SubItems(3).Text
                         End If
 
                         If Not isPlainText Then
-                            isBuilt = SearchController.ConvertPatternForMode(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Label, AppState.ExtraFilters(index).Options, options.Contains("c"), options.Contains("s"), options.Contains("a"), replaceIndex)
+                            isBuilt = ConvertPatternForMode(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Label, AppState.ExtraFilters(index).Options, options.Contains("c"), options.Contains("s"), options.Contains("a"), replaceIndex)
                         Else
-                            isBuilt = SearchController.BuildRegexOptions(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Label, AppState.ExtraFilters(index).Options, options.Contains("a"), options.Contains("w"), options.Contains("d"), False)
+                            isBuilt = BuildRegexOptions(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Label, AppState.ExtraFilters(index).Options, options.Contains("a"), options.Contains("w"), options.Contains("d"), False)
                         End If
 
                         isFirstVariation = False
@@ -1739,6 +1741,164 @@ Friend NotInheritable Class MainForm
         End Try
     End Function
 
+    ''' <summary>
+    ''' Only ever sets flags to True and never clears them, so it expects a freshly ReDim'd rule.
+    ''' Modes 3 to 5 install a match evaluator. Any other value sets Priority alone.
+    ''' </summary>
+    Private Sub ApplyPatternMode(ByRef arguments As ReplaceDefaults.RegexRule, ByVal myCase As Integer)
+        arguments.Priority = myCase
+        Select Case arguments.Priority
+
+            Case 1
+                arguments.IsEnabled = True
+
+            Case 2
+                arguments.IsLiteral = True
+
+            Case 3
+                arguments.Evaluator = AddressOf RegexTextHelper.LowerMatchValue
+                arguments.StopsOnMatch = True
+
+            Case 4
+                arguments.Evaluator = AddressOf RegexTextHelper.UpperMatchValue
+                arguments.StopsOnMatch = True
+
+            Case 5
+                arguments.Evaluator = AddressOf RegexTextHelper.ProperCaseMatchValue
+                arguments.StopsOnMatch = True
+
+        End Select
+    End Sub
+
+    Friend Shared Function BuildRegexOptions(ByRef myPattern As String, _
+                                ByRef myReplaceString As String, _
+                                ByRef optionsCombination As RegexOptions, _
+                                ByVal ignoreCaseCheck As Boolean, _
+                                ByVal singleLineCheck As Boolean, _
+                                ByVal multiLineCheck As Boolean, _
+                                ByVal usingGlobalString As Boolean) As Boolean
+        myPattern = FindReplace.NormalizeIndented(myPattern)
+        myReplaceString = FindReplace.ReplaceSpecialChars(myReplaceString)
+
+        optionsCombination = RegexOptions.Compiled
+
+        ' The flag is inverted: IgnoreCase is added when the box is unchecked. For example, False,
+        ' True, False gives Compiled Or IgnoreCase Or Singleline.
+        If Not ignoreCaseCheck Then
+            optionsCombination = optionsCombination Or RegexOptions.IgnoreCase 'insensitive case
+        End If
+
+        If singleLineCheck Then
+            'The period (.) matches any character, \n included
+            optionsCombination = optionsCombination Or RegexOptions.Singleline
+        End If
+
+        If multiLineCheck Then
+            ' ^ will match right after any \n and $ will match right before a \n
+            optionsCombination = optionsCombination Or RegexOptions.Multiline
+        End If
+
+        If MainMod.CultureInvariant Then
+            optionsCombination = optionsCombination Or RegexOptions.CultureInvariant
+        End If
+
+        ' In .NET, ECMAScript may only be combined with IgnoreCase, Multiline and Compiled. With
+        ' Singleline or CultureInvariant also set, the Regex constructor throws
+        ' ArgumentOutOfRangeException, which the caller's catch reports.
+        If MainMod.ECMACompatible Then
+            'Does ECMA compliant JavaScript style matching
+            optionsCombination = optionsCombination Or RegexOptions.ECMAScript
+        End If
+
+        ' With a global string the pattern is not validated.
+        If usingGlobalString Then
+            'global string specified by the user
+            Return True
+        Else
+            Return FindReplace.TestReg(myPattern)
+        End If
+
+
+    End Function
+
+    'Does the preliminary work with the pattern and replacement strings
+    Private Function ConvertPatternForMode(ByRef myPattern As String, _
+                        ByRef myReplaceString As String, _
+                        ByRef theseOptions As RegexOptions, _
+                        ByVal prettyPrint As Boolean, _
+                        ByVal wrapPattern As Boolean, _
+                        ByVal matchCase As Boolean, _
+                        ByVal replaceCase As Integer) As Boolean
+
+        Dim tempString As String
+        Dim myIndex As Integer
+
+        If prettyPrint = True Then
+
+            tempString = myPattern.Replace(StringResolver.ResolveString(918939515), String.Empty)
+            myPattern = String.Empty
+
+            ' An empty pattern skips the loop and stays empty. A pattern of n characters gets n-1
+            ' separators.
+            For myIndex = 0 To tempString.Length - 1
+                If myIndex < tempString.Length - 1 Then
+                    myPattern = myPattern & tempString(myIndex) & StringResolver.ResolveString(918939506)
+                Else
+                    myPattern = myPattern & tempString(myIndex)
+                End If
+            Next
+        End If
+
+        myPattern = FindReplace.AddEscapeChars(myPattern)
+
+        If prettyPrint = True Then
+            ' Runs after escaping, so it works on the escaped form of the pattern.
+            myPattern = myPattern.Replace(StringResolver.ResolveString(918937736), StringResolver.ResolveString(918939506))
+        End If
+
+
+        If wrapPattern = True Then
+            myPattern = StringResolver.ResolveString(918917102) & myPattern & StringResolver.ResolveString(918917102)
+        End If
+
+        ' A Nothing replacement is left as Nothing here. In cases 1 and 2, concatenating it with a
+        ' string still yields a string.
+        If myReplaceString IsNot Nothing Then myReplaceString = myReplaceString.Replace(StringResolver.ResolveString(918937756), StringResolver.ResolveString(918937748))
+
+        ' replaceCase is the page index. Values of 0 or above 6 leave the replacement as it is.
+        Select Case replaceCase
+
+            Case 1
+                myPattern = StringResolver.ResolveString(918937771) + myPattern + StringResolver.ResolveString(918937763)
+                myReplaceString = myReplaceString + StringResolver.ResolveString(918937787)
+
+            Case 2
+                myPattern = StringResolver.ResolveString(918937771) + myPattern + StringResolver.ResolveString(918937763)
+                myReplaceString = StringResolver.ResolveString(918937787) + myReplaceString
+
+            Case 3
+                myReplaceString = String.Empty
+
+            Case 4
+                ' Len counts the pattern after escaping, wrapping and case 1 or 2 additions, so a
+                ' final pattern of 7 characters gives 7 spaces.
+                myReplaceString = Space(Len(myPattern))
+
+            Case 5, 6
+                myReplaceString = String.Empty
+        End Select
+
+        ' Only Compiled and IgnoreCase are applied on this path. The global CultureInvariant and
+        ' ECMAScript settings are not.
+        theseOptions = RegexOptions.Compiled
+
+        If Not matchCase Then
+            theseOptions = theseOptions Or RegexOptions.IgnoreCase 'insensitive case
+        End If
+
+        Return FindReplace.TestReg(myPattern)
+    End Function
+
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         isKeyDown = False
         ApplyTaskList()
@@ -1748,14 +1908,24 @@ Friend NotInheritable Class MainForm
         Dim statusText As String
         Dim i As Integer
         Dim specialCount As Integer
+        Dim pairIndex As Integer
 
         If PrepareFilters() Then
+            MainMod.BatchFT = Nothing
             For i = 0 To AppState.ExtraFilters.Length - 1
                 ' Tasks are told apart by variation name; anything other than "Plain text" counts
                 ' as special. Example status: "Task list: list.ttx", then "2 special task(s), 3
                 ' replacement task(s)".
                 If AppState.ExtraFilters(i).Pattern <> "Plain text" Then
                     specialCount += 1
+                ElseIf AppState.ExtraFilters(i).Priority < 1 Then
+                    ' Process runs one find/replace pair per index from 1 on. Special tasks and
+                    ' the file name, path and case modes (Priority 1 to 5) have no such pair.
+                    pairIndex = If(MainMod.BatchFT Is Nothing, 1, MainMod.BatchFT.Length)
+                    ReDim Preserve MainMod.BatchFT(pairIndex), MainMod.BatchRT(pairIndex), MainMod.BatchRXOpts(pairIndex)
+                    MainMod.BatchFT(pairIndex) = AppState.ExtraFilters(i).Prefix
+                    MainMod.BatchRT(pairIndex) = AppState.ExtraFilters(i).Label
+                    MainMod.BatchRXOpts(pairIndex) = AppState.ExtraFilters(i).Options
                 End If
             Next
 
@@ -1767,10 +1937,10 @@ Friend NotInheritable Class MainForm
 
             statusText = statusText & (AppState.ExtraFilters.Length - specialCount) & " replacement task(s)"
 
-            With FormHost.AppForms.MainForm3
-                .GetLabelThree.Text = statusText
-                .GetTabControlTwo.SelectedIndex = 3
-                .UpdateControlStates()
+            With RepForm
+                .BatchLbl.Text = statusText
+                .TabControl2.SelectedIndex = 3
+                .UpdateButtonStates()
             End With
 
             ' Hide rather than Close keeps the list for the next opening.
@@ -1784,15 +1954,15 @@ Friend NotInheritable Class MainForm
     Private Sub btnFindReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindReplace.Click
         AppState.ReservedNumberB = 1
 
-        If FormHost.AppForms.FindReplaceForm.Visible Then
-            FormHost.AppForms.FindReplaceForm.BringToFront()
+        If FindReplaceForm.Visible Then
+            FindReplaceForm.BringToFront()
         Else
-            FormHost.AppForms.FindReplaceForm.Show(Me)
+            FindReplaceForm.Show(Me)
 
             ' Fills the dialog from this form only when both of its boxes are empty, so earlier
             ' input there is kept.
-            If FormHost.AppForms.FindReplaceForm.PatternBox.Text = String.Empty And FormHost.AppForms.FindReplaceForm.ReplacementBox.Text = String.Empty Then
-                With FormHost.AppForms.FindReplaceForm
+            If FindReplaceForm.PatternBox.Text = String.Empty And FindReplaceForm.ReplacementBox.Text = String.Empty Then
+                With FindReplaceForm
                     .PatternBox.Text = txtFind.Text
                     .ReplacementBox.Text = txtReplace.Text
                     .RegexCheck.Checked = cbAllVariations.Checked
@@ -1804,9 +1974,9 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
-        Using dialog As New FindDialog
-            dialog.IsTaskListSearch = True
-            dialog.TargetList = lvTasks
+        Using dialog As New FindFrm
+            dialog.ListMode = True
+            dialog.lv = lvTasks
             dialog.ShowDialog(Me)
         End Using
     End Sub
