@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Friend Class FindReplaceForm
 
     'fenêtre d'édition liée à une des combos
-    Private editorWindow As PreviewForm
+    Private editorWindow As ZoomText
 
     'initialise la fenêtre au chargement
     Private Sub FindReplaceForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -25,7 +25,7 @@ Friend Class FindReplaceForm
 
         ' The lists are cleared first so a repeated load copies the main form's items without
         ' duplicating them.
-        For Each item As String In FormHost.AppForms.MainForm.PatternCombo.Items
+        For Each item As String In RepForm.RE_FindCombo.Items
 
             PatternBox.Items.Add(item)
 
@@ -34,7 +34,7 @@ Friend Class FindReplaceForm
         'pour le combo de remplacement
         ReplacementBox.Items.Clear()
 
-        For Each itemx As String In FormHost.AppForms.MainForm.ReplacementCombo.Items
+        For Each itemx As String In RepForm.RE_ReplaceCombo.Items
 
             ReplacementBox.Items.Add(itemx)
 
@@ -121,11 +121,11 @@ Friend Class FindReplaceForm
                 Dim regexPattern1 As String = PatternBox.Text
                 Dim replacement1 As String = ReplacementBox.Text
 
-                SearchController.BuildRegexOptions(regexPattern1, replacement1, options, MatchCaseCheck.Checked, WholeWordCheck.Checked, RegexCheck.Checked, True)
+                MainForm.BuildRegexOptions(regexPattern1, replacement1, options, MatchCaseCheck.Checked, WholeWordCheck.Checked, RegexCheck.Checked, True)
 
                 ' The converted text is what gets counted and what goes to the display helpers, so
                 ' the count and the shown hits come from the same string.
-                contentText = RegexTextHelper.ConvertLineEndings(contentText)
+                contentText = FindReplace.SetLineEndings(contentText)
 
                 ' An invalid pattern throws here. The Catch then shows the message in red, leaving
                 ' the three output boxes already cleared.
@@ -147,34 +147,19 @@ Friend Class FindReplaceForm
 
                 collection = Nothing
 
-                Dim state As ReplaceDefaults.OperationState
-
-                state = Nothing
-
-                ' A VB upper bound of 0 makes a one-element array, so this state holds exactly one
-                ' rule.
-                state.Rules = New ReplaceDefaults.RegexRule(0) {}
-                state.Rules(0).Prefix = regexPattern1
-                state.Rules(0).Label = replacement1
-                state.Rules(0).Options = options
-                state.ConfirmEach = False
-
                 'on affiche le résultat selon l'onglet en cours
                 Select Case ModeTabs.SelectedIndex
                     ' These cases follow the tab indexes, which come from the order the designer
                     ' adds the tabs: 0 Find, 1 File, 2 Replace, 3 Result. Reordering the tabs
                     ' changes which view each case fills.
                     Case 0
-                        TextSearchHelper.ShowMatchList(contentText, regexPattern1, options, PreviewTextBox)
+                        Preview_Text.ShowListPreview(contentText, regexPattern1, options, PreviewTextBox)
                     Case 1
-                        TextSearchHelper.SearchAndHighlight(contentText, String.Empty, state, True, FileTextBox, 0)
+                        Preview_Text.ShowPreview_File(contentText, String.Empty, regexPattern1, options, True, FileTextBox)
                     Case 2
-                        ' Only the Replace tab sets Recursive. The state is local, so each run
-                        ' starts again from its default.
-                        state.Recursive = True
-                        TextSearchHelper.SearchAndHighlight(contentText, String.Empty, state, True, ReplaceOutputBox, 0)
+                        Preview_Text.ShowPreview_File(contentText, String.Empty, regexPattern1, options, True, ReplaceOutputBox, True, replacement1)
                     Case 3
-                        TextSearchHelper.ShowReplacePreview(contentText, regexPattern1, replacement1, options, ResultTextBox)
+                        Preview_Text.ShowReplacePreviewAll(contentText, regexPattern1, replacement1, options, ResultTextBox)
                 End Select
 
             End If
@@ -297,40 +282,40 @@ Friend Class FindReplaceForm
     Private Sub OptionsButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OptionsButton.Click
 
         'on synchronise le pattern
-        FormHost.AppForms.PatternBuilderForm.PatternBox.Text = PatternBox.Text
+        RegExLibFrm.REtxt.Text = PatternBox.Text
 
         'on synchronise le remplacement
-        FormHost.AppForms.PatternBuilderForm.ReplacementBox.Text = ReplacementBox.Text
+        RegExLibFrm.RepTxt.Text = ReplacementBox.Text
 
         'on synchronise les coches
-        FormHost.AppForms.PatternBuilderForm.MatchCaseCheck.Checked = MatchCaseCheck.Checked
+        RegExLibFrm.RE_CS_Chk.Checked = MatchCaseCheck.Checked
 
         ' The builder starts from this form's current check states.
-        FormHost.AppForms.PatternBuilderForm.RegexCheck.Checked = RegexCheck.Checked
+        RegExLibFrm.RE_Multi_Chk.Checked = RegexCheck.Checked
 
-        FormHost.AppForms.PatternBuilderForm.WholeWordCheck.Checked = WholeWordCheck.Checked
+        RegExLibFrm.RE_SL_Chk.Checked = WholeWordCheck.Checked
 
         'Initialise les valeurs de retour.
-        AppState.ReservedTextB = Nothing
-        AppState.ReservedTextC = Nothing
+        MainMod.RegExSel = Nothing
+        MainMod.RegExRep = Nothing
 
         'on affiche l'interface en tant que form modal.
-        FormHost.AppForms.PatternBuilderForm.ShowDialog(Me)
+        RegExLibFrm.ShowDialog(Me)
 
         'On synchronise les données de retour.
-        If AppState.ReservedTextB <> Nothing Then
+        If MainMod.RegExSel <> Nothing Then
 
-            ' VB also treats an empty ReservedTextB as Nothing, so values are copied back only
+            ' VB also treats an empty RegExSel as Nothing, so values are copied back only
             ' when the builder returned a non-empty pattern.
-            PatternBox.Text = AppState.ReservedTextB
+            PatternBox.Text = MainMod.RegExSel
 
-            ReplacementBox.Text = AppState.ReservedTextC
+            ReplacementBox.Text = MainMod.RegExRep
 
-            MatchCaseCheck.Checked = FormHost.AppForms.PatternBuilderForm.MatchCaseCheck.Checked
+            MatchCaseCheck.Checked = RegExLibFrm.RE_CS_Chk.Checked
 
-            RegexCheck.Checked = FormHost.AppForms.PatternBuilderForm.RegexCheck.Checked
+            RegexCheck.Checked = RegExLibFrm.RE_Multi_Chk.Checked
 
-            WholeWordCheck.Checked = FormHost.AppForms.PatternBuilderForm.WholeWordCheck.Checked
+            WholeWordCheck.Checked = RegExLibFrm.RE_SL_Chk.Checked
 
         End If
 
@@ -369,9 +354,9 @@ Friend Class FindReplaceForm
     Private Sub SynchroniserEditeur(ByRef pCbx As EnterSubmitComboBox)
 
         ' The text is copied only when the editor window is visible and bound to this same combo.
-        If editorWindow IsNot Nothing AndAlso (editorWindow.Visible And editorWindow.TargetBox Is pCbx) Then
+        If editorWindow IsNot Nothing AndAlso (editorWindow.Visible And editorWindow.LinkedControl Is pCbx) Then
 
-            editorWindow.EditorBox.Text = pCbx.Text
+            editorWindow.EditText.Text = pCbx.Text
 
         End If
 
@@ -391,7 +376,7 @@ Friend Class FindReplaceForm
         Else
 
             'si la combo n'est pas la meme on la ferme
-            If editorWindow.TargetBox IsNot pCbx Then
+            If editorWindow.LinkedControl IsNot pCbx Then
 
                 creerFb = True
 
@@ -417,8 +402,8 @@ Friend Class FindReplaceForm
 
         If creerFb Then
 
-            editorWindow = New PreviewForm()
-            editorWindow.TargetBox = pCbx
+            editorWindow = New ZoomText()
+            editorWindow.LinkedControl = pCbx
             editorWindow.Show(Me)
 
         End If
@@ -470,27 +455,26 @@ Friend Class FindReplaceForm
     'renvoie les réglages vers la fenêtre appelante
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
 
-        ' ReservedNumberB picks the destination: 0 is the main form, 1 is the file replace form.
+        ' ReservedNumberB picks the destination: 0 is the main form, 1 is the task list.
         ' Any other value copies nothing and only hides this form.
         If AppState.ReservedNumberB = 0 Then
 
-            FormHost.AppForms.MainForm.PatternCombo.Text = PatternBox.Text
-            FormHost.AppForms.MainForm.ReplacementCombo.Text = ReplacementBox.Text
-            FormHost.AppForms.MainForm.MatchCaseCheck.Checked = MatchCaseCheck.Checked
-            FormHost.AppForms.MainForm.RegexCheck.Checked = RegexCheck.Checked
-            FormHost.AppForms.MainForm.WholeWordCheck.Checked = WholeWordCheck.Checked
-            FormHost.AppForms.MainForm.ModeTabs.SelectedIndex = 1
+            RepForm.RE_FindCombo.Text = PatternBox.Text
+            RepForm.RE_ReplaceCombo.Text = ReplacementBox.Text
+            RepForm.RE_CS_Chk.Checked = MatchCaseCheck.Checked
+            RepForm.RE_Multi_Chk.Checked = RegexCheck.Checked
+            RepForm.RE_SL_Chk.Checked = WholeWordCheck.Checked
+            RepForm.TabControl2.SelectedIndex = 1
 
         ElseIf AppState.ReservedNumberB = 1 Then
 
-            FormHost.AppForms.FileReplaceForm.PatternBox.Text = PatternBox.Text
-            FormHost.AppForms.FileReplaceForm.ReplacementBox.Text = ReplacementBox.Text
-            FormHost.AppForms.FileReplaceForm.MatchCaseCheck.Checked = MatchCaseCheck.Checked
-            FormHost.AppForms.FileReplaceForm.RegexCheck.Checked = RegexCheck.Checked
-            FormHost.AppForms.FileReplaceForm.WholeWordCheck.Checked = WholeWordCheck.Checked
-            ' This turns on the pattern option in the file replace form so the copied pattern is
-            ' used.
-            FormHost.AppForms.FileReplaceForm.UsePatternCheck.Checked = True
+            MainForm.txtFind.Text = PatternBox.Text
+            MainForm.txtReplace.Text = ReplacementBox.Text
+            MainForm.cbWordBegining.Checked = MatchCaseCheck.Checked
+            MainForm.cbAllVariations.Checked = RegexCheck.Checked
+            MainForm.cbWholeWord.Checked = WholeWordCheck.Checked
+            ' This turns on the pattern option in the task list so the copied pattern is used.
+            MainForm.cbMatchCase.Checked = True
 
         End If
 
