@@ -12,7 +12,7 @@ Public NotInheritable Class FilePickerDialog
 
 	Private Sub FilePickerDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-		Me.GetBrowseButton.Image = FormHost.AppForms.GFXLoader.ButtonOpen.Image
+		Me.GetBrowseButton.Image = RepForm.FolderButton.Image
 
 
 	End Sub

@@ -40,9 +40,9 @@ Public Class FindFrm
         Try
             Dim ix As Integer
             Dim theDoc As RichTextBox
-            ' With no document assigned, the active document is searched.
+            ' With no document assigned, the scratch pad is searched.
             If Me.doc Is Nothing Then
-                theDoc = Cmd.GetMe.GetForm.GetActiveDoc
+                theDoc = ScratchPadFrm.ExtTxt
             Else
                 theDoc = Me.doc
             End If

@@ -8,7 +8,7 @@ Public Class ImportToBatchFrm
     Public RegExOpt As Boolean
 
     Private Sub AddBatchFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FolderBtn.Image = frmMain.Button_Folder.Image
+        FolderBtn.Image = RepForm.FolderButton.Image
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
