@@ -260,7 +260,7 @@ Partial Friend Class RepForm
 
     Public Sub mBatch_Click(eventSender As Object, eventArgs As System.EventArgs) Handles mBatch.Click
         TabControl2.SelectedIndex = 3
-        BatchFrm.ShowDialog()
+        MainForm.ShowDialog()
     End Sub
 
     Public Sub mExit_Click(eventSender As Object, eventArgs As System.EventArgs) Handles mExit.Click

@@ -245,7 +245,7 @@ Partial Friend Class RepForm
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         'load up the Batch dialog
-        BatchFrm.ShowDialog()
+        MainForm.ShowDialog()
 
     End Sub
 
