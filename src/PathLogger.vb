@@ -7,12 +7,6 @@ Option Compare Text
 Module PathLogger
     Private Const INVALID_HANDLE_VALUE = -1
 
-    Public Declare Function FindClose Lib "kernel32.dll" (ByVal hFindFile As IntPtr) As Boolean
-    Private Declare Unicode Function FindFirstFileW Lib "kernel32" (ByVal lpFileName As String, _
-                                                                    ByRef lpFindFileData As WIN32_FIND_DATA) As IntPtr
-    Private Declare Unicode Function FindNextFileW Lib "kernel32" (ByVal hFindFile As UInt32, _
-                                                                   ByRef lpFindFileData As WIN32_FIND_DATA) As Boolean
-
     Public aFolders() As String 'List of folders
     Public aPointers() As Integer 'Pointer between file and folder list
     Public aFilenames() As String 'File names list
