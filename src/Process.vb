@@ -3,13 +3,6 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 
 Module Process
-    Private Declare Auto Function SHGetFileInfo Lib "shell32.dll" ( _
-          ByVal pszPath As String, _
-          ByVal dwFileAttributes As Integer, _
-          ByRef psfi As SHFILEINFO, _
-          ByVal cbFileInfo As Integer, _
-          ByVal uFlags As Integer) As IntPtr
-
     <System.Runtime.InteropServices.StructLayout( _
        System.Runtime.InteropServices.LayoutKind.Sequential, _
        CharSet:=System.Runtime.InteropServices.CharSet.Auto)> _

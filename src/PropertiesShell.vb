@@ -1,6 +1,5 @@
 Imports System.Runtime.InteropServices
 Module PropertiesShell
-    Public Declare Auto Function ShellExecuteEx Lib "Shell32" Alias "ShellExecuteEx" (ByRef lpExecInfo As SHELLEXECUTEINFO) As Boolean
     Public Const SW_SHOW As Short = 5
     Public Const SEE_MASK_INVOKEIDLIST As Short = 12
     ''' <summary>
