@@ -137,4 +137,51 @@ Partial Friend Module ReplaceDefaults
         Dim Marker As Integer
     End Structure
 
+    ''' <summary>
+    ''' Phase and mode of a run. Its callers use several names for one phase.
+    ''' </summary>
+    Public Enum MatchOptions As Integer
+        NotSet = 0
+        Initial = 0
+        List = 1
+        startSearchInFiles = 1
+        PreviewReplace = 2
+        continueSearchInFiles = 2
+        SearchAndReplace = 3
+        Replace = 3
+        pauseSearch = 3
+        Done = 4
+    End Enum
+
+    ''' <summary>
+    ''' How a run ended; None is the unset value.
+    ''' </summary>
+    Public Enum ReplaceSession As Integer
+        None = 0
+        Cancelled
+        emptyBox
+        StopDueToError
+        singleFileNotFound
+        InvalidFolderInFolder
+        notAllowed
+        OtherError
+    End Enum
+
+    ''' <summary>
+    ''' The search tab's index: text, regular expression, fuzzy, task list.
+    ''' </summary>
+    Public Enum SearchScope As Integer
+        filter = 0
+        StringSearch = 0
+        Filtered = 0
+        transform = 1
+        RegularExpression = 1
+        prune = 2
+        SimpleText = 2
+        WildcardPattern = 2
+        NamesOnly = 2
+        SingleFile = 2
+        changeFileNamePath = 3
+    End Enum
+
 End Module
