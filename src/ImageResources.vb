@@ -2,8 +2,8 @@ Option Explicit On
 Option Strict On
 
 ''' <summary>
-''' Typed access to bitmap resources. The resource base name and every key are resolved through
-''' StringResolver at run time.
+''' Typed access to bitmap resources. Every key is resolved through StringResolver at run time;
+''' the images come from the PlaceholderResources stand-in.
 ''' </summary>
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
@@ -19,7 +19,7 @@ Friend Module ImageResources
             ' Created on first use and then reused. There is no lock, so concurrent first calls
             ' can each create an instance.
             If Object.ReferenceEquals(resourceMan, Nothing) Then
-                resourceMan = New Global.System.Resources.ResourceManager(StringResolver.ResolveString(918921114), GetType(ImageResources).Assembly)
+                resourceMan = New PlaceholderResources(GetType(ImageResources))
             End If
             Return resourceMan
         End Get
