@@ -2,43 +2,43 @@ Public NotInheritable Class DateRangeFilterForm
 
     Private Sub DateRangeFilterForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Choix des filtres 
-        If AppState.FileFilter.rb Then
+        If AppState.FileFilter.HasEnd Then
             Me.dateFilterFirstRadio.Checked = True
-        ElseIf AppState.FileFilter.ra Then
+        ElseIf AppState.FileFilter.HasStart Then
             Me.dateFilterSecondRadio.Checked = True
         Else
             Me.noDateFilterRadio.Checked = True
         End If
 
         ' Both radios share one container, so checking one unchecks the other.
-        Me.absoluteRangeRadio.Checked = Not AppState.FileFilter.re
-        Me.relativeRangeRadio.Checked = AppState.FileFilter.re
+        Me.absoluteRangeRadio.Checked = Not AppState.FileFilter.IsRelative
+        Me.relativeRangeRadio.Checked = AppState.FileFilter.IsRelative
 
         'TimeSpacerDefinition
-        If Not AppState.FileFilter.rf = Nothing Then
+        If Not AppState.FileFilter.Span = Nothing Then
             ' Days can exceed 23 hours' worth, but Hours, Minutes and Seconds are components of
             ' the span, so for a non-negative span they always fit the 0–23 and 0–59 ranges.
-            Me.daysUpDown.Value = AppState.FileFilter.rf.Days
-            Me.hoursUpDown.Value = AppState.FileFilter.rf.Hours
-            Me.minutesUpDown.Value = AppState.FileFilter.rf.Minutes
-            Me.secondsUpDown.Value = AppState.FileFilter.rf.Seconds
+            Me.daysUpDown.Value = AppState.FileFilter.Span.Days
+            Me.hoursUpDown.Value = AppState.FileFilter.Span.Hours
+            Me.minutesUpDown.Value = AppState.FileFilter.Span.Minutes
+            Me.secondsUpDown.Value = AppState.FileFilter.Span.Seconds
         End If
 
         'Dates de téléchargement
-        If fromDatePicker.MinDate < AppState.FileFilter.rc Then Me.fromDatePicker.Value = AppState.FileFilter.rc
-        If toDatePicker.MinDate < AppState.FileFilter.rd Then Me.toDatePicker.Value = AppState.FileFilter.rd
+        If fromDatePicker.MinDate < AppState.FileFilter.Start Then Me.fromDatePicker.Value = AppState.FileFilter.Start
+        If toDatePicker.MinDate < AppState.FileFilter.[End] Then Me.toDatePicker.Value = AppState.FileFilter.[End]
 
         'Date de parution
-        If AppState.FolderFilter.rb Then
+        If AppState.FolderFilter.HasEnd Then
             Me.timeFilterFirstRadio.Checked = True
-        ElseIf AppState.FolderFilter.ra Then
+        ElseIf AppState.FolderFilter.HasStart Then
             Me.timeFilterSecondRadio.Checked = True
         Else
             Me.noTimeFilterRadio.Checked = True
         End If
 
-        If fromTimePicker.MinDate < AppState.FolderFilter.rc Then Me.fromTimePicker.Value = AppState.FolderFilter.rc
-        If toTimePicker.MinDate < AppState.FolderFilter.rd Then Me.toTimePicker.Value = AppState.FolderFilter.rd
+        If fromTimePicker.MinDate < AppState.FolderFilter.Start Then Me.fromTimePicker.Value = AppState.FolderFilter.Start
+        If toTimePicker.MinDate < AppState.FolderFilter.[End] Then Me.toTimePicker.Value = AppState.FolderFilter.[End]
 
         'Simplification des dates
         With fromDatePicker
@@ -81,24 +81,24 @@ Public NotInheritable Class DateRangeFilterForm
     ''' </summary>
     Private Sub CheckFiltersPassingTime()
         'Choix des filtres 
-        AppState.FileFilter.rb = Me.dateFilterFirstRadio.Checked
-        AppState.FileFilter.ra = Me.dateFilterSecondRadio.Checked
+        AppState.FileFilter.HasEnd = Me.dateFilterFirstRadio.Checked
+        AppState.FileFilter.HasStart = Me.dateFilterSecondRadio.Checked
 
-        AppState.FileFilter.rc = Me.fromDatePicker.Value
-        AppState.FileFilter.rd = Me.toDatePicker.Value
+        AppState.FileFilter.Start = Me.fromDatePicker.Value
+        AppState.FileFilter.[End] = Me.toDatePicker.Value
 
-        AppState.FileFilter.re = Me.relativeRangeRadio.Checked
+        AppState.FileFilter.IsRelative = Me.relativeRangeRadio.Checked
         ' Example: 1 day, 2 h, 3 min, 4 s gives 1.02:03:04.
-        AppState.FileFilter.rf = New TimeSpan(Convert.ToInt32(Me.daysUpDown.Value),
+        AppState.FileFilter.Span = New TimeSpan(Convert.ToInt32(Me.daysUpDown.Value),
                                               Convert.ToInt32(Me.hoursUpDown.Value),
                                               Convert.ToInt32(Me.minutesUpDown.Value),
                                               Convert.ToInt32(Me.secondsUpDown.Value))
 
-        AppState.FolderFilter.rb = Me.timeFilterFirstRadio.Checked
-        AppState.FolderFilter.ra = Me.timeFilterSecondRadio.Checked
+        AppState.FolderFilter.HasEnd = Me.timeFilterFirstRadio.Checked
+        AppState.FolderFilter.HasStart = Me.timeFilterSecondRadio.Checked
 
-        AppState.FolderFilter.rc = Me.fromTimePicker.Value
-        AppState.FolderFilter.rd = Me.toTimePicker.Value
+        AppState.FolderFilter.Start = Me.fromTimePicker.Value
+        AppState.FolderFilter.[End] = Me.toTimePicker.Value
 
         AppState.FilterNoHiddenFiles = Me.includeFirstOptionBox.Checked
         AppState.FilterNoHiddenFolders = Me.includeSecondOptionBox.Checked
