@@ -4,7 +4,7 @@ Friend Class EntryPickerForm
     ''' background from the designer is replaced by black.
     ''' </summary>
     Private Sub EntryPickerForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Me.Icon = My.Forms.MainWindow.Icon
+        Me.Icon = RepForm.Icon
         If SystemInformation.HighContrast Then
             Me.BackColor = Color.Black
         End If

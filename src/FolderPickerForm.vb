@@ -3,7 +3,7 @@ Option Strict On
 
 ''' <summary>
 ''' Dialog listing the desktop, documents, drives and typed network shares with checkboxes. It reads
-''' and writes a semicolon-separated path list in mainForm.DirectoriesTextBox.
+''' and writes a semicolon-separated path list in RepForm.StartDir.
 ''' </summary>
 Public NotInheritable Class FolderPickerForm
 
@@ -15,7 +15,7 @@ Public NotInheritable Class FolderPickerForm
 
     Private Sub FolderSelection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            mainForm.Cursor = Cursors.WaitCursor
+            RepForm.Cursor = Cursors.WaitCursor
 
             FolderTree.Nodes.Clear()
             CountLabel.Text = StringResolver.ResolveString(918916707)
@@ -28,7 +28,7 @@ Public NotInheritable Class FolderPickerForm
                 AddFolderNode(drive.Name, drive.DriveType)
             Next
 
-            Dim Dirs As String() = Split(mainForm.DirectoriesTextBox.Text, ";")
+            Dim Dirs As String() = Split(RepForm.StartDir.Text, ";")
             Dim Dir As String = String.Empty
             For Each itm As String In Dirs
                 Dir = Trim(itm)
@@ -47,7 +47,7 @@ Public NotInheritable Class FolderPickerForm
             MsgBox("Exception during folders loading: " + ex.Message)
         End Try
         ' This runs after the Catch as well, so the wait cursor is always reset.
-        mainForm.Cursor = Cursors.Default
+        RepForm.Cursor = Cursors.Default
     End Sub
 
     Public Sub AddFolderNode(ByVal Dir As String, ByVal nImage As Integer)
@@ -114,7 +114,7 @@ Public NotInheritable Class FolderPickerForm
     Private Sub OKBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Dim result As String = String.Empty
         WalkCheckedFolders(FolderTree.Nodes, result)
-        mainForm.DirectoriesTextBox.Text = result
+        RepForm.StartDir.Text = result
         Me.Hide()
     End Sub
 
