@@ -4,7 +4,7 @@ Public NotInheritable Class AboutForm2
 
     Private Sub DialogAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The icon is copied once, at load.
-        Me.Icon = FormHost.AppForms.CurrentInstance.Icon
+        Me.Icon = RepForm.Icon
     End Sub
 
 #End Region 'Dialog Aspect And Initilization 

@@ -23,7 +23,7 @@ Module UpdateChecker
             ' VB treats Nothing as equal to String.Empty, so this also skips when no download ran.
             If latestVersion <> String.Empty Then
                 ' Build is left out, so Revision sits in the third field.
-                Dim currentVersion As String = CStr(FormHost.AppRunner.Info.Version.Major) & StringResolver.ResolveString(918925794) & CStr(FormHost.AppRunner.Info.Version.Minor) & StringResolver.ResolveString(918925794) & CStr(FormHost.AppRunner.Info.Version.Revision)
+                Dim currentVersion As String = CStr(My.Application.Info.Version.Major) & StringResolver.ResolveString(918925794) & CStr(My.Application.Info.Version.Minor) & StringResolver.ResolveString(918925794) & CStr(My.Application.Info.Version.Revision)
                 Dim current As New Version(Trim(currentVersion))
                 Dim latest As New Version(Trim(latestVersion))
                 If current < latest Then

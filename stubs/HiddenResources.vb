@@ -12,6 +12,19 @@ Namespace My.Resources
             End Get
         End Property
 
+        ''' <summary>
+        ''' Stand-in for the hidden GeneralText resource strings; each gives its own name as text.
+        ''' </summary>
+        Friend NotInheritable Class GeneralText
+
+            Friend Shared ReadOnly Property msgUIRSiteUrl As String
+                Get
+                    Return NameOf(msgUIRSiteUrl)
+                End Get
+            End Property
+
+        End Class
+
     End Module
 
 End Namespace
