@@ -35,7 +35,7 @@ Module ColumnSortModule
             Case "ItemComparer"
                 listView.ListViewItemSorter = New ListViewItemComparer(column, order)
             Case "DateSorter"
-                listView.ListViewItemSorter = New DateColumnSorter(column, order)
+                listView.ListViewItemSorter = New ListViewDateSort(column, order)
             Case "ItemComparer2"
                 listView.ListViewItemSorter = New ListViewItemComparer2(column, order)
             Case "ColumnSorter"
