@@ -91,7 +91,7 @@ Partial Friend NotInheritable Class OptionsForm
         End With
 
         GetPrimaryButton.Enabled = True
-        ThemeNameLabel.Text = GetFontdata(_headerFont)
+        ThemeNameLabel.Text = frmOptions.GetFontString(_headerFont)
     End Sub
 
     Private Sub ChooseBodyFont(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
@@ -104,7 +104,7 @@ Partial Friend NotInheritable Class OptionsForm
         End With
 
         GetPrimaryButton.Enabled = True
-        ThemeStatusLabel.Text = GetFontdata(_bodyFont)
+        ThemeStatusLabel.Text = frmOptions.GetFontString(_bodyFont)
     End Sub
 
     Private Sub ChooseFooterFont(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class OptionsForm
         End With
 
         GetPrimaryButton.Enabled = True
-        CaptionFontLabel.Text = GetFontdata(_captionFont)
+        CaptionFontLabel.Text = frmOptions.GetFontString(_captionFont)
     End Sub
 
     ''' <summary>
