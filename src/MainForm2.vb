@@ -287,8 +287,8 @@ Friend NotInheritable Class MainForm2
     Private Sub FindAndReplaceText()
         ' The dialog gets the live editor control and is disposed as soon as its modal session
         ' ends.
-        Using objPoneWindow As FindDialog = New FindDialog()
-            objPoneWindow.QueryText = Editor
+        Using objPoneWindow As FindFrm = New FindFrm()
+            objPoneWindow.doc = Editor
             objPoneWindow.ShowDialog(Me)
         End Using
     End Sub
