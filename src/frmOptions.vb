@@ -86,7 +86,7 @@ Partial Friend Class frmOptions
 		End Try
 
 	End Sub
-	Private Function GetFontString(ByVal f As System.Drawing.Font) As String
+	Friend Shared Function GetFontString(ByVal f As System.Drawing.Font) As String
 
 		Dim FontStr As String = ""
 

@@ -2,15 +2,16 @@ Imports System.IO
 
 ''' <summary>
 ''' Stand-in for the Windows shell32 calls ShellExecuteEx (PropertiesShell) and SHGetFileInfo
-''' (Process), which this machine does not have.
+''' (Process), which this machine does not have. Each lives in its caller's module, so the
+''' caller's own name finds it.
 ''' </summary>
-Module Shell32
+Partial Module PropertiesShell
 
     ''' <summary>
     ''' There is no shell Properties dialog here: the call is accepted and reports success, so the
     ''' caller runs to its end.
     ''' </summary>
-    Public Function ShellExecuteEx(ByRef lpExecInfo As SHELLEXECUTEINFO) As Boolean
+    Private Function ShellExecuteEx(ByRef lpExecInfo As SHELLEXECUTEINFO) As Boolean
         Return True
     End Function
 

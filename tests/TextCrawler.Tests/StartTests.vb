@@ -9,7 +9,7 @@ Public Class StartTests
         Dim App As New TextCrawler.My.MyApplication()
         Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         GetType(TextCrawler.My.MyApplication).GetMethod("OnCreateMainForm", Flags).Invoke(App, Nothing)
-        Dim Main = GetType(ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", Flags).GetValue(App)
+        Dim Main As RepForm = GetType(ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", Flags).GetValue(App)
         Assert.Same(TextCrawler.My.MyProject.Forms.RepForm, Main)
         Main.Show()
         Application.DoEvents()
