@@ -1,0 +1,60 @@
+Imports TextCrawler
+
+''' <summary>
+''' Shared set-up for the tests: the program's main window as the program opens it, a scratch folder
+''' of files, and answers to the modal message boxes the program shows.
+''' </summary>
+Friend Module Fixture
+
+    ''' <summary>RepForm's default instance, shown (its Load has run) and in front.</summary>
+    Friend Function Main() As RepForm
+        Dim Form As RepForm = TextCrawler.My.MyProject.Forms.RepForm
+        If Not Form.Visible Then Form.Show()
+        Application.DoEvents()
+        Return Form
+    End Function
+
+    ''' <summary>A new folder holding the given files: pairs of relative path and text.</summary>
+    Friend Function MakeFolder(ParamArray NamesAndTexts As String()) As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "tc_" & Guid.NewGuid().ToString("N"))
+        For i As Integer = 0 To NamesAndTexts.Length - 1 Step 2
+            Dim FilePath As String = Path.Combine(Folder, NamesAndTexts(i))
+            Directory.CreateDirectory(Path.GetDirectoryName(FilePath))
+            File.WriteAllText(FilePath, NamesAndTexts(i + 1))
+        Next
+        Return Folder
+    End Function
+
+    ''' <summary>
+    ''' Runs Action; every modal window it opens meanwhile is closed with Answer. Returns the texts
+    ''' each such window showed (its title and the text of its controls).
+    ''' </summary>
+    Friend Function Answering(ByVal Answer As DialogResult, ByVal Action As Action) As List(Of String)
+        Dim Seen As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 50}
+        AddHandler Closer.Tick,
+            Sub()
+                For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Open.Modal Then
+                        ' Mono's message box draws its text itself and keeps it in a private field.
+                        Dim Message = Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                        Seen.Add(Open.Text & ": " & If(Message Is Nothing, "", Message.GetValue(Open) & " ") & String.Join(" ", AllTexts(Open)))
+                        Open.DialogResult = Answer
+                    End If
+                Next
+            End Sub
+        Closer.Start()
+        Try
+            Action()
+        Finally
+            Closer.Stop()
+            Closer.Dispose()
+        End Try
+        Return Seen
+    End Function
+
+    Private Function AllTexts(ByVal Parent As Control) As IEnumerable(Of String)
+        Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c.Text}.Concat(AllTexts(c)))
+    End Function
+
+End Module
