@@ -56,7 +56,7 @@ Friend NotInheritable Class AboutForm
     End Sub
 
     Private Sub PurchaseButton_Click(sender As Object, e As EventArgs) Handles PurchaseButton.Click
-        ' ucEdition, the edition dialog this opened, is not part of this source (see README).
+        ucEdition.ShowDialog(Me)
     End Sub
 
     Private Sub ActivateLabel_Click(sender As Object, e As EventArgs) Handles ActivateLabel.Click
