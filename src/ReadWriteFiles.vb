@@ -71,12 +71,14 @@ Optional ByRef EncName As String = "", Optional ByRef ReadError As Boolean = Fal
                 file1.Read(Buffer1, 0, CInt(file1.Length))
                 file1.Close()
                 ' A single valid multibyte sequence anywhere is enough to choose UTF-8 without
-                ' BOM.
-                If (System.Text.RegularExpressions.Regex.IsMatch(System.Text.Encoding.Default.GetString(Buffer1), DetectUTF8_RegEx, System.Text.RegularExpressions.RegexOptions.Multiline)) Then
+                ' BOM. Latin-1 gives one character per byte, which the pattern's byte ranges need.
+                If (System.Text.RegularExpressions.Regex.IsMatch(System.Text.Encoding.GetEncoding(28591).GetString(Buffer1), DetectUTF8_RegEx, System.Text.RegularExpressions.RegexOptions.Multiline)) Then
                     enc = ReadWriteFiles.UTF8WithoutBom
                     EncName = "UTF8(No BOM)"
                 Else
-                    enc = System.Text.Encoding.Default
+                    ' The culture's ANSI code page, as on Windows; under Mono Encoding.Default is
+                    ' UTF-8 with a byte order mark, which would add one to each rewritten file.
+                    enc = System.Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.ANSICodePage)
                     EncName = "ANSI"
                 End If
             Finally
