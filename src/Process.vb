@@ -74,8 +74,7 @@ Module Process
                     rt(i) = rt(i).Replace("$", "$$")
                     ' Index 0 is plain replace and matches no case here. Case 0 captures the match
                     ' and puts the text before it ("ab" with "X" gives "Xab"), case 1 after it,
-                    ' case 2 deletes, case 3 uses spaces, one per character of ft(i) as built so
-                    ' far.
+                    ' case 2 deletes, case 3 uses spaces, one per character of the find text.
                     Select Case RepForm.ReplaceTypeCombo.SelectedIndex - 1
                         Case 0
                             ft(i) = "(" & ft(i) & ")"
@@ -86,7 +85,7 @@ Module Process
                         Case 2
                             rt(i) = ""
                         Case 3
-                            rt(i) = Space(Len(ft(i)))
+                            rt(i) = Space(Len(RepForm.FindText.Text))
                     End Select
                     RXOpts(i) = RegexOptions.Compiled
                     If RepForm.CaseSensChk.CheckState <> CheckState.Checked Then RXOpts(i) = RXOpts(i) Or RegexOptions.IgnoreCase
@@ -335,7 +334,7 @@ Module Process
                 If StopOperation = True Then MsgBox("Search operation stopped.")
             End If
 
-            If Rep = True Then LastMatched = rTerm(1) Else LastMatched = fTerm(1)
+            If Rep = False Then LastMatched = fTerm(1)
             If SearchType = 3 Then LastMatched = ""
             ' Only the first term's options are kept; for fuzzy search they are never set.
             LastRXOpts = RXOpts(1)
