@@ -47,8 +47,9 @@ Module FindReplace
                 End If
                 Dim sb As New StringBuilder
                 For Each m As Match In matches
-                    ' Each match ends with a bare CR, while the file name heading ends with CRLF.
-                    sb.Append(m.ToString & vbCr)
+                    ' Each match ends with CRLF, like the file name heading; a bare CR is no line
+                    ' break in Mono's RichTextBox.
+                    sb.Append(m.ToString & vbCrLf)
                 Next
                 ScratchPadFrm.ExtTxt.AppendText(sb.ToString)
             End If

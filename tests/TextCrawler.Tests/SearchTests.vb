@@ -1,32 +1,397 @@
+Imports System.Text
+Imports System.Text.RegularExpressions
 Imports TextCrawler
 
-''' <summary>Find, Replace and Extract through RepForm's own buttons.</summary>
+''' <summary>Find, Replace and Extract through RepForm's own buttons, and the rules they rest on.</summary>
 Public Class SearchTests
+
+    ''' <summary>RepForm set for a run on a new folder of Files, in search tab Tab, options at the program's defaults.</summary>
+    Private Function Ready(ByVal Tab As Integer, ParamArray Files As String()) As RepForm
+        Dim Form = Fixture.Main()
+        Form.MarkedChk.Checked = False
+        Form.TabControl1.SelectedIndex = 0
+        Form.TabControl2.SelectedIndex = Tab
+        Form.StartDir.Text = Fixture.MakeFolder(Files)
+        Form.FilterCombo.Text = "*.*"
+        Form.ExcludeCombo.Text = ""
+        Form.ScanSubsChk.Checked = True
+        Form.FileCacheChk.Checked = False
+        Form.CaseSensChk.Checked = False
+        Form.WholeWordsChk.Checked = False
+        Form.ReplaceTypeCombo.SelectedIndex = 0
+        Form.RE_CS_Chk.Checked = False
+        Form.RE_Multi_Chk.Checked = False
+        Form.RE_SL_Chk.Checked = False
+        For Each Box In {Form.FindText, Form.RepText, Form.RE_FindCombo, Form.RE_ReplaceCombo, Form.FuzzyFindCombo}
+            Box.Items.Clear()
+        Next
+        MainMod.ShowAllFiles = 1
+        MainMod.PreviewAll = False
+        MainMod.ReplaceCountConfirm = False
+        MainMod.CreateBaks = False
+        MainMod.TimeStampKeep = False
+        MainMod.BinaryFileRead = False
+        MainMod.DefaultEncoding = 0
+        MainMod.IndentedRegEx = False
+        MainMod.ECMACompatible = False
+        MainMod.CultureInvariant = False
+        MainMod.ReplaceSpecial = False
+        Return Form
+    End Function
+
+    ''' <summary>The match list as file name to match count.</summary>
+    Private Function Listed(ByVal Form As RepForm) As Dictionary(Of String, String)
+        Return Form.ListView1.Items.Cast(Of ListViewItem)().ToDictionary(Function(i) i.Text, Function(i) i.SubItems(2).Text)
+    End Function
+
+    Private Function Run(ByVal Button As Button, Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
+        Return Fixture.Answering(Answer, Sub() Button.PerformClick())
+    End Function
+
+    Private Function Read(ByVal Form As RepForm, ByVal Name As String) As String
+        Return File.ReadAllText(Path.Combine(Form.StartDir.Text, Name))
+    End Function
+
+    ''' <summary>Runs Action, pressing Save in the save dialog it opens (its file name preset) and OK in any message.</summary>
+    Private Sub Saving(ByVal Action As Action)
+        Dim Closer As New Timer With {.Interval = 50}
+        AddHandler Closer.Tick,
+            Sub()
+                For Each Open As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                    Dim Save = Open.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save")
+                    If Save Is Nothing Then Open.DialogResult = DialogResult.OK Else Save.PerformClick()
+                Next
+            End Sub
+        Closer.Start()
+        Action()
+        Closer.Dispose()
+    End Sub
+
+#Region "Jobs through RepForm's buttons"
 
     <Fact>
     Public Sub EmptyFindBoxGivesTheProgramsMessage()
-        Dim Form = Fixture.Main()
-        Form.StartDir.Text = Fixture.MakeFolder("a.txt", "alpha")
-        Form.TabControl2.SelectedIndex = 0
+        Dim Form = Ready(0, "a.txt", "alpha")
         Form.FindText.Text = ""
-        Dim Shown = Fixture.Answering(DialogResult.OK, Sub() Form.FindBtn.PerformClick())
-        Assert.Contains(Shown, Function(s) s.Contains("Please enter text to find."))
+        Assert.Contains(Run(Form.FindBtn), Function(s) s.Contains("Please enter text to find."))
     End Sub
 
     <Fact>
     Public Sub PlainFindListsFilesWithMatches()
-        Dim Form = Fixture.Main()
-        Form.StartDir.Text = Fixture.MakeFolder("a.txt", "foo bar foo", "sub/b.txt", "foo", "c.txt", "nothing")
-        Form.FilterCombo.Text = "*.*"
-        Form.TabControl1.SelectedIndex = 0
-        Form.TabControl2.SelectedIndex = 0
+        Dim Form = Ready(0, "a.txt", "foo bar Foo", "sub/b.txt", "foo", "c.txt", "nothing")
         Form.FindText.Text = "foo"
-        Form.ScanSubsChk.Checked = True
-        Fixture.Answering(DialogResult.OK, Sub() Form.FindBtn.PerformClick())
-        Dim Found = Form.ListView1.Items.Cast(Of ListViewItem)().ToDictionary(Function(i) i.Text, Function(i) i.SubItems(2).Text)
-        Assert.Equal(2, Found.Count)
-        Assert.Equal("2", Found("a.txt"))
-        Assert.Equal("1", Found("b.txt"))
+        Run(Form.FindBtn)
+        Assert.Equal(New Dictionary(Of String, String) From {{"a.txt", "2"}, {"b.txt", "1"}}, Listed(Form))
+        Assert.StartsWith("3 files searched, 3 occurrences found in 2 files", Form.ToolStripStatusLabel1.Text)
+        Form.CaseSensChk.Checked = True
+        Form.FindText.Items.Clear()
+        Form.FindText.Text = "Foo"
+        Fixture.Answering(DialogResult.OK, Sub() GetType(ComboBox).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form.FindText, {New KeyPressEventArgs(ChrW(13))}))
+        Assert.Equal(New Dictionary(Of String, String) From {{"a.txt", "1"}}, Listed(Form))
     End Sub
+
+    <Fact>
+    Public Sub PlainReplaceChangesOnlyMatchesKeepsBackupAndTime()
+        Dim Form = Ready(0, "a.txt", "one a.b two axb", "b.html", "a.b", "c.txt", "none")
+        Dim Stamp As New DateTime(2001, 2, 3, 4, 5, 6)
+        File.SetLastWriteTime(Path.Combine(Form.StartDir.Text, "a.txt"), Stamp)
+        MainMod.CreateBaks = True
+        MainMod.TimeStampKeep = True
+        Form.FindText.Text = "a.b"
+        Form.RepText.Text = "$1("
+        Dim Shown = Run(Form.RepBtn)
+        Assert.Contains(Shown, Function(s) s.Contains("2 occurrences changed in 2 files"))
+        Assert.Equal("one $1( two axb", Read(Form, "a.txt"))
+        Assert.Equal("one a.b two axb", Read(Form, "a.bak"))
+        Assert.Equal("$1(", Read(Form, "b.html"))
+        Assert.Equal("a.b", Read(Form, "b.html.bak"))
+        Assert.False(File.Exists(Path.Combine(Form.StartDir.Text, "c.bak")))
+        Assert.Equal(Stamp, File.GetLastWriteTime(Path.Combine(Form.StartDir.Text, "a.txt")))
+        Assert.Equal(AscW("o"c), File.ReadAllBytes(Path.Combine(Form.StartDir.Text, "a.txt"))(0))
+        Assert.DoesNotContain("Unable", Form.RTB1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DecliningTheReplaceLeavesFiles()
+        Dim Form = Ready(0, "a.txt", "foo")
+        Form.FindText.Text = "foo"
+        Form.RepText.Text = "bar"
+        Run(Form.RepBtn, DialogResult.No)
+        MainMod.ReplaceCountConfirm = True
+        Dim Shown = Run(Form.RepBtn, DialogResult.No)
+        Assert.Contains(Shown, Function(s) s.Contains("Replace 1 occurrences in 1 file(s) ?"))
+        Assert.Equal("foo", Read(Form, "a.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub PlainExtractFillsTheScratchPad()
+        Dim Form = Ready(0, "a.txt", "cat dog cat", "b.txt", "bird")
+        TextCrawler.My.MyProject.Forms.ScratchPadFrm.ExtTxt.Text = "old"
+        MainMod.ClearTxt = True
+        MainMod.ExtractFileNm = False
+        Form.FindText.Text = "cat"
+        Run(Form.ExtrBtn)
+        Assert.Equal({"cat", "cat", ""}, TextCrawler.My.MyProject.Forms.ScratchPadFrm.ExtTxt.Lines)
+        Assert.Equal(New Dictionary(Of String, String) From {{"a.txt", "2"}}, Listed(Form))
+    End Sub
+
+    <Fact>
+    Public Sub RegexReplaceUsesGroupsAndOptions()
+        Dim Form = Ready(1, "a.txt", "Key=1" & vbCrLf & "key=22", "b.txt", "nokey")
+        Form.RE_FindCombo.Text = "^key=(\d+)$"
+        Form.RE_ReplaceCombo.Text = "$1"
+        Run(Form.FindBtn)
+        Assert.Empty(Listed(Form))
+        Form.RE_Multi_Chk.Checked = True
+        Form.RE_FindCombo.Text = "^key=(\d+)"
+        Run(Form.RepBtn)
+        Assert.Equal("1" & vbCrLf & "22", Read(Form, "a.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub FuzzyFindCountsNearWords()
+        Dim Form = Ready(2, "a.txt", "color colour colr cooler", "b.txt", "Smith met Schmidt", "c.txt", "zebra")
+        Form.FuzzyType.SelectedIndex = 0
+        Form.FuzzyTolCombo.Text = "1"
+        Form.FuzzyMatchChk.Checked = True
+        Form.FuzzyFindCombo.Text = "color"
+        Run(Form.FindBtn)
+        Assert.Equal(New Dictionary(Of String, String) From {{"a.txt", "3"}}, Listed(Form))
+        Form.FuzzyType.SelectedIndex = 1
+        Form.FuzzyFindCombo.Text = "smyth"
+        Run(Form.FindBtn)
+        Assert.Equal(New Dictionary(Of String, String) From {{"b.txt", "2"}}, Listed(Form))
+    End Sub
+
+    <Fact>
+    Public Sub BatchRunsAllPairsInOnePass()
+        MainMod.BatchFT = {Nothing, "red", "GR(e+)n"}
+        MainMod.BatchRT = {Nothing, "rouge", "vert$1"}
+        MainMod.BatchRXOpts = {RegexOptions.None, RegexOptions.None, RegexOptions.IgnoreCase}
+        Dim Form = Ready(3, "a.txt", "red green", "b.txt", "blue")
+        Run(Form.RepBtn)
+        Assert.Equal("rouge vertee", Read(Form, "a.txt"))
+        Assert.Equal("blue", Read(Form, "b.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub SingleFileAndMarkedFilesOnly()
+        Dim Form = Ready(0, "a.txt", "x x", "b.txt", "x", "c.txt", "x")
+        Form.TabControl1.SelectedIndex = 1
+        Form.SingleFileNameCombo.Text = Path.Combine(Form.StartDir.Text, "b.txt")
+        Form.FindText.Text = "x"
+        Run(Form.FindBtn)
+        Assert.Equal(New Dictionary(Of String, String) From {{"b.txt", "1"}}, Listed(Form))
+        Form.TabControl1.SelectedIndex = 0
+        Run(Form.FindBtn)
+        Assert.Equal(3, Listed(Form).Count)
+        Form.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "c.txt").Checked = True
+        Assert.True(Form.MarkedChk.Checked)
+        Form.RepText.Text = "y"
+        Run(Form.RepBtn)
+        Assert.Equal("y", Read(Form, "c.txt"))
+        Assert.Equal("x x", Read(Form, "a.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub ListShowsFilesWithNoMatchesOrAll()
+        Dim Form = Ready(0, "a.txt", "hit", "b.txt", "miss")
+        Form.FindText.Text = "hit"
+        Form.mShowNoMatch.PerformClick()
+        Assert.Equal(3, MainMod.ShowAllFiles)
+        Run(Form.FindBtn)
+        Assert.Equal(2, Listed(Form).Count)
+        Form.mShowAll.PerformClick()
+        Run(Form.FindBtn)
+        Assert.Equal(New Dictionary(Of String, String) From {{"b.txt", "0"}}, Listed(Form))
+    End Sub
+
+    <Fact>
+    Public Sub SelectingAFileShowsItsMatchesPageByPage()
+        Dim Form = Ready(0, "a.txt", String.Join(vbCrLf, Enumerable.Range(1, 5).Select(Function(n) "line " & n & " word")))
+        MainMod.LinePrevAmt = 2
+        Form.FindText.Text = "word"
+        Run(Form.FindBtn)
+        Assert.Contains("line 1 word", Form.RTB1.Text)
+        Assert.DoesNotContain("line 3 word", Form.RTB1.Text)
+        Form.LineFwdBtn.PerformClick()
+        Assert.Contains("line 3 word", Form.RTB1.Text)
+        Assert.StartsWith(" Results 3-4", Form.PreviewLbl.Text)
+        Form.LineBackBtn.PerformClick()
+        Assert.Contains("line 1 word", Form.RTB1.Text)
+        Form.mAllFound.PerformClick()
+        Run(Form.FindBtn)
+        Form.mAllFound.PerformClick()
+        MainMod.LinePrevAmt = 100
+    End Sub
+
+    <Fact>
+    Public Sub PreviewAllMatchesTogether()
+        Dim Form = Ready(0, "a.txt", "first find", "b.txt", "second find")
+        MainMod.PreviewAll = True
+        Form.FindText.Text = "find"
+        Run(Form.FindBtn)
+        Assert.Contains("first find", Form.RTB1.Text)
+        Assert.Contains("second find", Form.RTB1.Text)
+        MainMod.PreviewAll = False
+    End Sub
+
+    <Fact>
+    Public Sub ExportsWriteTheListedResults()
+        Dim Form = Ready(0, "a.txt", "zz zz", "b.txt", "zz")
+        Form.FindText.Text = "zz"
+        Run(Form.FindBtn)
+        Dim Csv = Path.Combine(Form.StartDir.Text, "list.csv")
+        Form.SaveFileDialog1.FileName = Csv
+        Saving(Sub() Form.mExportMatch.PerformClick())
+        Assert.Equal({"File Name,Path,Matches,File Size,Modified,File Type,Encoding"}, File.ReadAllLines(Csv).Take(1))
+        Assert.Equal(3, File.ReadAllLines(Csv).Length)
+        Dim Rtf = Path.Combine(Form.StartDir.Text, "detail.rtf")
+        Form.SaveFileDialog1.FileName = Rtf
+        Saving(Sub() Form.mExportDetail.PerformClick())
+        Assert.Contains("zz", File.ReadAllText(Rtf))
+    End Sub
+
+    <Fact>
+    Public Sub StopEndsTheRun()
+        Dim Form = Ready(0, Enumerable.Range(1, 60).SelectMany(Function(n) {"f" & n & ".txt", "x"}).ToArray())
+        Form.FindText.Text = "x"
+        Dim Stopper As New Timer With {.Interval = 1}
+        AddHandler Stopper.Tick, Sub() Form.StopBtn.PerformClick()
+        Stopper.Start()
+        Dim Shown = Run(Form.FindBtn)
+        Stopper.Dispose()
+        Assert.Contains(Shown, Function(s) s.Contains("Search operation stopped."))
+        Assert.InRange(Listed(Form).Count, 1, 59)
+    End Sub
+
+    <Fact>
+    Public Sub ColumnClickSortsTheList()
+        Dim Form = Ready(0, "a.txt", "q q q", "b.txt", "q", "c.txt", "q q")
+        Form.FindText.Text = "q"
+        Run(Form.FindBtn)
+        GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form.ListView1, {New ColumnClickEventArgs(2)})
+        Dim Counts = Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToList()
+        Assert.True(Counts.SequenceEqual({"1", "2", "3"}) Or Counts.SequenceEqual({"3", "2", "1"}))
+    End Sub
+
+#End Region
+
+#Region "Rules the jobs rest on"
+
+    <Fact>
+    Public Sub FolderScanFollowsMasksSubfoldersAndSeveralFolders()
+        Dim One = Fixture.MakeFolder("a.txt", "", "b.md", "", "c.log", "", "skip.txt", "", "sub/d.txt", "", "skipdir/e.txt", "")
+        Dim Two = Fixture.MakeFolder("f.txt", "")
+        Dim Scan = Function(Folders As String, Subs As Boolean, Masks As String, Excluded As String)
+                       PathLogger.LogPath(Folders, Subs, Masks, Excluded)
+                       Return PathLogger.aFilenames.OrderBy(Function(n) n).ToArray()
+                   End Function
+        Assert.Equal({"a.txt", "b.md", "d.txt"}, Scan(One, True, "*.txt; *.MD", "skip*"))
+        Assert.Equal({"a.txt", "skip.txt"}, Scan(One, False, "*.txt", ""))
+        Dim Shown = Fixture.Answering(DialogResult.OK, Sub() Assert.Equal({"a.txt", "f.txt", "skip.txt"}, Scan(One & "|" & Two & "|" & One & "missing", False, "*.txt", "")))
+        Assert.Contains(Shown, Function(s) s.Contains("Missing or invalid start location"))
+    End Sub
+
+    <Fact>
+    Public Sub FileCacheIsReusedUntilTheFolderOrMasksChange()
+        Dim Form = Ready(0, "a.txt", "k")
+        Form.FileCacheChk.Checked = True
+        Form.FindText.Text = "k"
+        Run(Form.FindBtn)
+        File.WriteAllText(Path.Combine(Form.StartDir.Text, "b.txt"), "k")
+        Run(Form.FindBtn)
+        Assert.Equal(1, Listed(Form).Count)
+        Assert.EndsWith("(Using Cached file list)", Form.ToolStripStatusLabel1.Text)
+        Form.FilterCombo.Text = "*.txt"
+        Run(Form.FindBtn)
+        Assert.Equal(2, Listed(Form).Count)
+        Form.FileCacheChk.Checked = False
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceTypesAndWholeWords()
+        Dim Form = Ready(0, "a.txt", "a.b xa.b")
+        Form.WholeWordsChk.Checked = True
+        Form.FindText.Text = "a.b"
+        Form.RepText.Text = "<"
+        Dim Results As New List(Of String)
+        For Each Type In {1, 2, 3, 4}
+            File.WriteAllText(Path.Combine(Form.StartDir.Text, "a.txt"), "a.b xa.b")
+            Form.ReplaceTypeCombo.SelectedIndex = Type
+            Run(Form.RepBtn)
+            Results.Add(Read(Form, "a.txt"))
+        Next
+        Assert.Equal({"<a.b xa.b", "a.b< xa.b", " xa.b", "    xa.b"}, Results)
+    End Sub
+
+    <Fact>
+    Public Sub RegexOptionsFromTheOptionsWindow()
+        Dim Form = Ready(1)
+        Form.RE_FindCombo.Text = "a" & vbCrLf & vbTab & "b"
+        Form.RE_ReplaceCombo.Text = "x	y"
+        Form.RE_SL_Chk.Checked = True
+        MainMod.IndentedRegEx = True
+        MainMod.CultureInvariant = True
+        MainMod.ReplaceSpecial = True
+        Dim Finds(0), Reps(0) As String, Opts(0) As RegexOptions
+        Assert.True(Process.SetUpInputs(Finds, Reps, Opts))
+        Assert.Equal({"ab", "x" & vbTab & "y"}, {Finds(1), Reps(1)})
+        Assert.Equal(RegexOptions.Compiled Or RegexOptions.IgnoreCase Or RegexOptions.Singleline Or RegexOptions.CultureInvariant, Opts(1))
+        Form.RE_SL_Chk.Checked = False
+        MainMod.CultureInvariant = False
+        MainMod.ECMACompatible = True
+        Form.RE_FindCombo.Text = "(a"
+        Dim Shown = Fixture.Answering(DialogResult.OK, Sub() Assert.False(Process.SetUpInputs(Finds, Reps, Opts)))
+        Assert.Contains(Shown, Function(s) s.StartsWith("Problem with Regular Expression"))
+        Form.RE_FindCombo.Text = "\w"
+        Assert.True(Process.SetUpInputs(Finds, Reps, Opts))
+        Assert.Equal(RegexOptions.Compiled Or RegexOptions.IgnoreCase Or RegexOptions.ECMAScript, Opts(1))
+        MainMod.ECMACompatible = False
+        MainMod.IndentedRegEx = False
+        MainMod.ReplaceSpecial = False
+    End Sub
+
+    <Fact>
+    Public Sub FuzzyToleranceAndSoundKeys()
+        Dim Text = "color colour colr cooler COLOR"
+        Assert.Equal(1, FuzzySearch.FuzzyCount(Text, "color", 0, False, 1) + 1)
+        Assert.Equal(2, FuzzySearch.FuzzyCount(Text, "color", 1, False, 1))
+        Assert.Equal(4, FuzzySearch.FuzzyCount(Text, "color", 1, True, 1))
+        Assert.Equal(5, FuzzySearch.FuzzyCount(Text, "color", 2, True, 1))
+        Assert.Equal(1, FuzzySearch.Levenshtein_distance("ab", "ba"))
+        Dim Keys = Function(Word As String) DoubleMetaphoneMod.DoubleMetaphone(Word).Primary & "/" & DoubleMetaphoneMod.DoubleMetaphone(Word).Secondary
+        Assert.Equal({"SM0/XMT", "XMT/SMT", "NT/NT", "JN/KN", "SF/SFR"}, {"Smith", "Schmidt", "Knight", "Gene", "Xavier"}.Select(Keys))
+    End Sub
+
+    <Fact>
+    Public Sub EncodingsAreDetectedAndKept()
+        Dim Form = Ready(0, "ansi.txt", "", "utf8.txt", "", "bom.txt", "")
+        Dim Bytes = Function(Name As String) File.ReadAllBytes(Path.Combine(Form.StartDir.Text, Name))
+        File.WriteAllBytes(Path.Combine(Form.StartDir.Text, "ansi.txt"), {AscW("x"c), &HE9})
+        File.WriteAllBytes(Path.Combine(Form.StartDir.Text, "utf8.txt"), {AscW("x"c), &HC3, &HA9})
+        File.WriteAllBytes(Path.Combine(Form.StartDir.Text, "bom.txt"), {&HEF, &HBB, &HBF, AscW("x"c)})
+        Form.FindText.Text = "x"
+        Form.RepText.Text = "y"
+        Run(Form.FindBtn)
+        Assert.Equal({"ANSI", "UTF8", "UTF8(No BOM)"}, Form.ListView1.Items.Cast(Of ListViewItem)().OrderBy(Function(i) i.Text).Select(Function(i) i.SubItems(6).Text))
+        Run(Form.RepBtn)
+        Assert.Equal({AscW("y"c), &HE9}, Bytes("ansi.txt"))
+        Assert.Equal({AscW("y"c), &HC3, &HA9}, Bytes("utf8.txt"))
+        Assert.Equal({&HEF, &HBB, &HBF, AscW("y"c)}, Bytes("bom.txt"))
+        MainMod.BinaryFileRead = True
+        Form.FindText.Text = "y"
+        Form.RepText.Text = "z"
+        Run(Form.RepBtn)
+        Assert.Equal({AscW("z"c), &HE9}, Bytes("ansi.txt"))
+        MainMod.BinaryFileRead = False
+        MainMod.DefaultEncoding = 4
+        Form.FindText.Text = "z"
+        Form.RepText.Text = "w"
+        Run(Form.RepBtn)
+        Assert.Equal({&HFF, &HFE, AscW("w"c), 0, &HE9, 0}, Bytes("ansi.txt"))
+    End Sub
+
+#End Region
 
 End Class
