@@ -180,6 +180,8 @@ Module Process
                     PathLogger.aPointers(0) = 0
                     ' The folder is stored with a trailing backslash and pointer 0 refers to it.
                     PathLogger.aFolders(0) = Path.GetDirectoryName(InpFileNm) & "\"
+                    ' The file list no longer holds the folder scan, so the cache is stale.
+                    FileCacheValid = False
                 End If
             End If
 
