@@ -36,6 +36,7 @@ Public Class SearchTests
         MainMod.ECMACompatible = False
         MainMod.CultureInvariant = False
         MainMod.ReplaceSpecial = False
+        MainMod.LinePrevAmt = 100
         Return Form
     End Function
 
@@ -219,21 +220,23 @@ Public Class SearchTests
         Assert.StartsWith(" Results 3-4", Form.PreviewLbl.Text)
         Form.LineBackBtn.PerformClick()
         Assert.Contains("line 1 word", Form.RTB1.Text)
-        Form.mAllFound.PerformClick()
-        Run(Form.FindBtn)
-        Form.mAllFound.PerformClick()
-        MainMod.LinePrevAmt = 100
     End Sub
 
     <Fact>
     Public Sub PreviewAllMatchesTogether()
         Dim Form = Ready(0, "a.txt", "first find", "b.txt", "second find")
-        MainMod.PreviewAll = True
+        Form.mAllFound.PerformClick()
         Form.FindText.Text = "find"
         Run(Form.FindBtn)
         Assert.Contains("first find", Form.RTB1.Text)
         Assert.Contains("second find", Form.RTB1.Text)
-        MainMod.PreviewAll = False
+        Dim First = Form.ListView1.Items(0).Text, Second = Form.ListView1.Items(1).Text
+        Form.ListView1.Items(0).Selected = False
+        Form.ListView1.Items(1).Selected = True
+        Assert.Contains(Second & "  (1 Found)", Form.RTB1.Text.Substring(Form.RTB1.SelectionStart))
+        Assert.DoesNotContain(First & "  (1 Found)", Form.RTB1.Text.Substring(Form.RTB1.SelectionStart))
+        Form.mAllFound.PerformClick()
+        Assert.Equal({"", "     1   " & Read(Form, Second)}, Form.RTB1.Lines.Take(2))
     End Sub
 
     <Fact>
@@ -306,6 +309,12 @@ Public Class SearchTests
         Form.FilterCombo.Text = "*.txt"
         Run(Form.FindBtn)
         Assert.Equal(2, Listed(Form).Count)
+        Form.TabControl1.SelectedIndex = 1
+        Form.SingleFileNameCombo.Text = Path.Combine(Form.StartDir.Text, "b.txt")
+        Run(Form.FindBtn)
+        Form.TabControl1.SelectedIndex = 0
+        Run(Form.FindBtn)
+        Assert.Equal(2, Listed(Form).Count)
         Form.FileCacheChk.Checked = False
     End Sub
 
@@ -329,7 +338,7 @@ Public Class SearchTests
     Public Sub RegexOptionsFromTheOptionsWindow()
         Dim Form = Ready(1)
         Form.RE_FindCombo.Text = "a" & vbCrLf & vbTab & "b"
-        Form.RE_ReplaceCombo.Text = "x	y"
+        Form.RE_ReplaceCombo.Text = "x\ty"
         Form.RE_SL_Chk.Checked = True
         MainMod.IndentedRegEx = True
         MainMod.CultureInvariant = True
@@ -347,15 +356,12 @@ Public Class SearchTests
         Form.RE_FindCombo.Text = "\w"
         Assert.True(Process.SetUpInputs(Finds, Reps, Opts))
         Assert.Equal(RegexOptions.Compiled Or RegexOptions.IgnoreCase Or RegexOptions.ECMAScript, Opts(1))
-        MainMod.ECMACompatible = False
-        MainMod.IndentedRegEx = False
-        MainMod.ReplaceSpecial = False
     End Sub
 
     <Fact>
     Public Sub FuzzyToleranceAndSoundKeys()
         Dim Text = "color colour colr cooler COLOR"
-        Assert.Equal(1, FuzzySearch.FuzzyCount(Text, "color", 0, False, 1) + 1)
+        Assert.Equal(0, FuzzySearch.FuzzyCount(Text, "color", 0, False, 1))
         Assert.Equal(2, FuzzySearch.FuzzyCount(Text, "color", 1, False, 1))
         Assert.Equal(4, FuzzySearch.FuzzyCount(Text, "color", 1, True, 1))
         Assert.Equal(5, FuzzySearch.FuzzyCount(Text, "color", 2, True, 1))
