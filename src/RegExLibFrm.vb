@@ -24,7 +24,7 @@ Friend Class RegExLibFrm
     Private Sub LoadXMLList()
         Try
             RegExList.Items.Clear()
-            Dim XMLLib As String = My.Application.Info.DirectoryPath & "\TextCrawler_Library.xml"
+            Dim XMLLib As String = IO.Path.Combine(My.Application.Info.DirectoryPath, RegLibFile)
             If System.IO.File.Exists(XMLLib) = False Then
                 ' A missing library is created empty so the load below always has a file to read.
                 CreateNewXML(XMLLib)
@@ -107,7 +107,7 @@ Friend Class RegExLibFrm
             If RegExList.Items.Count > 0 And RegExList.SelectedItems.Count = 1 Then
                 Dim SelStr As String = RegExList.SelectedItems(0).Text
                 If MsgBox("Remove '" & SelStr & "' from library?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
-                    Dim XMLLib As String = My.Application.Info.DirectoryPath & "\TextCrawler_Library.xml"
+                    Dim XMLLib As String = IO.Path.Combine(My.Application.Info.DirectoryPath, RegLibFile)
                     Dim myDoc As New XmlDocument
                     myDoc.Load(XMLLib)
                     Dim myElement As XmlNode
@@ -219,7 +219,7 @@ Friend Class RegExLibFrm
     'Save to the XML file
     Private Sub SaveToXML()
         Try
-            Dim XMLLib As String = My.Application.Info.DirectoryPath & "\TextCrawler_Library.xml"
+            Dim XMLLib As String = IO.Path.Combine(My.Application.Info.DirectoryPath, RegLibFile)
             Dim myDoc As New XmlDocument
             myDoc.Load(XMLLib)
             Dim myElement As XmlNode
@@ -286,7 +286,7 @@ Friend Class RegExLibFrm
     'Load item from XML library
     Private Sub GetXMLItem(ByVal FindName As String)
         Try
-            Dim XMLLib As String = My.Application.Info.DirectoryPath & "\TextCrawler_Library.xml"
+            Dim XMLLib As String = IO.Path.Combine(My.Application.Info.DirectoryPath, RegLibFile)
             Dim myDoc As New XmlDocument
             myDoc.Load(XMLLib)
             Dim myElement As XmlNode
@@ -368,7 +368,7 @@ Friend Class RegExLibFrm
     'Import Regular Expressions file
     Private Sub ImportRegExList(ByVal fn As String)
         Try
-            Dim XMLLib As String = My.Application.Info.DirectoryPath & "\TextCrawler_Library.xml"
+            Dim XMLLib As String = IO.Path.Combine(My.Application.Info.DirectoryPath, RegLibFile)
             Dim myDoc As New XmlDocument
             myDoc.Load(XMLLib)
             Dim myElement As XmlNode
