@@ -42,8 +42,9 @@ Friend Class ScratchPadFrm
         End If
     End Sub
 
-    Private Sub ExtractForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub ExtractForm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not ShuttingDown Then
+            eventArgs.Cancel = True
             Me.Hide()
         End If
     End Sub
