@@ -127,7 +127,7 @@ Public Class FolderViewer
         ' Uses the same separator Load splits on, so the list can be read back in.
         RepForm.StartDir.Text = res
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
