@@ -30,7 +30,13 @@ Friend Class PlaceholderResources
             For i As Integer = 0 To 7
                 List.Images.Add(New Bitmap(16, 16))
             Next
-            Return List.ImageStream
+            Dim Stream As ImageListStreamer = List.ImageStream
+            ' Mono's streamer made from a live list keeps no images of its own: hand it the list's.
+            Dim Images = GetType(ImageListStreamer).GetField("images", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If Images IsNot Nothing AndAlso Images.GetValue(Stream) Is Nothing Then
+                Images.SetValue(Stream, List.Images.Cast(Of Image)().ToArray())
+            End If
+            Return Stream
         End If
         Return New Bitmap(16, 16)
     End Function

@@ -229,10 +229,11 @@ Public Class ToolWindowTests
         Assert.False(MyProject.Forms.ViewCharMap.Visible)
     End Sub
 
-    <Fact(Skip:="Under Mono the image list of stubs/PlaceholderResources.vb arrives empty, so FolderViewer cannot be made")>
+    <Fact>
     Public Sub TwoFoldersChosenAreJoinedIntoTheStartFolder()
         Dim Form = Fixture.Main()
         Dim Root = Fixture.MakeFolder("one/a.txt", "a", "two/b.txt", "b")
+        Form.MarkedChk.Checked = False
         Form.StartDir.Text = Root
         Form.TabControl1.SelectedIndex = 0
         Driving(Of FolderViewer)(
