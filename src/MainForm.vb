@@ -1138,7 +1138,7 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub UpdateLargeText(ByRef comboBox As EnterSubmitComboBox)
-        If largeTextForm IsNot Nothing AndAlso largeTextForm.Visible And largeTextForm.LinkedControl Is comboBox Then
+        If largeTextForm IsNot Nothing AndAlso largeTextForm.Visible AndAlso largeTextForm.LinkedControl Is comboBox Then
             largeTextForm.EditText.Text = comboBox.Text
         End If
     End Sub
@@ -1943,8 +1943,9 @@ Friend NotInheritable Class MainForm
                 .UpdateButtonStates()
             End With
 
-            ' Hide rather than Close keeps the list for the next opening.
-            Me.Hide()
+            ' A dialog result rather than Close keeps the list for the next opening; Hide would
+            ' leave RepForm disabled under Mono.
+            Me.DialogResult = DialogResult.OK
             Return True
         Else
             Return False
