@@ -539,7 +539,7 @@ Partial Class FindReplaceForm
         Me.Controls.Add(Me.MainLayout)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font(StringResolver.ResolveString(918922914), 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Icon = TryCast(resources.GetObject(StringResolver.ResolveString(918924519)), System.Drawing.Icon)
+        Me.Icon = CType(resources.GetObject(StringResolver.ResolveString(918924519)), System.Drawing.Icon)
         Me.Location = New System.Drawing.Point(3, 29)
         Me.MinimumSize = New System.Drawing.Size(627, 548)
         Me.Name = StringResolver.ResolveString(918942739)

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Stand-in for the program's .resx resources, which are not part of this source. Strings come
 ''' back as the number in their name (not decoded); images and icons come back as blank
-''' placeholders made here, and image lists as a list of blank images.
+''' placeholders made here, and image lists as a list of blank images. The two hidden keys that
+''' name an icon and the one that names an image list are told apart by the id their forms use.
 ''' </summary>
 Friend Class PlaceholderResources
     Inherits System.ComponentModel.ComponentResourceManager
@@ -23,7 +24,7 @@ Friend Class PlaceholderResources
     End Function
 
     Public Overrides Function GetObject(ByVal name As String, ByVal culture As Globalization.CultureInfo) As Object
-        If name.EndsWith("Icon") OrElse name = My.Resources.id_1554559443 Then
+        If name.EndsWith("Icon") OrElse name = My.Resources.id_1554559443 OrElse name = StringResolver.ResolveString(918924519) Then
             Return New Icon(SystemIcons.Application, 16, 16)
         ElseIf name.EndsWith("ImageStream") OrElse name = My.Resources.id_797483873 Then
             Dim List As New ImageList()

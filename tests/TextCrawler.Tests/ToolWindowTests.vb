@@ -233,12 +233,14 @@ Public Class ToolWindowTests
     Public Sub TwoFoldersChosenAreJoinedIntoTheStartFolder()
         Dim Form = Fixture.Main()
         Dim Root = Fixture.MakeFolder("one/a.txt", "a", "two/b.txt", "b")
+        ' Earlier marked-files runs can leave the folder tab locked.
         Form.MarkedChk.Checked = False
+        Form.TabControl1.Enabled = True
         Form.StartDir.Text = Root
         Form.TabControl1.SelectedIndex = 0
         Driving(Of FolderViewer)(
             Sub(Viewer)
-                Viewer.LoadFolderTree(Root)
+                        Viewer.LoadFolderTree(Root)
                 Dim Top = Viewer.MyTreeView.Nodes.Cast(Of TreeNode)().Last()
                 For Each Child As TreeNode In Top.Nodes
                     Child.Checked = True
