@@ -54,7 +54,30 @@ Friend Module Fixture
     End Function
 
     Private Function AllTexts(ByVal Parent As Control) As IEnumerable(Of String)
-        Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c.Text}.Concat(AllTexts(c)))
+        Return AllControls(Parent).Select(Function(c) c.Text)
     End Function
+
+    Friend Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>Runs Trigger; the first modal T it opens is handed to Act, which must close it.</summary>
+    Friend Sub Driving(Of T As Form)(ByVal Act As Action(Of T), ByVal Trigger As Action)
+        Dim Tick As New Timer With {.Interval = 50}
+        AddHandler Tick.Tick,
+            Sub()
+                Dim Open = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Modal)
+                If Open IsNot Nothing Then
+                    Tick.Stop()
+                    Act(Open)
+                End If
+            End Sub
+        Tick.Start()
+        Try
+            Trigger()
+        Finally
+            Tick.Dispose()
+        End Try
+    End Sub
 
 End Module

@@ -58,30 +58,6 @@ Public Class MatchListTests
         Return Shown
     End Function
 
-    ''' <summary>Runs Open; when a modal window shows, hands it to Work (once).</summary>
-    Private Sub InDialog(ByVal Open As Action, ByVal Work As Action(Of Form))
-        Dim Driver As New Timer With {.Interval = 50}
-        AddHandler Driver.Tick,
-            Sub()
-                Dim Dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                If Dialog Is Nothing Then Return
-                Driver.Stop()
-                Work(Dialog)
-            End Sub
-        Driver.Start()
-        Open()
-        Driver.Dispose()
-    End Sub
-
-    Private Iterator Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
-        For Each Child As Control In Parent.Controls
-            Yield Child
-            For Each Grandchild In AllControls(Child)
-                Yield Grandchild
-            Next
-        Next
-    End Function
-
     ''' <summary>A shell script in Folder that appends its arguments, one call a line, to Folder/out.log.</summary>
     Private Function Recorder(ByVal Folder As String) As String
         Dim Script = Path.Combine(Folder, "record.sh")
@@ -148,11 +124,10 @@ Public Class MatchListTests
         Dim Form = FindIn(Folder, "foo", "a.txt", "b.txt")
         Dim Program = Recorder(Folder)
         Raise(Form.ListView1, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-        InDialog(Sub() Form.OpenWithToolStripMenuItem.PerformClick(),
-                 Sub(Dialog)
-                     AllControls(Dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Program
-                     AllControls(Dialog).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                 End Sub)
+        Driving(Of Form)(Sub(Dialog)
+                             AllControls(Dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Program
+                             AllControls(Dialog).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                         End Sub, Sub() Form.OpenWithToolStripMenuItem.PerformClick())
         Form.CtMenu1.Close()
         Assert.Equal(2, Recorded(Folder, 2).Length)
         MenuClick(Form, Form.OpenWithFooexeToolStripMenuItem)
@@ -255,15 +230,13 @@ Public Class MatchListTests
     Private Function CopyTo(ByVal Form As RepForm, ByVal Dest As String, ByVal Move As Boolean, Optional ByVal Marked As Boolean = False) As List(Of String)
         Dim Shown As New List(Of String)
         Raise(Form.ListView1, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-        InDialog(Sub() Form.ToolStripMenuItemCopyFiles.PerformClick(),
-                 Sub(Dialog)
-                     Dim Copier = CType(Dialog, CopyFiles)
+        Driving(Of CopyFiles)(Sub(Copier)
                      If Marked Then Copier.MarkFilesRb.Checked = True Else Copier.SelFilesRb.Checked = True
                      Copier.DestPath.Text = Dest
                      Raise(Copier.DestPath, "OnKeyUp", New KeyEventArgs(Keys.End))
                      Dim Button = If(Move, Copier.MoveBtn, Copier.CopyBtn)
                      Shown.AddRange(Fixture.Answering(DialogResult.OK, Sub() Button.PerformClick()))
-                 End Sub)
+                 End Sub, Sub() Form.ToolStripMenuItemCopyFiles.PerformClick())
         Form.CtMenu1.Close()
         Return Shown
     End Function

@@ -4,25 +4,6 @@ Imports TextCrawler.My
 ''' <summary>The tool windows RepForm opens, each doing its job through its own buttons.</summary>
 Public Class ToolWindowTests
 
-    ''' <summary>Runs Trigger; the first modal T it opens is handed to Act, which must close it.</summary>
-    Private Shared Sub Driving(Of T As Form)(ByVal Act As Action(Of T), ByVal Trigger As Action)
-        Dim Tick As New Timer With {.Interval = 50}
-        AddHandler Tick.Tick,
-            Sub()
-                Dim Open = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Modal)
-                If Open IsNot Nothing Then
-                    Tick.Stop()
-                    Act(Open)
-                End If
-            End Sub
-        Tick.Start()
-        Try
-            Trigger()
-        Finally
-            Tick.Dispose()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub ScratchpadActionsClearSaveAndHide()
         Dim Form = Fixture.Main()
