@@ -80,4 +80,28 @@ Friend Module Fixture
         End Try
     End Sub
 
+    ''' <summary>Runs Action; a file dialog it opens gets FilePath as its file name and is accepted, a message box is closed
+    ''' (the batch editor, itself a modal window, is left alone).</summary>
+    Friend Sub Typing(ByVal FilePath As String, ByVal Action As Action)
+        Dim Typer As New Timer With {.Interval = 50}
+        AddHandler Typer.Tick,
+            Sub()
+                For Each Open As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not TypeOf f Is MainForm).ToList()
+                    Dim Name = AllControls(Open).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                    If Name Is Nothing Then
+                        Open.DialogResult = DialogResult.OK
+                    Else
+                        Name.Text = FilePath
+                        Open.AcceptButton.PerformClick()
+                    End If
+                Next
+            End Sub
+        Typer.Start()
+        Try
+            Action()
+        Finally
+            Typer.Dispose()
+        End Try
+    End Sub
+
 End Module

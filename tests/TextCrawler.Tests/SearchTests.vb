@@ -53,21 +53,6 @@ Public Class SearchTests
         Return File.ReadAllText(Path.Combine(Form.StartDir.Text, Name))
     End Function
 
-    ''' <summary>Runs Action, pressing Save in the save dialog it opens (its file name preset) and OK in any message.</summary>
-    Private Sub Saving(ByVal Action As Action)
-        Dim Closer As New Timer With {.Interval = 50}
-        AddHandler Closer.Tick,
-            Sub()
-                For Each Open As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                    Dim Save = Open.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save")
-                    If Save Is Nothing Then Open.DialogResult = DialogResult.OK Else Save.PerformClick()
-                Next
-            End Sub
-        Closer.Start()
-        Action()
-        Closer.Dispose()
-    End Sub
-
 #Region "Jobs through RepForm's buttons"
 
     <Fact>
@@ -245,13 +230,11 @@ Public Class SearchTests
         Form.FindText.Text = "zz"
         Run(Form.FindBtn)
         Dim Csv = Path.Combine(Form.StartDir.Text, "list.csv")
-        Form.SaveFileDialog1.FileName = Csv
-        Saving(Sub() Form.mExportMatch.PerformClick())
+        Typing(Csv, Sub() Form.mExportMatch.PerformClick())
         Assert.Equal({"File Name,Path,Matches,File Size,Modified,File Type,Encoding"}, File.ReadAllLines(Csv).Take(1))
         Assert.Equal(3, File.ReadAllLines(Csv).Length)
         Dim Rtf = Path.Combine(Form.StartDir.Text, "detail.rtf")
-        Form.SaveFileDialog1.FileName = Rtf
-        Saving(Sub() Form.mExportDetail.PerformClick())
+        Typing(Rtf, Sub() Form.mExportDetail.PerformClick())
         Assert.Contains("zz", File.ReadAllText(Rtf))
     End Sub
 
