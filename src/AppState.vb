@@ -6,21 +6,6 @@ Friend Module AppState
     Public ResourceKeyA As String = "\"
     Public ResourceKeyB As String = "/"
 
-    ' The same texts MainMod writes in Numeric2Bytes, AddToCombo and ShowPage.
-    Private Const String_bytes As String = "Bytes"
-    Private Const String_kB As String = "KB"
-    Private Const String_MB As String = "MB"
-    Private Const String_GB As String = "GB"
-    Private Const String_TB As String = "TB"
-    Private Const String_Empty As String = "0 Bytes"
-    Private Const String_1byte As String = "1 Byte"
-    Private Const String_LblBracketOpen As String = " "
-    Private Const String_FormatNumOne As String = "0.0"
-    Private Const String_FormatNumTwo As String = "0.00"
-    Private Const String_AddToHistErr As String = "Error adding to Combobox:"
-    Private Const String_OpenLinkErr As String = "Error viewing "
-    Private Const String_Error As String = vbCrLf
-
     Public ScanSubs As Boolean
     Public KeepBackups As Boolean
     Public ClearTextExtract As Boolean

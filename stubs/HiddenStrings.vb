@@ -11,5 +11,18 @@ Friend Module HiddenStrings
     Friend ReadOnly String_Sec As String = StringResolver.ResolveString(900000004)
     Friend ReadOnly String_Log_File As String = StringResolver.ResolveString(900000005)
     Friend ReadOnly msg_ArrayRemoveFail As String = StringResolver.ResolveString(900000006)
+    Friend ReadOnly String_bytes As String = StringResolver.ResolveString(900000007)
+    Friend ReadOnly String_kB As String = StringResolver.ResolveString(900000008)
+    Friend ReadOnly String_MB As String = StringResolver.ResolveString(900000009)
+    Friend ReadOnly String_GB As String = StringResolver.ResolveString(900000010)
+    Friend ReadOnly String_TB As String = StringResolver.ResolveString(900000011)
+    Friend ReadOnly String_Empty As String = StringResolver.ResolveString(900000012)
+    Friend ReadOnly String_1byte As String = StringResolver.ResolveString(900000013)
+    Friend ReadOnly String_LblBracketOpen As String = StringResolver.ResolveString(900000014)
+    Friend ReadOnly String_FormatNumOne As String = StringResolver.ResolveString(900000015)
+    Friend ReadOnly String_FormatNumTwo As String = StringResolver.ResolveString(900000016)
+    Friend ReadOnly String_AddToHistErr As String = StringResolver.ResolveString(900000017)
+    Friend ReadOnly String_OpenLinkErr As String = StringResolver.ResolveString(900000018)
+    Friend ReadOnly String_Error As String = StringResolver.ResolveString(900000019)
 
 End Module
