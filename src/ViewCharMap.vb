@@ -3,23 +3,12 @@
 ''' puts it on the clipboard; closing the window only hides it.
 ''' </summary>
 Public Class ViewCharMap
-    Inherits System.Windows.Forms.Form
-
-    Private WithEvents CharList As System.Windows.Forms.ListBox
 
     Public Sub New()
-        CharList = New System.Windows.Forms.ListBox()
-        CharList.Dock = DockStyle.Fill
-        CharList.MultiColumn = True
-        CharList.ColumnWidth = 70
+        InitializeComponent()
         For Code As Integer = 32 To 255
             CharList.Items.Add(ChrW(Code) & "   " & Code)
         Next
-        Me.Controls.Add(CharList)
-        Me.Text = "Character Map"
-        Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
-        Me.ShowInTaskbar = False
-        Me.Size = New Size(460, 300)
     End Sub
 
     Private Sub CharList_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles CharList.DoubleClick

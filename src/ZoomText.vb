@@ -4,24 +4,11 @@
 ''' The window keeps its place, size and font size in MainMod.ZoomTextPoint/Size/FontSize.
 ''' </summary>
 Public Class ZoomText
-    Inherits System.Windows.Forms.Form
 
-    Public WithEvents EditText As System.Windows.Forms.TextBox
     Private m_Linked As ComboBox
 
     Public Sub New()
-        EditText = New System.Windows.Forms.TextBox()
-        EditText.Multiline = True
-        EditText.ScrollBars = ScrollBars.Both
-        EditText.AcceptsReturn = True
-        EditText.AcceptsTab = True
-        EditText.Dock = DockStyle.Fill
-        Me.Controls.Add(EditText)
-        Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
-        Me.ShowInTaskbar = False
-        Me.StartPosition = FormStartPosition.Manual
-        Me.Size = New Size(420, 240)
-        Me.Location = New Point(100, 100)
+        InitializeComponent()
         If ZoomTextSize.Width > 0 Then
             Me.Location = ZoomTextPoint
             Me.Size = ZoomTextSize
