@@ -138,50 +138,27 @@ Partial Friend Module ReplaceDefaults
     End Structure
 
     ''' <summary>
-    ''' Phase and mode of a run. Its callers use several names for one phase.
+    ''' Phase and mode of a run. Built code names no member; an enum needs one, so NotSet, the
+    ''' value of a new OperationState, is kept.
     ''' </summary>
     Public Enum MatchOptions As Integer
         NotSet = 0
-        Initial = 0
-        List = 1
-        startSearchInFiles = 1
-        PreviewReplace = 2
-        continueSearchInFiles = 2
-        SearchAndReplace = 3
-        Replace = 3
-        pauseSearch = 3
-        Done = 4
     End Enum
 
     ''' <summary>
-    ''' How a run ended; None is the unset value.
+    ''' How a run ended. Built code names no member; an enum needs one, so None, the unset value
+    ''' and the value of a new OperationState, is kept.
     ''' </summary>
     Public Enum ReplaceSession As Integer
         None = 0
-        Cancelled
-        emptyBox
-        StopDueToError
-        singleFileNotFound
-        InvalidFolderInFolder
-        notAllowed
-        OtherError
     End Enum
 
     ''' <summary>
-    ''' The search tab's index: text, regular expression, fuzzy, task list.
+    ''' The search tab's index. Built code names no member; an enum needs one, so StringSearch,
+    ''' the text tab's 0 and the value of a new OperationState, is kept.
     ''' </summary>
     Public Enum SearchScope As Integer
-        filter = 0
         StringSearch = 0
-        Filtered = 0
-        transform = 1
-        RegularExpression = 1
-        prune = 2
-        SimpleText = 2
-        WildcardPattern = 2
-        NamesOnly = 2
-        SingleFile = 2
-        changeFileNamePath = 3
     End Enum
 
 End Module
