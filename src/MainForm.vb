@@ -1924,7 +1924,11 @@ Friend NotInheritable Class MainForm
                     pairIndex = If(MainMod.BatchFT Is Nothing, 1, MainMod.BatchFT.Length)
                     ReDim Preserve MainMod.BatchFT(pairIndex), MainMod.BatchRT(pairIndex), MainMod.BatchRXOpts(pairIndex)
                     MainMod.BatchFT(pairIndex) = AppState.ExtraFilters(i).Prefix
-                    MainMod.BatchRT(pairIndex) = AppState.ExtraFilters(i).Label
+                    ' Process applies the special-character rules to each pair, so an expression task
+                    ' (without the "m" option) hands on its replacement as typed.
+                    With lvTasks.Items(AppState.ExtraFilters(i).Index)
+                        MainMod.BatchRT(pairIndex) = If(.SubItems(4).Text.Contains("m"), AppState.ExtraFilters(i).Label, .SubItems(3).Text)
+                    End With
                     MainMod.BatchRXOpts(pairIndex) = AppState.ExtraFilters(i).Options
                 End If
             Next

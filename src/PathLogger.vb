@@ -80,9 +80,12 @@ Module PathLogger
                 End If
             Next
 
-            ' With no valid start folder, aFilenames and aPointers keep whatever an earlier call
-            ' left in them.
-            If hFolders = -1 Then Exit Sub
+            ' With no valid start folder, no files are listed: aFilenames and aPointers are emptied.
+            If hFolders = -1 Then
+                aFilenames = Nothing
+                aPointers = Nothing
+                Exit Sub
+            End If
 
             ' Resets the results from any previous scan. If nothing matches, one empty element
             ' remains.
