@@ -10,15 +10,16 @@ Public Class BatchTests
         Form.StartDir.Text = Folder
         Form.FilterCombo.Text = "*.txt"
         Form.TabControl1.SelectedIndex = 0
-        Editing(Sub() Form.mBatch.PerformClick(),
+        Driving(Of MainForm)(
             Sub(Editor)
+                Fixture.Answering(DialogResult.Yes, Sub() Editor.btnClear.PerformClick())
                 AddTask(Editor, "cat", "dog")
                 AddTask(Editor, "colou?r", "hue")
                 AddTask(Editor, "mat.", "rug!", Literal:=True)
                 AddTask(Editor, "sat", "stood")
                 Editor.lvTasks.Items(3).Checked = False
                 Editor.btnOk.PerformClick()
-            End Sub)
+            End Sub, Sub() Form.mBatch.PerformClick())
         Assert.True(Form.Enabled, "the main window stays disabled after OK")
         Assert.Equal(3, Form.TabControl2.SelectedIndex)
         Fixture.Answering(DialogResult.Yes, Sub() Form.RepBtn.PerformClick())
@@ -30,9 +31,9 @@ Public Class BatchTests
     Public Sub SavedTaskListLoadsBackAsItWas()
         Dim FilePath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ttx")
         Dim Saved, Loaded As String
-        Dim CountAfterNew As Integer
+        Dim CountAfterNew As Integer = -1
         Fixture.Main().TabControl2.SelectedIndex = 3
-        Editing(Sub() Fixture.Main().Button2.PerformClick(),
+        Driving(Of MainForm)(
             Sub(Editor)
                 AddTask(Editor, "cat", "dog")
                 Editor.txtFindDescr.Text = "a note"
@@ -45,7 +46,7 @@ Public Class BatchTests
                 Typing(FilePath, Sub() Editor.btnLoad.PerformClick())
                 Loaded = Rows(Editor)
                 Editor.btnCancel.PerformClick()
-            End Sub)
+            End Sub, Sub() Fixture.Main().Button2.PerformClick())
         Assert.Equal(0, CountAfterNew)
         Assert.Equal(Saved, Loaded)
     End Sub
@@ -54,53 +55,18 @@ Public Class BatchTests
     Public Sub EditorRefusesAnEmptyFindAndAnInvalidExpression()
         Dim Empty, Invalid As List(Of String)
         Dim Count As Integer
-        Editing(Sub() Fixture.Main().mBatch.PerformClick(),
+        Driving(Of MainForm)(
             Sub(Editor)
+                Fixture.Answering(DialogResult.Yes, Sub() Editor.btnClear.PerformClick())
                 Empty = Fixture.Answering(DialogResult.OK, Sub() AddTask(Editor, "", "x"))
                 AddTask(Editor, "(", "x")
                 Invalid = Fixture.Answering(DialogResult.OK, Sub() Editor.btnOk.PerformClick())
                 Count = Editor.lvTasks.Items.Count
                 Editor.btnCancel.PerformClick()
-            End Sub)
+            End Sub, Sub() Fixture.Main().mBatch.PerformClick())
         Assert.Contains(Empty, Function(s) s.Contains("You need to add something to find."))
         Assert.Contains(Invalid, Function(s) s.Contains("Task 0 contains an invalid expression."))
         Assert.Equal(1, Count)
-    End Sub
-
-    ''' <summary>
-    ''' Runs Open, which shows the editor as a dialog; once it is up, empties its list (New) and
-    ''' runs Work in it, which closes it. A failure in Work, or a window still open after five
-    ''' seconds, closes it too and fails here.
-    ''' </summary>
-    Private Shared Sub Editing(ByVal Open As Action, ByVal Work As Action(Of MainForm))
-        Dim Editor = TextCrawler.My.MyProject.Forms.MainForm
-        Dim Ticks As Integer
-        Dim Failure As Exception = Nothing
-        Dim Driver As New Timer With {.Interval = 50}
-        AddHandler Driver.Tick,
-            Sub()
-                If Not Editor.Modal Then Return
-                Ticks += 1
-                If Ticks = 1 Then
-                    Try
-                        Fixture.Answering(DialogResult.Yes, Sub() Editor.btnClear.PerformClick())
-                        Work(Editor)
-                    Catch ex As Exception
-                        Failure = ex
-                        Editor.Hide()
-                    End Try
-                ElseIf Ticks = 100 Then
-                    Failure = New TimeoutException("a window stayed open")
-                    For Each Window As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                        Window.Hide()
-                    Next
-                End If
-            End Sub
-        Driver.Start()
-        Open()
-        Driver.Dispose()
-        Assert.True(Ticks > 0, "the editor did not open")
-        If Failure IsNot Nothing Then Throw Failure
     End Sub
 
     ''' <summary>Fills the editor's panel with one plain text task and presses Add.</summary>

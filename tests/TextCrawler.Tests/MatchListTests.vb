@@ -88,15 +88,6 @@ Public Class MatchListTests
     End Function
 
     <Fact>
-    Public Sub ViewFileRunsTheDoubleClickProgramWithFileAndLine()
-        Dim Folder = Fixture.MakeFolder("a.txt", "x" & vbLf & "foo", "b.txt", "foo")
-        Dim Form = FindIn(Folder, "foo", "a.txt")
-        OpenWithRecorder(Folder, "[File]:[Line]")
-        MenuClick(Form, Form.ViewExecuteFileToolStripMenuItem)
-        Assert.Equal({Path.Combine(Folder, "a.txt") & ":2"}, Recorded(Folder, 1))
-    End Sub
-
-    <Fact>
     Public Sub OpeningMoreThanNineFilesAsksFirst()
         Dim Files = Enumerable.Range(1, 10).SelectMany(Function(i) {"f" & i & ".txt", "foo"}).ToArray()
         Dim Folder = Fixture.MakeFolder(Files)
@@ -109,13 +100,13 @@ Public Class MatchListTests
     End Sub
 
     <Fact>
-    Public Sub DoubleClickMarksAndOpensTheFile()
-        Dim Folder = Fixture.MakeFolder("a.txt", "foo")
+    Public Sub DoubleClickMarksTheFileAndRunsTheDoubleClickProgramWithFileAndLine()
+        Dim Folder = Fixture.MakeFolder("a.txt", "x" & vbLf & "foo", "b.txt", "foo")
         Dim Form = FindIn(Folder, "foo", "a.txt")
-        OpenWithRecorder(Folder, "[File]")
+        OpenWithRecorder(Folder, "[File]:[Line]")
         Raise(Form.ListView1, "OnDoubleClick", EventArgs.Empty)
-        Assert.True(Form.ListView1.Items(0).Checked)
-        Assert.Equal({Path.Combine(Folder, "a.txt")}, Recorded(Folder, 1))
+        Assert.Equal("a.txt", Names(Form.ListView1.CheckedItems))
+        Assert.Equal({Path.Combine(Folder, "a.txt") & ":2"}, Recorded(Folder, 1))
     End Sub
 
     <Fact>
@@ -212,18 +203,6 @@ Public Class MatchListTests
         Raise(Form.ListView1, "OnKeyDown", New KeyEventArgs(Keys.A Or Keys.Control))
         Raise(Form.ListView1, "OnKeyUp", New KeyEventArgs(Keys.A Or Keys.Control))
         Assert.Equal(3, Form.ListView1.SelectedItems.Count)
-    End Sub
-
-    <Fact>
-    Public Sub FindInMarkedFilesOnlySearchesOnlyThose()
-        Dim Folder = Fixture.MakeFolder("a.txt", "foo", "b.txt", "foo")
-        Dim Form = FindIn(Folder, "foo", "b.txt")
-        MenuClick(Form, Form.MarkFileToolStripMenuItem)
-        File.WriteAllText(Path.Combine(Folder, "c.txt"), "foo")
-        File.WriteAllText(Path.Combine(Folder, "b.txt"), "foo foo")
-        Fixture.Answering(DialogResult.OK, Sub() Form.FindBtn.PerformClick())
-        Assert.Equal("b.txt", Names(Form.ListView1.Items))
-        Assert.Equal("2", Form.ListView1.Items(0).SubItems(2).Text)
     End Sub
 
     ''' <summary>Opens Copy Selected Files from the menu, picks the marked files if asked, types Dest and clicks Copy or Move.</summary>

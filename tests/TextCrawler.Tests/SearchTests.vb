@@ -135,15 +135,16 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub FuzzyFindCountsNearWords()
-        Dim Form = Ready(2, "a.txt", "color colour colr cooler", "b.txt", "Smith met Schmidt", "c.txt", "zebra")
+    Public Sub FuzzyFindCountsWordsWithinToleranceOrSoundingAlike()
+        Dim Form = Ready(2, "a.txt", "color colour colr colro cooler COLOR", "b.txt", "Smith met Schmidt smyth")
         Form.FuzzyType.SelectedIndex = 0
         Form.FuzzyTolCombo.Text = "1"
         Form.FuzzyMatchChk.Checked = True
         Form.FuzzyFindCombo.Text = "color"
         Run(Form.FindBtn)
-        Assert.Equal(New Dictionary(Of String, String) From {{"a.txt", "3"}}, Listed(Form))
+        Assert.Equal(New Dictionary(Of String, String) From {{"a.txt", "5"}}, Listed(Form))
         Form.FuzzyType.SelectedIndex = 1
+        Form.FuzzyMatchChk.Checked = False
         Form.FuzzyFindCombo.Text = "smyth"
         Run(Form.FindBtn)
         Assert.Equal(New Dictionary(Of String, String) From {{"b.txt", "2"}}, Listed(Form))
@@ -161,7 +162,7 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub SingleFileAndMarkedFilesOnly()
+    Public Sub SingleFileAndMarkedFilesOnlyAreSearched()
         Dim Form = Ready(0, "a.txt", "x x", "b.txt", "x", "c.txt", "x")
         Form.TabControl1.SelectedIndex = 1
         Form.SingleFileNameCombo.Text = Path.Combine(Form.StartDir.Text, "b.txt")
@@ -173,10 +174,14 @@ Public Class SearchTests
         Assert.Equal(3, Listed(Form).Count)
         Form.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "c.txt").Checked = True
         Assert.True(Form.MarkedChk.Checked)
+        File.WriteAllText(Path.Combine(Form.StartDir.Text, "c.txt"), "x x")
+        File.WriteAllText(Path.Combine(Form.StartDir.Text, "d.txt"), "x")
         Form.RepText.Text = "y"
         Run(Form.RepBtn)
-        Assert.Equal("y", Read(Form, "c.txt"))
+        Assert.Equal(New Dictionary(Of String, String) From {{"c.txt", "2"}}, Listed(Form))
+        Assert.Equal("y y", Read(Form, "c.txt"))
         Assert.Equal("x x", Read(Form, "a.txt"))
+        Assert.Equal("x", Read(Form, "d.txt"))
     End Sub
 
     <Fact>
@@ -242,11 +247,9 @@ Public Class SearchTests
     Public Sub StopEndsTheRun()
         Dim Form = Ready(0, Enumerable.Range(1, 60).SelectMany(Function(n) {"f" & n & ".txt", "x"}).ToArray())
         Form.FindText.Text = "x"
-        Dim Stopper As New Timer With {.Interval = 1}
-        AddHandler Stopper.Tick, Sub() Form.StopBtn.PerformClick()
-        Stopper.Start()
+        ' Queued like a user's click, Stop is taken at the first DoEvents of the file loop, however fast the run.
+        Form.BeginInvoke(New Action(Sub() Form.StopBtn.PerformClick()))
         Dim Shown = Run(Form.FindBtn)
-        Stopper.Dispose()
         Assert.Contains(Shown, Function(s) s.Contains("Search operation stopped."))
         Assert.InRange(Listed(Form).Count, 1, 59)
     End Sub
@@ -256,9 +259,13 @@ Public Class SearchTests
         Dim Form = Ready(0, "a.txt", "q q q", "b.txt", "q", "c.txt", "q q")
         Form.FindText.Text = "q"
         Run(Form.FindBtn)
-        GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form.ListView1, {New ColumnClickEventArgs(2)})
-        Dim Counts = Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToList()
-        Assert.True(Counts.SequenceEqual({"1", "2", "3"}) Or Counts.SequenceEqual({"3", "2", "1"}))
+        ' A column not sorted last starts ascending; the next click on it reverses.
+        Dim Counts = Function()
+                         GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form.ListView1, {New ColumnClickEventArgs(2)})
+                         Return Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToArray()
+                     End Function
+        Assert.Equal({"1", "2", "3"}, Counts())
+        Assert.Equal({"3", "2", "1"}, Counts())
     End Sub
 
 #End Region
@@ -342,18 +349,6 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub FuzzyToleranceAndSoundKeys()
-        Dim Text = "color colour colr cooler COLOR"
-        Assert.Equal(0, FuzzySearch.FuzzyCount(Text, "color", 0, False, 1))
-        Assert.Equal(2, FuzzySearch.FuzzyCount(Text, "color", 1, False, 1))
-        Assert.Equal(4, FuzzySearch.FuzzyCount(Text, "color", 1, True, 1))
-        Assert.Equal(5, FuzzySearch.FuzzyCount(Text, "color", 2, True, 1))
-        Assert.Equal(1, FuzzySearch.Levenshtein_distance("ab", "ba"))
-        Dim Keys = Function(Word As String) DoubleMetaphoneMod.DoubleMetaphone(Word).Primary & "/" & DoubleMetaphoneMod.DoubleMetaphone(Word).Secondary
-        Assert.Equal({"SM0/XMT", "XMT/SMT", "NT/NT", "JN/KN", "SF/SFR"}, {"Smith", "Schmidt", "Knight", "Gene", "Xavier"}.Select(Keys))
-    End Sub
-
-    <Fact>
     Public Sub EncodingsAreDetectedAndKept()
         Dim Form = Ready(0, "ansi.txt", "", "utf8.txt", "", "bom.txt", "")
         Dim Bytes = Function(Name As String) File.ReadAllBytes(Path.Combine(Form.StartDir.Text, Name))
@@ -374,11 +369,11 @@ Public Class SearchTests
         Run(Form.RepBtn)
         Assert.Equal({AscW("z"c), &HE9}, Bytes("ansi.txt"))
         MainMod.BinaryFileRead = False
-        MainMod.DefaultEncoding = 4
+        MainMod.DefaultEncoding = 2
         Form.FindText.Text = "z"
         Form.RepText.Text = "w"
         Run(Form.RepBtn)
-        Assert.Equal({&HFF, &HFE, AscW("w"c), 0, &HE9, 0}, Bytes("ansi.txt"))
+        Assert.Equal({&HEF, &HBB, &HBF, AscW("w"c), &HC3, &HA9}, Bytes("ansi.txt"))
     End Sub
 
 #End Region

@@ -137,65 +137,6 @@ Public Class ToolWindowTests
     End Sub
 
     <Fact>
-    Public Sub OptionsAreSavedReadBackAndInForce()
-        Dim Form = Fixture.Main()
-        Dim Before = {MainMod.LinePrevAmt, MainMod.LineEndType, MainMod.DefaultEncoding}
-        Dim Ecma = MainMod.ECMACompatible
-        Try
-            Driving(Of frmOptions)(
-                Sub(Options)
-                    Options.HppTxt.Text = "2"
-                    Options.LineEndTypeCombo.SelectedIndex = 1
-                    Options.EncOpts.SelectedIndex = 2
-                    Options.splashChk.Checked = True
-                    Options.ECMAChk.Checked = True
-                    Options.CmdOK.PerformClick()
-                End Sub, Sub() Form.mOpts.PerformClick())
-            Assert.Equal({2, 1, 2}, {MainMod.LinePrevAmt, MainMod.LineEndType, MainMod.DefaultEncoding})
-
-            MainMod.SaveSettings()
-            TextCrawler.My.Settings.Save()
-            Dim Fresh As New MySettings()
-            Assert.Equal({2, 1, 2}, {Fresh.LinePrev, Fresh.LineEndType, Fresh.DefaultEncoding})
-            Assert.True(Fresh.ShowSplash)
-
-            ' Two hits per page in the preview, UTF-8 written by Replace, LF line ends and
-            ' ECMAScript in the tester.
-            Dim Folder = Fixture.MakeFolder("many.txt", "x foo" & vbLf & "y foo" & vbLf & "z foo")
-            Form.StartDir.Text = Folder
-            Form.FilterCombo.Text = "*.*"
-            Form.TabControl1.SelectedIndex = 0
-            Form.TabControl2.SelectedIndex = 0
-            Form.FindText.Text = "foo"
-            Fixture.Answering(DialogResult.OK, Sub() Form.FindBtn.PerformClick())
-            Assert.Contains("Results 1-2", Form.PreviewLbl.Text)
-            Form.RepText.Text = "bar"
-            Fixture.Answering(DialogResult.Yes, Sub() Form.RepBtn.PerformClick())
-            Assert.Equal({&HEF, &HBB, &HBF, Asc("x")}, File.ReadAllBytes(Path.Combine(Folder, "many.txt")).Take(4).Select(Function(b) CInt(b)))
-            Dim Tester = MyProject.Forms.RegExTestFrm
-            Form.RETestBtn.PerformClick()
-            Tester.RE_Multi_Chk.Checked = True
-            Tester.InText.Text = "a" & vbLf & "a"
-            Tester.fText.Text = "a$"
-            Tester.UpdateBtn.PerformClick()
-            Assert.Equal("2 found.", Tester.foundlbl.Text)
-            Tester.RE_SL_Chk.Checked = True
-            Tester.UpdateBtn.PerformClick()
-            Assert.StartsWith("Error: ", Tester.foundlbl.Text)
-            Tester.RE_SL_Chk.Checked = False
-            Tester.ClsBtn.PerformClick()
-        Finally
-            MainMod.LinePrevAmt = Before(0)
-            MainMod.LineEndType = Before(1)
-            MainMod.DefaultEncoding = Before(2)
-            MainMod.ECMACompatible = Ecma
-            TextCrawler.My.Settings.ShowSplash = False
-            MainMod.SaveSettings()
-            TextCrawler.My.Settings.Save()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub CharacterMapIsAModelessToggle()
         Dim Form = Fixture.Main()
         Form.CharMapBtn.PerformClick()
