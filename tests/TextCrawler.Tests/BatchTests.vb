@@ -6,10 +6,12 @@ Public Class BatchTests
     <Fact>
     Public Sub BatchReplaceAppliesTheCheckedPairsOfTheEditor()
         Dim Form = Fixture.Main()
-        Dim Folder = Fixture.MakeFolder("a.txt", "The cat sat on the mat. A mate.", "b.txt", "Colour and color")
+        Dim Folder = Fixture.MakeFolder("a.txt", "The cat sat on the mat. A mate.", "b.txt", "Colour and color", "c.txt", "dir=X")
         Form.StartDir.Text = Folder
         Form.FilterCombo.Text = "*.txt"
         Form.TabControl1.SelectedIndex = 0
+        ' With "replace special characters" on, a doubled backslash is written once, not taken as a tab.
+        MainMod.ReplaceSpecial = True
         Driving(Of MainForm)(
             Sub(Editor)
                 Fixture.Answering(DialogResult.Yes, Sub() Editor.btnClear.PerformClick())
@@ -18,13 +20,16 @@ Public Class BatchTests
                 AddTask(Editor, "mat.", "rug!", Literal:=True)
                 AddTask(Editor, "sat", "stood")
                 Editor.lvTasks.Items(3).Checked = False
+                AddTask(Editor, "X", "C:\\temp")
                 Editor.btnOk.PerformClick()
             End Sub, Sub() Form.mBatch.PerformClick())
         Assert.True(Form.Enabled, "the main window stays disabled after OK")
         Assert.Equal(3, Form.TabControl2.SelectedIndex)
         Fixture.Answering(DialogResult.Yes, Sub() Form.RepBtn.PerformClick())
+        MainMod.ReplaceSpecial = False
         Assert.Equal("The dog sat on the rug! A mate.", File.ReadAllText(Path.Combine(Folder, "a.txt")))
         Assert.Equal("hue and hue", File.ReadAllText(Path.Combine(Folder, "b.txt")))
+        Assert.Equal("dir=C:\temp", File.ReadAllText(Path.Combine(Folder, "c.txt")))
     End Sub
 
     <Fact>

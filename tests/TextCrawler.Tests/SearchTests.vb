@@ -107,6 +107,12 @@ Public Class SearchTests
         Dim Shown = Run(Form.RepBtn, DialogResult.No)
         Assert.Contains(Shown, Function(s) s.Contains("Replace 1 occurrences in 1 file(s) ?"))
         Assert.Equal("foo", Read(Form, "a.txt"))
+        ' A start folder that does not exist runs on no files, not on the previous run's.
+        Dim Folder = Form.StartDir.Text
+        Form.StartDir.Text = Folder & "missing"
+        Run(Form.RepBtn, DialogResult.Yes)
+        Assert.Equal("foo", File.ReadAllText(Path.Combine(Folder, "a.txt")))
+        Assert.Empty(Listed(Form))
     End Sub
 
     <Fact>
