@@ -1,7 +1,7 @@
 ''' <summary>
-''' Stand-in for hidden strings that AppState uses and whose text is not part of this source
-''' (MainMod holds no plain twin of them). It decodes nothing: each name gives StringResolver's
-''' stand-in text for a fixed id chosen here, outside the range of ids the program uses.
+''' Stand-in for hidden strings that AppState uses and whose text is not part of this source.
+''' It decodes nothing: each name gives StringResolver's stand-in text for a fixed id chosen here,
+''' outside the range of ids the program uses.
 ''' </summary>
 Friend Module HiddenStrings
 
