@@ -196,7 +196,7 @@ nextFile:
                                 ' The jump lands at the end of the Try, so the file is neither
                                 ' moved nor counted. Its index stays set, and its row is rewritten
                                 ' with the same folder.
-                                If strsource = strdest Then GoTo nextitem 'Do not copy a file onto itself!
+                                If String.Equals(strsource, strdest, StringComparison.OrdinalIgnoreCase) Then GoTo nextitem 'Do not copy a file onto itself!
                                 If System.IO.File.Exists(strdest) Then
                                     If MsgBox(strdest & " already exists, do you wish to overwrite?", MsgBoxStyle.YesNo, "Copy Files") = MsgBoxResult.Yes Then
                                         ' File.Move does not overwrite an existing file, so the
@@ -219,6 +219,8 @@ nextitem:
                                 MsgBox("Error attempting to move the file: " & strsource & ". The error is: " & ex.Message)
                                 selIndexes(ItemIdx) = -1 'negative value means no item
                             End Try
+                        Else
+                            selIndexes(ItemIdx) = -1 'negative value means no item
                         End If
                     Next
                     ' These indexes were recorded when the list was filled, so they only point at
