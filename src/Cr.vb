@@ -20,10 +20,13 @@ Partial Friend NotInheritable Class MainForm3
 
         If Not AppState.FileFilter.ByCreationDate Then
         Else
+            If abc <> String.Empty Then
+                abc = abc + vbCrLf
+            End If
             If Not AppState.FileFilter.UseDayCount Then
-                abc = Messages.[or] + AppState.FileFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FileFilter.DateTo.ToString("dd/MM/yyyy")
+                abc = abc + Messages.[or] + AppState.FileFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FileFilter.DateTo.ToString("dd/MM/yyyy")
             Else
-                abc = Messages.os + AppState.FileFilter.DayCount.ToString
+                abc = abc + Messages.os + AppState.FileFilter.DayCount.ToString
             End If
             iVrStmt = iVrStmt + 1
         End If
@@ -39,6 +42,9 @@ Partial Friend NotInheritable Class MainForm3
             End If
 
             If AppState.FolderFilter.ByCreationDate Then
+                If AppState.FolderFilter.ByModifiedDate Then
+                    abc = abc + vbCrLf
+                End If
                 abc = abc + Messages.ou + AppState.FolderFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FolderFilter.DateTo.ToString("dd/MM/yyyy")
                 iVrStmt = iVrStmt + 1
             End If
