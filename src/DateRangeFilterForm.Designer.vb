@@ -197,7 +197,7 @@ Partial Class DateRangeFilterForm
         Me.daysLabel.Name = "daysLabel"
         Me.daysLabel.Size = New System.Drawing.Size(39, 18)
         Me.daysLabel.TabIndex = 1
-        Me.daysLabel.Text = "heure(s)"
+        Me.daysLabel.Text = "jour(s)"
         '
         'hoursUpDown
         '
@@ -220,7 +220,7 @@ Partial Class DateRangeFilterForm
         Me.hoursLabel.Name = "hoursLabel"
         Me.hoursLabel.Size = New System.Drawing.Size(46, 18)
         Me.hoursLabel.TabIndex = 3
-        Me.hoursLabel.Text = "minute(s)"
+        Me.hoursLabel.Text = "heure(s)"
         '
         'minutesUpDown
         '
@@ -243,7 +243,7 @@ Partial Class DateRangeFilterForm
         Me.minutesLabel.Name = "minutesLabel"
         Me.minutesLabel.Size = New System.Drawing.Size(40, 18)
         Me.minutesLabel.TabIndex = 5
-        Me.minutesLabel.Text = "seconde(s)"
+        Me.minutesLabel.Text = "minute(s)"
         '
         'secondsUpDown
         '
@@ -266,7 +266,7 @@ Partial Class DateRangeFilterForm
         Me.secondsLabel.Name = "secondsLabel"
         Me.secondsLabel.Size = New System.Drawing.Size(40, 18)
         Me.secondsLabel.TabIndex = 7
-        Me.secondsLabel.Text = "jour(s)"
+        Me.secondsLabel.Text = "seconde(s)"
         '
         'dateModePanel
         '
