@@ -62,8 +62,8 @@ Friend Class EntryPickerForm
             If EntryList.SelectedIndex > -1 And EntryList.SelectedIndex < AppState.FileTypeNames.Length Then
                 PathComboBox.Text = AppState.FileTypeFilters(EntryList.SelectedIndex)
             End If
-            Me.Close()
         End If
+        Me.Close()
     End Sub
 
     Private Sub DismissButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DismissButton.Click
