@@ -255,6 +255,10 @@ Friend Module FileIO2
     Public Function WriteBinaryFile(ByRef sFileName As String, ByVal sFileBuffer As String) As Boolean
         Try
             ' LockReadWrite keeps other processes out of the file while it is being written.
+            ' Binary mode does not shorten an existing file, so its old contents are cleared first.
+            Using oTrunc As New IO.FileStream(sFileName, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
+                oTrunc.SetLength(0)
+            End Using
             FileOpen(1, sFileName, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.LockReadWrite)
             FilePut(1, sFileBuffer)  ' Write out all text
             FileClose(1)
@@ -262,6 +266,7 @@ Friend Module FileIO2
             Return True
 
         Catch ex As Exception
+            FileClose(1)
             Return False
         End Try
     End Function
