@@ -273,6 +273,8 @@ Public Class FileTransferForm
                                             slcd(inc) = -1
                                         End If
                                     End If
+                                Else
+                                    slcd(inc) = -1
                                 End If
                             Catch ex As Exception
                                 MsgBox("Can't move file " & sf & " - " & ex.Message)
