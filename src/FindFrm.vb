@@ -92,6 +92,7 @@ Public Class FindFrm
                     For j = 2 To itm.SubItems.Count - 1
                         ' if found
                         If itm.SubItems(j).Text.ToLower.Contains(ts) Then
+                            lv.SelectedItems.Clear()
                             itm.Selected = True
                             itm.EnsureVisible()
                             bfound = True
