@@ -105,6 +105,7 @@ Friend Class FindReplaceForm
             PreviewTextBox.Clear()
             ReplaceOutputBox.Clear()
             FileTextBox.Clear()
+            ResultTextBox.Clear()
 
             ' An empty pattern runs no match and only blanks the count.
             If PatternBox.Text = String.Empty Then
@@ -128,7 +129,7 @@ Friend Class FindReplaceForm
                 contentText = FindReplace.SetLineEndings(contentText)
 
                 ' An invalid pattern throws here. The Catch then shows the message in red, leaving
-                ' the three output boxes already cleared.
+                ' the four output boxes already cleared.
                 Dim regex As New Regex(regexPattern1, options)
 
                 collection = regex.Matches(contentText)
