@@ -138,6 +138,17 @@ Public NotInheritable Class FolderPickerForm
         Dim nt As TreeNode
         Dim nt2 As TreeNode
         Dim match As String = String.Empty
+        If sDir.StartsWith("\\") Then
+            'Network shared resource: its root node keeps the typed path in Tag
+            For Each nt In FolderTree.Nodes
+                If CStr(nt.Tag).ToUpper = sDir.ToUpper Then
+                    nt.Checked = True
+                    nt.EnsureVisible()
+                    FolderTree.SelectedNode = nt
+                    Return True
+                End If
+            Next
+        End If
         ' Builds uppercase prefixes ending in a backslash, e.g. "C:\Temp\Logs" gives "C:\",
         ' "C:\TEMP\", "C:\TEMP\LOGS\". Expanding a matched level loads the next one through
         ' AfterExpand, so the deeper prefix can be found on the next pass.
