@@ -108,6 +108,8 @@ Module FuzzySearch
                         Else
                             LevDist = 99
                         End If
+                    Case Else
+                        LevDist = 99
                 End Select
             End If
             If LevDist <= Tolerance And Word.Length > 0 Then
