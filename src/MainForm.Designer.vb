@@ -76,7 +76,7 @@ Partial Class MainForm
         '
         Me.tlpTop.AutoSize = True
         Me.tlpTop.ColumnCount = 6
-        Me.tlpMain.SetColumnSpan(Me.tlpTop, 2)
+        Me.tlpMain.SetColumnSpan(Me.tlpTop, 1)
         Me.tlpTop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.tlpTop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.tlpTop.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
@@ -574,7 +574,7 @@ Partial Class MainForm
         Me.tlpMain.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.tlpMain.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.tlpMain.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.tlpMain.Controls.Add(Me.flpActionButtons, 1, 12)
+        Me.tlpMain.Controls.Add(Me.flpActionButtons, 0, 13)
         Me.tlpMain.Controls.Add(Me.flpMenu, 0, 0)
         Me.tlpMain.Controls.Add(Me.flpCheckboxes, 2, 10)
         Me.tlpMain.Controls.Add(Me.btnFindReplace, 3, 0)
