@@ -23,6 +23,11 @@ Friend NotInheritable Class MainForm
     Private loadedFile As String
 
     ''' <summary>
+    ''' Set by SaveTextTaskAs: True only when the file was written completely.
+    ''' </summary>
+    Private isSaveSucceeded As Boolean
+
+    ''' <summary>
     ''' Set around bulk changes and loading, so ItemCheck leaves check states alone and ItemChecked
     ''' skips its per-item refresh.
     ''' </summary>
@@ -86,8 +91,8 @@ Friend NotInheritable Class MainForm
             lvcHeaders(0).Tag = "ID"
             lvcHeaders.Insert(1, "Action", 100)
             lvcHeaders.Insert(2, "Find", 140)
-            lvcHeaders.Insert(3, "Find description", 140)
-            lvcHeaders.Insert(4, "Replace with", 120)
+            lvcHeaders.Insert(3, "Replace with", 140)
+            lvcHeaders.Insert(4, "Options", 120)
             lvcHeaders.Insert(5, "Note", 200)
 
             prepareBottomButtonPanel()
@@ -179,7 +184,6 @@ Friend NotInheritable Class MainForm
                 btnUp.Enabled = False
             End If
 
-            btnUp.Enabled = True
             btnDown.Enabled = True
             btnRemove.Enabled = True
             btnDuplicate.Enabled = True
@@ -336,6 +340,7 @@ Friend NotInheritable Class MainForm
         ' Delete removes the selection like the Remove button.
         If e.KeyCode = Keys.Delete Then
             Removeablable()
+            renumerateFirstColumn()
         End If
 
         ' Ctrl+A selects every task.
@@ -684,6 +689,7 @@ Friend NotInheritable Class MainForm
         If sfdSave.FileName <> String.Empty And result = DialogResult.OK Then
 
             SaveTextTaskAs(sfdSave.FileName)
+            If Not isSaveSucceeded Then Exit Sub
 
             ' Only the file name is kept, and it prefills the next save dialog.
             loadedFile = GetFileName(sfdSave.FileName)
@@ -693,6 +699,7 @@ Friend NotInheritable Class MainForm
             MsgBox(loadedFile + " is now saved.", MsgBoxStyle.Information)
 
             _hasUnsavedChanges = False
+            prepareBottomButtonPanel()
         End If
 
     End Sub
@@ -767,6 +774,7 @@ Friend NotInheritable Class MainForm
     End Function
 
     Private Sub SaveTextTaskAs(ByVal file As String)
+        isSaveSucceeded = False
         Try
 
             Dim xmlWriterSettings As New XmlWriterSettings()
@@ -864,6 +872,7 @@ Friend NotInheritable Class MainForm
                     .Flush() 'Write xml document
                 End With
             End Using
+            isSaveSucceeded = True
 
         Catch ex As Exception
             MsgBox("An error occured attempting to save the file. " & ex.Message)
@@ -1971,7 +1980,7 @@ Friend NotInheritable Class MainForm
                     .PatternBox.Text = txtFind.Text
                     .ReplacementBox.Text = txtReplace.Text
                     .RegexCheck.Checked = cbAllVariations.Checked
-                    .MatchCaseCheck.Checked = cbWordBegining.Checked
+                    .MatchCaseCheck.Checked = cbMatchCase.Checked
                     .WholeWordCheck.Checked = cbWholeWord.Checked
                 End With
             End If
