@@ -214,7 +214,6 @@ Friend NotInheritable Class MainForm2
     ' Remove all spaces in the beginning and end of lines and empty lines
     Private Sub RemoveSpacesExtraSpaces()
         Dim strCurrentLine, strFinalText As String
-        Dim i, iCount As Integer
         Try
             strFinalText = String.Empty
             Cursor = Cursors.WaitCursor
@@ -224,17 +223,14 @@ Friend NotInheritable Class MainForm2
             Refresh()
 
             ' Read from textbox
-            i = 0
-            iCount = Editor.Lines.Length
             For Each strCurrentLine In Editor.Lines
-                i = i + 1
                 ' VB Trim strips only space characters at both ends.
                 strCurrentLine = Trim(strCurrentLine)
                 strCurrentLine = Replace(strCurrentLine, StringResolver.ResolveString(918927149), String.Empty)
                 ' Lines that are empty after cleaning are dropped and get no separator.
                 If (Len(strCurrentLine) > 0) Then
+                    If (Len(strFinalText) > 0) Then strFinalText = strFinalText & StringResolver.ResolveString(918927034)
                     strFinalText = strFinalText & strCurrentLine
-                    If (i < iCount) Then strFinalText = strFinalText & StringResolver.ResolveString(918927034)
                 End If
             Next
             Editor.SelectAll()
