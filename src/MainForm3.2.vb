@@ -526,12 +526,15 @@ Partial Friend NotInheritable Class MainForm3
 
         queued = CType(e.Argument, ReplaceDefaults.QueuedOperation)
         preview = New RichTextBox()
-        preview.Font = AppState.PreviewFont
-        attempts = TextSearchHelper.SearchAndHighlight(queued.TargetPath, queued.SourcePath, queued.Operation, False, preview, 0)
-        queued.Operation.Header = preview.Rtf
-        queued.Attempts = attempts
-        e.Result = queued
-        preview.Dispose()
+        Try
+            preview.Font = AppState.PreviewFont
+            attempts = TextSearchHelper.SearchAndHighlight(queued.TargetPath, queued.SourcePath, queued.Operation, False, preview, 0)
+            queued.Operation.Header = preview.Rtf
+            queued.Attempts = attempts
+            e.Result = queued
+        Finally
+            preview.Dispose()
+        End Try
     End Sub
 
     Private Sub OnPasteWorkCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
