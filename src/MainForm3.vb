@@ -9,6 +9,7 @@ Partial Friend NotInheritable Class MainForm3
 
     Public Sub ExportListToFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim enclosingChar As String = Chr(34)
+        Dim openFileNo As Integer = 0
         Try
             ' An empty list only shows a message, so no save dialog and no file are produced.
             If ResultList.Items.Count = 0 Then
@@ -23,6 +24,7 @@ Partial Friend NotInheritable Class MainForm3
                     Dim i, j As Integer
                     Dim fileNo As Integer = FreeFile()
                     FileOpen(fileNo, GetSaveDialog.FileName, OpenMode.Output)
+                    openFileNo = fileNo
                     For i = 0 To ResultList.Columns.Count - 1
                         Print(fileNo, ResultList.Columns.Item(i).Text)
                         ' Print adds no line break, so the comma goes only between headers and
@@ -41,10 +43,17 @@ Partial Friend NotInheritable Class MainForm3
                         PrintLine(fileNo, String.Empty)
                     Next
                     FileClose(fileNo)
+                    openFileNo = 0
                     MsgBox(GetSaveDialog.FileName & " file has been created successfully!", MsgBoxStyle.Information)
                 End If
             End If
         Catch ex As Exception
+            If openFileNo <> 0 Then
+                Try
+                    FileClose(openFileNo)
+                Catch
+                End Try
+            End If
             MsgBox("Error when exporting to file: " & ex.Message)
         End Try
     End Sub
@@ -154,10 +163,10 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Private Sub BrowseAndLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ResultList.FocusedItem Is Nothing Then Exit Sub
         Dim selectedResult As String = Path.Combine(ResultList.FocusedItem.SubItems(1).Text, ResultList.FocusedItem.Text)
         ' A String compared with = Nothing is also True for an empty string, so an empty combined
-        ' path exits too. With no focused item the line above throws, and there is no handler
-        ' here.
+        ' path exits too. With no focused item the sub exits before the line above.
         If selectedResult = Nothing Then Exit Sub
         With GetOpenDialog
             .FileName = String.Empty
@@ -227,6 +236,7 @@ Partial Friend NotInheritable Class MainForm3
     Private Sub ToggleFocusedCheck(ByVal sener As System.Object, ByVal e As System.EventArgs)
         ' Check/uncheck the focused item.
 
+        If ResultList.FocusedItem Is Nothing Then Exit Sub
         Dim currItemIdx As Integer = ResultList.FocusedItem.Index
         ' Only the focused item changes; unchecking it disables auto-start when it was the last
         ' checked item.

@@ -598,6 +598,7 @@ Partial Friend Class RepForm
 
             End If
         Catch Ex As Exception
+            If iFileNum > 0 Then FileClose(iFileNum)
             MsgBox("Error exporting log file: " & Ex.Message)
         End Try
 
