@@ -12,6 +12,8 @@ Public Class PortableSettingsProvider
 
     'XmlDocument that represents our settings file.
     Private m_SettingsXML As XmlDocument = Nothing
+    'True when an existing settings file could not be read, so it must not be overwritten.
+    Private m_LoadFailed As Boolean = False
     'Name of application root element in settings file
     Const SETTINGSROOT As String = "Settings"
 
@@ -55,9 +57,14 @@ Public Class PortableSettingsProvider
 
         'Iterate through the settings to be stored  
         '  Only dirty settings are included in propvals, and only ones relevant to this provider
+        If m_LoadFailed Then
+            m_SettingsXML = Nothing
+            m_LoadFailed = False
+        End If
         For Each propval As SettingsPropertyValue In propvals
             SetValue(propval)
         Next
+        If m_LoadFailed Then Exit Sub
 
         Try
             ' Save failures are swallowed, so the changes then exist only in memory.
@@ -94,12 +101,13 @@ Public Class PortableSettingsProvider
                 m_SettingsXML = New XmlDocument()
 
                 ' Any load failure, whether the file is missing or malformed, yields a document
-                ' with just a declaration and the root. The next save replaces the file with it.
+                ' with just a declaration and the root. The next save replaces a missing or malformed file with it.
                 Try
                     'Load document
                     m_SettingsXML.Load(Path.Combine(GetAppSettingsPath, GetAppSettingsFilename))
 
                 Catch ex As Exception
+                    m_LoadFailed = File.Exists(Path.Combine(GetAppSettingsPath, GetAppSettingsFilename)) AndAlso Not TypeOf ex Is XmlException
                     'Create new document
                     Dim dec As XmlDeclaration = m_SettingsXML.CreateXmlDeclaration("1.0", "utf-8", String.Empty)
                     m_SettingsXML.AppendChild(dec)
@@ -158,12 +166,12 @@ Public Class PortableSettingsProvider
 
         'Check to see if the node exists, if so then set its new value
         If Not SettingNode Is Nothing Then
-            SettingNode.InnerText = propVal.SerializedValue.ToString()
+            SettingNode.InnerText = Convert.ToString(propVal.SerializedValue)
         Else
             If IsRoaming(propVal.Property) Then
                 'Store the value as an element of the Settings Root Node
                 SettingNode = SettingsXML.CreateElement(propVal.Name)
-                SettingNode.InnerText = propVal.SerializedValue.ToString()
+                SettingNode.InnerText = Convert.ToString(propVal.SerializedValue)
                 SettingsXML.SelectSingleNode(SETTINGSROOT).AppendChild(SettingNode)
             Else
                 'Its machine specific, store as an element of the machine name node,
@@ -183,7 +191,7 @@ Public Class PortableSettingsProvider
                 ' Only reached when the setting node was not found above, so this does not
                 ' duplicate an existing element.
                 SettingNode = SettingsXML.CreateElement(propVal.Name)
-                SettingNode.InnerText = propVal.SerializedValue.ToString()
+                SettingNode.InnerText = Convert.ToString(propVal.SerializedValue)
                 CompNode.AppendChild(SettingNode)
             End If
         End If

@@ -11,6 +11,8 @@ Public NotInheritable Class XmlSettingsProvider
     Inherits SettingsProvider
 
     Dim _mConfig As XmlDocument = Nothing
+    ' True when an existing settings file could not be read, so it must not be overwritten.
+    Dim _mLoadFailed As Boolean = False
 
     Public Overrides Sub Initialize(
     ByVal name As String, ByVal col As NameValueCollection)
@@ -37,10 +39,15 @@ Public NotInheritable Class XmlSettingsProvider
 
     Public Overrides Sub SetPropertyValues(
     ByVal context As SettingsContext, ByVal collection As SettingsPropertyValueCollection)
+        If _mLoadFailed Then
+            _mConfig = Nothing
+            _mLoadFailed = False
+        End If
         For Each onePropertyValue As SettingsPropertyValue In collection
 
             SetValue(onePropertyValue)
         Next
+        If _mLoadFailed Then Exit Sub
 
         ' A failed save is not reported to the caller. The in-memory document still holds the new
         ' values.
@@ -77,10 +84,11 @@ Public NotInheritable Class XmlSettingsProvider
             _mConfig.XmlResolver = Nothing
 
             Try
-                ' Any load failure starts an empty document, whether the file is missing or holds
-                ' malformed XML. The next save then replaces the file on disk with that document.
+                ' Any load failure starts an empty document. The next save replaces a missing file
+                ' or one of malformed XML with that document.
                 _mConfig.Load(Path.Combine(AppState.GetAppDataFolder(), GetSettingsFileName()))
-            Catch
+            Catch ex As Exception
+                _mLoadFailed = File.Exists(Path.Combine(AppState.GetAppDataFolder(), GetSettingsFileName())) AndAlso Not TypeOf ex Is XmlException
                 'Creates the root element
                 Dim oDeclaration As XmlDeclaration = _mConfig.CreateXmlDeclaration(StringResolver.ResolveString(918919280), StringResolver.ResolveString(918919558), String.Empty)
                 ' The declaration goes in before the root element, since an XML document must
@@ -155,12 +163,12 @@ Public NotInheritable Class XmlSettingsProvider
         If element IsNot Nothing Then
             ' An existing element is overwritten in place and the method returns, so no duplicate
             ' element is added.
-            element.InnerText = setting.SerializedValue.ToString()
+            element.InnerText = Convert.ToString(setting.SerializedValue)
             Return
 
         ElseIf IsGlobal(setting.Property) Then
             element = SettingsXML.CreateElement(setting.Name)
-            element.InnerText = setting.SerializedValue.ToString()
+            element.InnerText = Convert.ToString(setting.SerializedValue)
             SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919578)).AppendChild(element)
             Return
         End If
@@ -179,7 +187,7 @@ Public NotInheritable Class XmlSettingsProvider
             SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919578)).AppendChild(groupElement)
         End If
         element = SettingsXML.CreateElement(setting.Name)
-        element.InnerText = setting.SerializedValue.ToString()
+        element.InnerText = Convert.ToString(setting.SerializedValue)
         groupElement.AppendChild(element)
     End Sub
 
