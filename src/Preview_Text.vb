@@ -8,6 +8,11 @@ Module Preview_Text
     ''' </summary>
     Public LineStart, LineEnd As Integer
 
+    ''' <summary>
+    ''' Font of the line numbers, made once and shared by every preview.
+    ''' </summary>
+    Private ReadOnly LineNoFont As New Font("Lucida Console", 10)
+
     Public Sub ShowPreview(Optional ByVal FindText As String = "", Optional ByVal RepText As String = "", Optional ByVal RXOpts As RegexOptions = Nothing)
 
         Try
@@ -98,7 +103,6 @@ Module Preview_Text
 
         If ERM.Count < 1 Then
         Else
-            Dim LineNoFont As New Font("Lucida Console", 10)
             RTB.SelectionFont = FontNm
             RTB.WordWrap = PreviewWordWrap
 
@@ -309,7 +313,7 @@ Module Preview_Text
 
                         ' Moves the current line to the last line the match spans, so a later
                         ' match there counts as the same line.
-                        PrevCurrMatchLineNo = CInt(CurrMatchLineNo + (LinesCount - 1))
+                        PrevCurrMatchLineNo = CInt(CurrMatchLineNo + (Strings.Len(m.Value) - Strings.Len(Replace(m.Value, LineSep, ""))) / LineSepLen)
 
 
                     Else
@@ -322,7 +326,7 @@ Module Preview_Text
                         End If
                         .SelectedText = matchString2
                         .SelectionFont = FontNm
-                        PrevCurrMatchLineNo = CurrMatchLineNo
+                        PrevCurrMatchLineNo = CInt(CurrMatchLineNo + (Strings.Len(m.Value) - Strings.Len(Replace(m.Value, LineSep, ""))) / LineSepLen)
 
                     End If
                 End With
