@@ -101,7 +101,7 @@ Friend Module FileIO2
                 DetectEncoding = System.Text.Encoding.BigEndianUnicode
                 EncodingSource = DetectEncoding.EncodingName.ToString
             ElseIf data(0) = 0 And data(1) = 0 And data(2) = &HFE And data(3) = &HFF Then
-                DetectEncoding = System.Text.Encoding.UTF32
+                DetectEncoding = New System.Text.UTF32Encoding(True, True)
                 EncodingSource = DetectEncoding.EncodingName.ToString
             ElseIf data(0) = &H2B And data(1) = &H2F And data(2) = &H76 Then
                 DetectEncoding = System.Text.Encoding.UTF7

@@ -57,7 +57,7 @@ Optional ByRef EncName As String = "", Optional ByRef ReadError As Boolean = Fal
             enc = System.Text.Encoding.BigEndianUnicode
             EncName = enc.EncodingName.ToString
         ElseIf buffer(0) = 0 And buffer(1) = 0 And buffer(2) = &HFE And buffer(3) = &HFF Then
-            enc = System.Text.Encoding.UTF32
+            enc = New System.Text.UTF32Encoding(True, True)
             EncName = enc.EncodingName.ToString
         ElseIf buffer(0) = &H2B And buffer(1) = &H2F And buffer(2) = &H76 Then
             enc = System.Text.Encoding.UTF7
@@ -140,6 +140,7 @@ Optional ByRef EncName As String = "", Optional ByRef ReadError As Boolean = Fal
             FileClose(1)
             Return True
         Catch ex As Exception
+            FileClose(1)
             Return False
         End Try
     End Function

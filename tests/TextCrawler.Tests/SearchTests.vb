@@ -380,6 +380,12 @@ Public Class SearchTests
         Form.RepText.Text = "w"
         Run(Form.RepBtn)
         Assert.Equal({&HEF, &HBB, &HBF, AscW("w"c), &HC3, &HA9}, Bytes("ansi.txt"))
+        MainMod.DefaultEncoding = 0
+        File.WriteAllBytes(Path.Combine(Form.StartDir.Text, "utf32.txt"), {0, 0, &HFE, &HFF, 0, 0, 0, AscW("q"c)})
+        Form.FindText.Text = "q"
+        Form.RepText.Text = "r"
+        Run(Form.RepBtn)
+        Assert.Equal({0, 0, &HFE, &HFF, 0, 0, 0, AscW("r"c)}, Bytes("utf32.txt"))
     End Sub
 
 #End Region
