@@ -157,6 +157,7 @@ Friend Class RegExLibFrm
                 ' cancels the save.
                 If REName_Renamed.Text.ToLower = RegExList.Items(i).Text.ToLower Then
                     If MsgBox("This already exists. Update '" & REName_Renamed.Text & "' ?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                        REName_Renamed.Text = RegExList.Items(i).Text
                         Exit For
                     Else
                         Return
@@ -260,6 +261,7 @@ Friend Class RegExLibFrm
 
         Catch excpt As Exception
             MsgBox("Error writing item to Library: " & excpt.Message)
+            Throw
         End Try
 
     End Sub
