@@ -63,6 +63,7 @@ Friend Class RegExTestFrm
             FRes.Clear()
             RRes.Clear()
             MatchTxtRTB.Clear()
+            RepTxtFullRTB.Clear()
 
             ' An empty pattern stops before a Regex is built, so no error is shown for it.
             If fText.Text = "" Then
