@@ -98,7 +98,7 @@ Module RegexTextHelper
                 ' Arguments are replacement then pattern. The steps must stay in this order:
                 ' markers are written as literal text, and the last step removes what matches
                 ' regPattern.
-                input = ReplaceWithPattern(input, regPattern, "(?<=^(\s*))(^\s*|\s*$)", RegexOptions.IgnoreCase)
+                input = ReplaceWithPattern(input, String.Empty, "(?<=^(\s*))(^\s*|\s*$)", RegexOptions.IgnoreCase)
                 input = ReplaceWithPattern(input, "\r", "^(\t|\s)*$\n|\r|\n|^((\t|\s)*\n|(\t|\s)*\r)", RegexOptions.IgnoreCase)
                 input = ReplaceWithPattern(input, "\n", "^(\t|)(\s)*$\n|(\t|)(\s)*$\r", RegexOptions.IgnoreCase)
                 input = ReplaceWithPattern(input, "\l", "^(\t)*(\s)*$\n|(\t)*(\s)*$\r", RegexOptions.IgnoreCase)
