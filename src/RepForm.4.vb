@@ -42,6 +42,7 @@ Partial Friend Class RepForm
     Private Sub MarkFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarkFileToolStripMenuItem.Click
         Dim i As Integer
         Dim bfound = False
+        If ListView1.FocusedItem Is Nothing Then Exit Sub
         i = ListView1.FocusedItem.Index
         If i >= 0 Then
             ' i still holds the focused index here. The loop below reuses i only after the focused
