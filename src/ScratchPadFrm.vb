@@ -220,26 +220,22 @@ Friend Class ScratchPadFrm
 
         Try
             Dim CurrentLine, txt As String
-            Dim cnt, tot As Integer
 
             txt = ""
             Me.Cursor = Cursors.WaitCursor
             ToolStripStatusLabel1.Text = "Removing Whitespace..."
             Me.Refresh()
-            cnt = 0
-            tot = ExtTxt.Lines.Length
 
             For Each CurrentLine In ExtTxt.Lines
-                cnt = cnt + 1
                 ' Trim removes only spaces at each end, while Replace removes every tab, including
                 ' tabs inside the line. Lines that end up empty are dropped.
-                CurrentLine = Trim(CurrentLine)
                 CurrentLine = Replace(CurrentLine, Chr(9), "")
+                CurrentLine = Trim(CurrentLine)
                 If Len(CurrentLine) > 0 Then
-                    txt = txt & CurrentLine
-                    If cnt < tot Then
+                    If Len(txt) > 0 Then
                         txt = txt & vbCrLf
                     End If
+                    txt = txt & CurrentLine
                 End If
             Next CurrentLine
 

@@ -24,6 +24,10 @@ Public Class ToolWindowTests
         ' Mono's save dialog, given the file name, is answered with its own Save button.
         Driving(Of Form)(Sub(Dialog) Dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick(), Sub() Pad.SaveBtn.PerformClick())
         Assert.Equal("pear|pear|fig|  apple ", String.Join("|", File.ReadAllLines(Saved)))
+        Pad.ExtTxt.Text = vbTab & "  apple" & vbLf & " "
+        Pad.ActionsList.SelectedIndex = 1
+        Pad.GoActionBtn.PerformClick()
+        Assert.Equal("apple", Pad.ExtTxt.Text)
 
         Pad.ClearButton.PerformClick()
         Assert.Equal("", Pad.ExtTxt.Text)
