@@ -476,10 +476,10 @@ Module SearchEngine
                                 moreRules = False
                             End If
 
-                            ' With IsFirstPass, any iteration that adds no matches zeroes the
+                            ' With IsFirstPass, any rule that adds no matches zeroes the
                             ' count and stops, so every rule in the group has to match at least
                             ' once.
-                            If state.IsFirstPass = True Then
+                            If state.IsFirstPass = True And moreRules = True Then
                                 If found = lastCount Then
                                     found = 0
                                     Exit Do
