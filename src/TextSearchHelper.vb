@@ -85,6 +85,7 @@ Friend Module TextSearchHelper
 
   Public Function RunDefaultSearch() As Integer
     Dim fileInfo = PrepareFileSearch(True, Nothing, True)
+    If fileInfo Is Nothing OrElse fileInfo.Operation Is Nothing Then Return 0
 
     Dim rtbTemp As New RichTextBox
     StartHit = 1
@@ -464,7 +465,7 @@ Friend Module TextSearchHelper
                   rtbBox.SelectedText = GetLine(fileContents, lineNumberToSave)
                   lineNumberToSave = lineNumberToSave + 1
                 End While
-                lineNumberNeeded = lineNumberToSave
+                lineNumberNeeded = lineNumberToSave - 1
               End If
               If lineNumbers > 1 Then
                 lineNumberToSave = lineNumbers - AppState.LinesToPreview
