@@ -3,6 +3,7 @@ Imports System.Net
 Module UpdateChecker
 
     Private latestVersion As String
+    Private downloadError As String
 
     Public Sub DownloadLatestVersion()
         Try
@@ -11,10 +12,12 @@ Module UpdateChecker
                 ' This sets TLS 1.2 for every later request in the process, not just this client.
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 latestVersion = client.DownloadString(StringResolver.ResolveString(918925729))
+                downloadError = String.Empty
             End Using
         Catch ex As Exception
-            ' An empty value makes CheckForUpdate show nothing, even when not silent.
+            ' An empty value makes CheckForUpdate skip the version check; the error is kept for non-silent checks.
             latestVersion = String.Empty
+            downloadError = ex.Message
         End Try
     End Sub
 
@@ -34,6 +37,8 @@ Module UpdateChecker
                 ElseIf Not silent Then
                     MsgBox(StringResolver.ResolveString(918925666), MsgBoxStyle.Information)
                 End If
+            ElseIf Not silent AndAlso downloadError <> String.Empty Then
+                MsgBox(StringResolver.ResolveString(918925960) & downloadError, MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
             ' Parse errors from Version reach here and are shown even when silent.
