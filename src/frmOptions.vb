@@ -465,8 +465,8 @@ Partial Friend Class frmOptions
 		End With
 		If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 			If OpenFileDialog1.FileName <> vbNullString Then
-				DblClick_App = OpenFileDialog1.FileName
 				DblClick_AppTxt.Text = OpenFileDialog1.FileName
+				CmdApply.Enabled = True
 			End If
 		End If
 	End Sub
