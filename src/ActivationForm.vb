@@ -33,7 +33,7 @@ Public NotInheritable Class ActivationForm
     End Sub
 
     Private Sub frmLic2_ActivateForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = FormHost.AppForms.MainForm.Icon
+        Me.Icon = My.Forms.MainForm.Icon
         Me.Text = AppState.ResourceKeyA + "Lizenzdaten"
         If System.Windows.Forms.SystemInformation.HighContrast Then
             Me.ContentPanel.BackColor = System.Drawing.SystemColors.Control
@@ -91,7 +91,7 @@ Public NotInheritable Class ActivationForm
                 ' which box to show.
                 If m_oQLM.IsTrialLicense() Then AppState.ReservedCount = 101 Else AppState.ReservedCount = 123
 
-                FormHost.AppForms.MainForm.ReUseFormula()
+                My.Forms.MainForm.ReUseFormula()
                 Me.Close()
             Else
                 MsgBox("FEIL: " + sInfo)

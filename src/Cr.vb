@@ -95,7 +95,7 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Private Sub OnDialogButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        FormHost.AppForms.FilterDialog().ShowDialog(Me)
+        My.Forms.FilterDialog().ShowDialog(Me)
         ' The dialog is modal, so the footer is rebuilt only after it closes.
         UpdateStatusText()
     End Sub

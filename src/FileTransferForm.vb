@@ -51,7 +51,7 @@ Public Class FileTransferForm
 
             If SelectedItemsRadio.Checked Then
 
-                For Each lv As ListViewItem In FormHost.AppForms.MainForm.FileList.SelectedItems
+                For Each lv As ListViewItem In My.Forms.MainForm.FileList.SelectedItems
 
                     Dim tlv As String = IO.Path.Combine(lv.SubItems(1).Text, lv.Text)
 
@@ -64,7 +64,7 @@ Public Class FileTransferForm
 
             Else
 
-                For Each lv As ListViewItem In FormHost.AppForms.MainForm.FileList.CheckedItems
+                For Each lv As ListViewItem In My.Forms.MainForm.FileList.CheckedItems
 
                     Dim tlv As String = IO.Path.Combine(lv.SubItems(1).Text, lv.Text)
 
@@ -289,20 +289,20 @@ Public Class FileTransferForm
                         If slcd(i) > -1 Then
                             ' Rows are tagged through their folder column. Any main-list row whose
                             ' folder text is "Moved" is removed below.
-                            FormHost.AppForms.MainForm.FileList.Items(slcd(i)).SubItems(1).Text = "Moved"
-                            FormHost.AppForms.MainForm.FileList.Items(slcd(i)).Font = New System.Drawing.Font(FormHost.AppForms.MainForm.FileList.Font, FontStyle.Strikeout)
+                            My.Forms.MainForm.FileList.Items(slcd(i)).SubItems(1).Text = "Moved"
+                            My.Forms.MainForm.FileList.Items(slcd(i)).Font = New System.Drawing.Font(My.Forms.MainForm.FileList.Font, FontStyle.Strikeout)
                         End If
                     Next
 
                     ' Go backwards so each removal does not shift rows that have not been checked
                     ' yet.
-                    For i As Integer = FormHost.AppForms.MainForm.FileList.Items.Count - 1 To 0 Step -1
-                        If FormHost.AppForms.MainForm.FileList.Items(i).SubItems(1).Text = "Moved" Then
-                            FormHost.AppForms.MainForm.FileList.Items(i).Remove()
+                    For i As Integer = My.Forms.MainForm.FileList.Items.Count - 1 To 0 Step -1
+                        If My.Forms.MainForm.FileList.Items(i).SubItems(1).Text = "Moved" Then
+                            My.Forms.MainForm.FileList.Items(i).Remove()
                         End If
                     Next
 
-                    FormHost.AppForms.MainForm.fileCounter()
+                    My.Forms.MainForm.fileCounter()
                     MsgBox(cc & " Files moved to " & ds, MsgBoxStyle.Information, Title:="Success")
                     Close()
 
@@ -368,18 +368,18 @@ Public Class FileTransferForm
                         If slcd(i) > -1 Then
                             ' Deleted rows reuse the "Moved" tag so the same removal pass below
                             ' drops them.
-                            FormHost.AppForms.MainForm.FileList.Items(slcd(i)).SubItems(1).Text = "Moved"
-                            FormHost.AppForms.MainForm.FileList.Items(slcd(i)).Font = New System.Drawing.Font(FormHost.AppForms.MainForm.FileList.Font, FontStyle.Strikeout)
+                            My.Forms.MainForm.FileList.Items(slcd(i)).SubItems(1).Text = "Moved"
+                            My.Forms.MainForm.FileList.Items(slcd(i)).Font = New System.Drawing.Font(My.Forms.MainForm.FileList.Font, FontStyle.Strikeout)
                         End If
                     Next
 
-                    For i As Integer = FormHost.AppForms.MainForm.FileList.Items.Count - 1 To 0 Step -1
-                        If FormHost.AppForms.MainForm.FileList.Items(i).SubItems(1).Text = "Moved" Then
-                            FormHost.AppForms.MainForm.FileList.Items(i).Remove()
+                    For i As Integer = My.Forms.MainForm.FileList.Items.Count - 1 To 0 Step -1
+                        If My.Forms.MainForm.FileList.Items(i).SubItems(1).Text = "Moved" Then
+                            My.Forms.MainForm.FileList.Items(i).Remove()
                         End If
                     Next
 
-                    FormHost.AppForms.MainForm.fileCounter()
+                    My.Forms.MainForm.fileCounter()
 
                     MsgBox(inc & " Files deleted", MsgBoxStyle.Information, Title:="Success")
 

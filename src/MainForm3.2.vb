@@ -33,11 +33,11 @@ Partial Friend NotInheritable Class MainForm3
         Else
             StopButton.Enabled = False
             ' Filter windows are hidden while the controls are disabled.
-            If FormHost.AppForms.StringFilterForm.Visible Then
-                FormHost.AppForms.StringFilterForm.Hide()
+            If My.Forms.StringFilterForm.Visible Then
+                My.Forms.StringFilterForm.Hide()
             End If
-            If FormHost.AppForms.SizeFilterForm.Visible Then
-                FormHost.AppForms.SizeFilterForm.Hide()
+            If My.Forms.SizeFilterForm.Visible Then
+                My.Forms.SizeFilterForm.Hide()
             End If
         End If
         GetThumbPicture.Focus()
@@ -134,24 +134,24 @@ Partial Friend NotInheritable Class MainForm3
         ' hidden before the modal options dialog opens.
         If AppState.ReservedFlag Then
             GetTabControlTwo.SelectedIndex = 3
-            If FormHost.AppForms.SizeFilterForm.Visible Then
-                FormHost.AppForms.SizeFilterForm.Hide()
+            If My.Forms.SizeFilterForm.Visible Then
+                My.Forms.SizeFilterForm.Hide()
             End If
-            FormHost.AppForms.OptionsForm.ShowDialog(Me)
+            My.Forms.OptionsForm.ShowDialog(Me)
         Else
-            FormHost.AppForms.LicenceForm.ShowDialog(Me)
+            My.Forms.LicenceForm.ShowDialog(Me)
         End If
     End Sub
 
     Private Sub OnShowPanelClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not FormHost.AppForms.PopupMenuForm.Visible Then
-            FormHost.AppForms.PopupMenuForm.Show(Me)
+        If Not My.Forms.PopupMenuForm.Visible Then
+            My.Forms.PopupMenuForm.Show(Me)
             ' Position is set after Show, centred on this form. For example, Left 100 and Width
             ' 800 with a 300-wide panel give Left 350.
-            FormHost.AppForms.PopupMenuForm.Left = CInt(Me.Left + (Me.Width - FormHost.AppForms.PopupMenuForm.Width) / 2)
-            FormHost.AppForms.PopupMenuForm.Top = CInt(Me.Top + (Me.Height - FormHost.AppForms.PopupMenuForm.Height) / 2)
+            My.Forms.PopupMenuForm.Left = CInt(Me.Left + (Me.Width - My.Forms.PopupMenuForm.Width) / 2)
+            My.Forms.PopupMenuForm.Top = CInt(Me.Top + (Me.Height - My.Forms.PopupMenuForm.Height) / 2)
         Else
-            FormHost.AppForms.PopupMenuForm.Focus()
+            My.Forms.PopupMenuForm.Focus()
         End If
     End Sub
 
@@ -638,13 +638,13 @@ Partial Friend NotInheritable Class MainForm3
 
     Private Sub ShowHistoryWindow()
         ' History is refreshed whether the window is new or already open.
-        If Not FormHost.AppForms.HistoryForm.Visible Then
-            FormHost.AppForms.HistoryForm.RefreshHistory()
-            FormHost.AppForms.HistoryForm.Show(Me)
+        If Not My.Forms.HistoryForm.Visible Then
+            My.Forms.HistoryForm.RefreshHistory()
+            My.Forms.HistoryForm.Show(Me)
         Else
-            FormHost.AppForms.HistoryForm.RefreshHistory()
-            FormHost.AppForms.HistoryForm.BringToFront()
-            FormHost.AppForms.HistoryForm.Focus()
+            My.Forms.HistoryForm.RefreshHistory()
+            My.Forms.HistoryForm.BringToFront()
+            My.Forms.HistoryForm.Focus()
         End If
     End Sub
 
@@ -729,10 +729,10 @@ Partial Friend NotInheritable Class MainForm3
 #End Region
 
     Private Sub OnOptionsMenuClicked(sender As System.Object, e As System.EventArgs)
-        FormHost.AppForms.LicenceForm.ShowDialog(Me)
+        My.Forms.LicenceForm.ShowDialog(Me)
     End Sub
 
     Private Sub OnOptionsButtonClicked(sender As System.Object, e As System.EventArgs)
-        FormHost.AppForms.LicenceForm.ShowDialog(Me)
+        My.Forms.LicenceForm.ShowDialog(Me)
     End Sub
 End Class

@@ -383,51 +383,51 @@ Partial Friend NotInheritable Class MainForm3
         ' Tab 1 feeds the second set of inputs and tab 0 the first; any other tab leaves the
         ' dialog fields as they were last set.
         If GetTabControlTwo.SelectedIndex = 1 Then
-            FormHost.AppForms.ProfileDialog.SecondProfileOption.Checked = True
-            FormHost.AppForms.ProfileDialog.FindTextBox.Text = SetInputTwo.Text
-            FormHost.AppForms.ProfileDialog.ReplaceTextBox.Text = GetTextBoxTwo.Text
-            FormHost.AppForms.ProfileDialog.SharedOptionCheck.Checked = GetCheckBoxFour.Checked
-            FormHost.AppForms.ProfileDialog.SecondOptionACheck.Checked = GetCheckBoxFive.Checked
-            FormHost.AppForms.ProfileDialog.SecondOptionBCheck.Checked = GetCheckBoxSix.Checked
+            My.Forms.ProfileDialog.SecondProfileOption.Checked = True
+            My.Forms.ProfileDialog.FindTextBox.Text = SetInputTwo.Text
+            My.Forms.ProfileDialog.ReplaceTextBox.Text = GetTextBoxTwo.Text
+            My.Forms.ProfileDialog.SharedOptionCheck.Checked = GetCheckBoxFour.Checked
+            My.Forms.ProfileDialog.SecondOptionACheck.Checked = GetCheckBoxFive.Checked
+            My.Forms.ProfileDialog.SecondOptionBCheck.Checked = GetCheckBoxSix.Checked
         ElseIf GetTabControlTwo.SelectedIndex = 0 Then
-            FormHost.AppForms.ProfileDialog.SecondProfileOption.Checked = False
-            FormHost.AppForms.ProfileDialog.FindTextBox.Text = SetInputKey.Text
-            FormHost.AppForms.ProfileDialog.ReplaceTextBox.Text = FourthInput.Text
-            FormHost.AppForms.ProfileDialog.SharedOptionCheck.Checked = GetCheckBoxThree.Checked
-            FormHost.AppForms.ProfileDialog.FirstOptionACheck.Checked = GetCheckBoxTwo.Checked
-            FormHost.AppForms.ProfileDialog.FirstOptionBCheck.Checked = ConfirmCheck.Checked
+            My.Forms.ProfileDialog.SecondProfileOption.Checked = False
+            My.Forms.ProfileDialog.FindTextBox.Text = SetInputKey.Text
+            My.Forms.ProfileDialog.ReplaceTextBox.Text = FourthInput.Text
+            My.Forms.ProfileDialog.SharedOptionCheck.Checked = GetCheckBoxThree.Checked
+            My.Forms.ProfileDialog.FirstOptionACheck.Checked = GetCheckBoxTwo.Checked
+            My.Forms.ProfileDialog.FirstOptionBCheck.Checked = ConfirmCheck.Checked
         End If
         ' Cleared before the dialog opens so that a value found here afterwards can only have come
         ' from this dialog session.
         AppState.ReservedTextB = Nothing
         AppState.ReservedTextC = Nothing
-        FormHost.AppForms.ProfileDialog.ShowDialog(Me)
+        My.Forms.ProfileDialog.ShowDialog(Me)
         ' In VB a String compared with <> Nothing is also False for an empty string, so an empty
         ' find text from the dialog is treated like a cancel and the inputs stay as they were.
         If AppState.ReservedTextB <> Nothing Then
             ' The option state at close, not the tab that was open, decides which set of inputs
             ' receives the result, and the tab is switched to match.
-            If FormHost.AppForms.ProfileDialog.SecondProfileOption.Checked Then
+            If My.Forms.ProfileDialog.SecondProfileOption.Checked Then
                 SetInputTwo.Text = AppState.ReservedTextB
                 GetTextBoxTwo.Text = AppState.ReservedTextC
-                GetCheckBoxFour.Checked = FormHost.AppForms.ProfileDialog.SharedOptionCheck.Checked
-                GetCheckBoxFive.Checked = FormHost.AppForms.ProfileDialog.SecondOptionACheck.Checked
-                GetCheckBoxSix.Checked = FormHost.AppForms.ProfileDialog.SecondOptionBCheck.Checked
+                GetCheckBoxFour.Checked = My.Forms.ProfileDialog.SharedOptionCheck.Checked
+                GetCheckBoxFive.Checked = My.Forms.ProfileDialog.SecondOptionACheck.Checked
+                GetCheckBoxSix.Checked = My.Forms.ProfileDialog.SecondOptionBCheck.Checked
                 GetTabControlTwo.SelectedIndex = 1
             Else
                 SetInputKey.Text = AppState.ReservedTextB
                 FourthInput.Text = AppState.ReservedTextC
-                GetCheckBoxThree.Checked = FormHost.AppForms.ProfileDialog.SharedOptionCheck.Checked
-                GetCheckBoxTwo.Checked = FormHost.AppForms.ProfileDialog.FirstOptionACheck.Checked
-                ConfirmCheck.Checked = FormHost.AppForms.ProfileDialog.FirstOptionBCheck.Checked
+                GetCheckBoxThree.Checked = My.Forms.ProfileDialog.SharedOptionCheck.Checked
+                GetCheckBoxTwo.Checked = My.Forms.ProfileDialog.FirstOptionACheck.Checked
+                ConfirmCheck.Checked = My.Forms.ProfileDialog.FirstOptionBCheck.Checked
                 GetTabControlTwo.SelectedIndex = 0
             End If
         End If
     End Sub
 
     Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If FormHost.AppForms.ToolWindow.Visible Then FormHost.AppForms.ToolWindow.Hide()
-        FormHost.AppForms.OptionsDialog.ShowDialog(Me)
+        If My.Forms.ToolWindow.Visible Then My.Forms.ToolWindow.Hide()
+        My.Forms.OptionsDialog.ShowDialog(Me)
     End Sub
 
     Private Sub OnEnterKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -487,10 +487,10 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Private Sub ShowLogWindow(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If FormHost.AppForms.LogWindow.Visible Then
-            FormHost.AppForms.LogWindow.BringToFront()
+        If My.Forms.LogWindow.Visible Then
+            My.Forms.LogWindow.BringToFront()
         Else
-            FormHost.AppForms.LogWindow.Show(Me)
+            My.Forms.LogWindow.Show(Me)
         End If
     End Sub
 
@@ -577,23 +577,23 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Private Sub ToggleInfoPanel(ByVal sender As Object, ByVal e As EventArgs)
-        If FormHost.AppForms.InfoPanel.Visible Then
-            FormHost.AppForms.InfoPanel.Hide()
+        If My.Forms.InfoPanel.Visible Then
+            My.Forms.InfoPanel.Hide()
         Else
-            FormHost.AppForms.InfoPanel.Show(Me)
+            My.Forms.InfoPanel.Show(Me)
         End If
     End Sub
 
     Private Sub ShowInfoPanel(ByVal sender As Object, ByVal e As EventArgs)
-        If FormHost.AppForms.InfoPanel.Visible = False Then FormHost.AppForms.InfoPanel.Show(Me)
+        If My.Forms.InfoPanel.Visible = False Then My.Forms.InfoPanel.Show(Me)
     End Sub
 
     Private Sub ShowSettingsDialog(ByVal sender As Object, ByVal e As EventArgs)
-        FormHost.AppForms.SettingsDialog.ShowDialog(Me)
+        My.Forms.SettingsDialog.ShowDialog(Me)
     End Sub
 
     Private Sub ShowAboutDialog(ByVal sender As Object, ByVal e As EventArgs)
-        FormHost.AppForms.AboutDialog.ShowDialog(Me)
+        My.Forms.AboutDialog.ShowDialog(Me)
     End Sub
 
     Private Sub ShowCreditsDialog(ByVal sender As Object, ByVal e As EventArgs)

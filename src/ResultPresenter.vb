@@ -17,19 +17,19 @@ Module ResultPresenter
             End If
 
             ' elapsed time
-            FormHost.AppForms.MainForm3.StatusText.Text = StringResolver.ResolveString(918937776) & AppState.FormatDuration(SearchParams.Timer.Elapsed.TotalSeconds)
+            My.Forms.MainForm3.StatusText.Text = StringResolver.ResolveString(918937776) & AppState.FormatDuration(SearchParams.Timer.Elapsed.TotalSeconds)
 
             ' hide the search progress label
-            FormHost.AppForms.MainForm3.SearchProgressLabel.Visible = False
+            My.Forms.MainForm3.SearchProgressLabel.Visible = False
             ' In Marquee style the bar ignores Value, so it is switched to Blocks before the reset
             ' to 0 can show.
-            If FormHost.AppForms.MainForm3.SearchProgressBar.Style = ProgressBarStyle.Marquee Then
-                FormHost.AppForms.MainForm3.SearchProgressBar.Style = ProgressBarStyle.Blocks
+            If My.Forms.MainForm3.SearchProgressBar.Style = ProgressBarStyle.Marquee Then
+                My.Forms.MainForm3.SearchProgressBar.Style = ProgressBarStyle.Blocks
             End If
 
             If SearchParams.IsCancelled Then
                 ' reset the progress bar to 0
-                FormHost.AppForms.MainForm3.SearchProgressBar.Value = 0
+                My.Forms.MainForm3.SearchProgressBar.Value = 0
 
                 ' Clearing IncludeSubfolders on a cancelled run sends every later branch (summary
                 ' text, clipboard, scratch pad, log file) down the non-subfolder path. It must
@@ -37,8 +37,8 @@ Module ResultPresenter
                 If AppState.ReservedFlagB And SearchParams.Options > 0 Then
                     SearchParams.IncludeSubfolders = False
                 End If
-                FormHost.AppForms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap15()
-                FormHost.AppForms.MainForm3.ToolTip.SetToolTip(FormHost.AppForms.MainForm3.Thumbnail, StringResolver.ResolveString(918937820))
+                My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap15()
+                My.Forms.MainForm3.ToolTip.SetToolTip(My.Forms.MainForm3.Thumbnail, StringResolver.ResolveString(918937820))
 
                 ' IsCancelled is already true in this branch, so only a session still at None
                 ' becomes Cancelled; any other session is kept.
@@ -56,15 +56,15 @@ Module ResultPresenter
             Else
                 If SearchParams.StartIndex > 0 Then
                     If SearchParams.IncludeSubfolders Then
-                        FormHost.AppForms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap11()
-                        FormHost.AppForms.MainForm3.ToolTip.SetToolTip(FormHost.AppForms.MainForm3.Thumbnail, StringResolver.ResolveString(918937827))
+                        My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap11()
+                        My.Forms.MainForm3.ToolTip.SetToolTip(My.Forms.MainForm3.Thumbnail, StringResolver.ResolveString(918937827))
                     Else
-                        FormHost.AppForms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap01()
-                        FormHost.AppForms.MainForm3.ToolTip.SetToolTip(FormHost.AppForms.MainForm3.Thumbnail, StringResolver.ResolveString(918937601))
+                        My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap01()
+                        My.Forms.MainForm3.ToolTip.SetToolTip(My.Forms.MainForm3.Thumbnail, StringResolver.ResolveString(918937601))
                     End If
                 Else
-                    FormHost.AppForms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap10()
-                    FormHost.AppForms.MainForm3.ToolTip.SetToolTip(FormHost.AppForms.MainForm3.Thumbnail, StringResolver.ResolveString(918937634))
+                    My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap10()
+                    My.Forms.MainForm3.ToolTip.SetToolTip(My.Forms.MainForm3.Thumbnail, StringResolver.ResolveString(918937634))
                 End If
             End If
 
@@ -96,7 +96,7 @@ Module ResultPresenter
                 Else
                     strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.Marker & StringResolver.ResolveString(918937934) & SearchParams.StartIndex & StringResolver.ResolveString(918938085) & strPlural
                 End If
-                FormHost.AppForms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
+                My.Forms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
 
                 If AppState.ReservedFlagB Then
                     MsgBox(StringResolver.ResolveString(918937939))
@@ -117,65 +117,65 @@ Module ResultPresenter
                 Else
                     strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.Marker & StringResolver.ResolveString(918938078) & SearchParams.StartIndex & StringResolver.ResolveString(918938085) & strPlural
                 End If
-                FormHost.AppForms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
+                My.Forms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
             End If
 
             ' set the file counts and display text
             If SearchParams.Length = 0 And Not SearchParams.IsCancelled Then
-                FormHost.AppForms.MainForm3.StatusLabel2.Text = StringResolver.ResolveString(918938180)
-                FormHost.AppForms.MainForm3.StatusLabel2.Visible = True
+                My.Forms.MainForm3.StatusLabel2.Text = StringResolver.ResolveString(918938180)
+                My.Forms.MainForm3.StatusLabel2.Visible = True
             End If
             ' With items processed but Marker at zero, an empty result list also unchecks
             ' AutoStartCheckBox.
             If SearchParams.Length > 0 And SearchParams.Marker = 0 Then
-                If FormHost.AppForms.MainForm3.ResultList.Items.Count = 0 Then
-                    FormHost.AppForms.MainForm3.AutoStartCheckBox.Checked = False
+                If My.Forms.MainForm3.ResultList.Items.Count = 0 Then
+                    My.Forms.MainForm3.AutoStartCheckBox.Checked = False
                 End If
-                FormHost.AppForms.MainForm3.StatusLabel2.Text = StringResolver.ResolveString(918938222)
-                FormHost.AppForms.MainForm3.StatusLabel2.Visible = True
+                My.Forms.MainForm3.StatusLabel2.Text = StringResolver.ResolveString(918938222)
+                My.Forms.MainForm3.StatusLabel2.Visible = True
             End If
 
-            If SearchParams.UseRegex And FormHost.AppForms.MainForm3.ResultList.Items.Count > 0 Then
-                FormHost.AppForms.MainForm3.AutoStartCheckBox.Enabled = True
+            If SearchParams.UseRegex And My.Forms.MainForm3.ResultList.Items.Count > 0 Then
+                My.Forms.MainForm3.AutoStartCheckBox.Enabled = True
             End If
 
             If SearchParams.Scope = ReplaceDefaults.SearchScope.StringSearch Then
-                AppState.AddToHistory(FormHost.AppForms.MainForm3.InputKey.Text, FormHost.AppForms.MainForm3.InputKey)
+                AppState.AddToHistory(My.Forms.MainForm3.InputKey.Text, My.Forms.MainForm3.InputKey)
                 If SearchParams.IncludeSubfolders Then
-                    AppState.AddToHistory(FormHost.AppForms.MainForm3.ReplaceKeyInput.Text, FormHost.AppForms.MainForm3.ReplaceKeyInput)
+                    AppState.AddToHistory(My.Forms.MainForm3.ReplaceKeyInput.Text, My.Forms.MainForm3.ReplaceKeyInput)
                 End If
             End If
 
             If SearchParams.Scope = ReplaceDefaults.SearchScope.RegularExpression Then
-                AppState.AddToHistory(FormHost.AppForms.MainForm3.InputTwo.Text, FormHost.AppForms.MainForm3.InputTwo)
+                AppState.AddToHistory(My.Forms.MainForm3.InputTwo.Text, My.Forms.MainForm3.InputTwo)
                 If SearchParams.IncludeSubfolders Then
-                    AppState.AddToHistory(FormHost.AppForms.MainForm3.TextBoxTwo.Text, FormHost.AppForms.MainForm3.TextBoxTwo)
+                    AppState.AddToHistory(My.Forms.MainForm3.TextBoxTwo.Text, My.Forms.MainForm3.TextBoxTwo)
                 End If
             End If
 
             If SearchParams.IncludeSubfolders And Not SearchParams.LastError = String.Empty Then
-                AppState.AddToHistory(SearchParams.LastError, FormHost.AppForms.MainForm3.ContentInput)
+                AppState.AddToHistory(SearchParams.LastError, My.Forms.MainForm3.ContentInput)
             End If
 
             If SearchParams.Scope = ReplaceDefaults.SearchScope.WildcardPattern Then
-                AppState.AddToHistory(FormHost.AppForms.MainForm3.SearchInput.Text, FormHost.AppForms.MainForm3.SearchInput)
+                AppState.AddToHistory(My.Forms.MainForm3.SearchInput.Text, My.Forms.MainForm3.SearchInput)
             End If
 
             ' Tab 1 records only its own input. Other tabs record the search text, replace text
             ' and folder path of this run.
-            If FormHost.AppForms.MainForm3.MainTabs.SelectedIndex = 1 Then
-                AppState.AddToHistory(FormHost.AppForms.MainForm3.InputBox.Text, FormHost.AppForms.MainForm3.InputBox)
+            If My.Forms.MainForm3.MainTabs.SelectedIndex = 1 Then
+                AppState.AddToHistory(My.Forms.MainForm3.InputBox.Text, My.Forms.MainForm3.InputBox)
             Else
-                AppState.AddToHistory(SearchParams.SearchText, FormHost.AppForms.MainForm3.SearchBox)
-                AppState.AddToHistory(SearchParams.ReplaceText, FormHost.AppForms.MainForm3.PathInput)
-                AppState.AddToHistory(SearchParams.FolderPath, FormHost.AppForms.MainForm3.TitleInput)
+                AppState.AddToHistory(SearchParams.SearchText, My.Forms.MainForm3.SearchBox)
+                AppState.AddToHistory(SearchParams.ReplaceText, My.Forms.MainForm3.PathInput)
+                AppState.AddToHistory(SearchParams.FolderPath, My.Forms.MainForm3.TitleInput)
             End If
 
             '...................
             'Write the Clipboard
             '...................
             If SearchParams.IncludeSubfolders And SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard And SearchParams.Marker > 0 Then
-                If FormHost.AppForms.MainForm3.AutoSaveCheck.Checked Then
+                If My.Forms.MainForm3.AutoSaveCheck.Checked Then
                     Clipboard.Clear()
                 End If
 
@@ -187,8 +187,8 @@ Module ResultPresenter
                 Else
                     Clipboard.SetText(SearchParams.Log.ToString, TextDataFormat.UnicodeText)
                 End If
-                If FormHost.AppForms.ClipboardViewer.Visible Then
-                    FormHost.AppForms.ClipboardViewer.LoadClipboard()
+                If My.Forms.ClipboardViewer.Visible Then
+                    My.Forms.ClipboardViewer.LoadClipboard()
                 End If
             End If
 
@@ -196,22 +196,22 @@ Module ResultPresenter
             'Write the Scratch Pad 
             '...................
             If ((SearchParams.IncludeSubfolders And SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad) Or SearchParams.KeepBackup) And SearchParams.Marker > 0 Then
-                FormHost.AppForms.ScratchPad.ScratchPadText.AppendText(SearchParams.Log.ToString)
+                My.Forms.ScratchPad.ScratchPadText.AppendText(SearchParams.Log.ToString)
                 If SearchParams.KeepBackup Then
-                    FormHost.AppForms.ScratchPad.InstructionsLabel.Text = SearchParams.Marker & StringResolver.ResolveString(918938230)
+                    My.Forms.ScratchPad.InstructionsLabel.Text = SearchParams.Marker & StringResolver.ResolveString(918938230)
                 End If
 
-                If FormHost.AppForms.ScratchPad.Visible Then
-                    FormHost.AppForms.ScratchPad.BringToFront()
+                If My.Forms.ScratchPad.Visible Then
+                    My.Forms.ScratchPad.BringToFront()
                 Else
                     ' Showing with MainForm3 as owner keeps the scratch pad above the main form.
-                    FormHost.AppForms.ScratchPad.Show(FormHost.AppForms.MainForm3)
+                    My.Forms.ScratchPad.Show(My.Forms.MainForm3)
                 End If
             End If
 
             ' Write NewFileInFolder
             If SearchParams.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
-                AppState.AddToHistory(SearchParams.LastError, FormHost.AppForms.MainForm3.ContentInput)
+                AppState.AddToHistory(SearchParams.LastError, My.Forms.MainForm3.ContentInput)
             End If
 
             ' reset the output for the next search
@@ -220,11 +220,11 @@ Module ResultPresenter
             ' previous run's log text.
             AppState.RecentFilterOptions = SearchParams
             ' enable the controls again
-            FormHost.AppForms.MainForm3.SetControlsEnabled(True)
+            My.Forms.MainForm3.SetControlsEnabled(True)
 
             ' select the first item in the list
-            If FormHost.AppForms.MainForm3.ResultList.Items.Count > 0 Then
-                FormHost.AppForms.MainForm3.ResultList.Items.Item(0).Selected = True
+            If My.Forms.MainForm3.ResultList.Items.Count > 0 Then
+                My.Forms.MainForm3.ResultList.Items.Item(0).Selected = True
             End If
 
             AppState.ReservedFlagB = False
@@ -259,7 +259,7 @@ Module ResultPresenter
                     _logString.AppendLine(SearchParams.Rules(0).SearchString)
                     _logString.AppendLine(StringResolver.ResolveString(918922544) & SearchParams.Rules(0).Replacement)
                 Else
-                    _logString.AppendLine(FormHost.AppForms.MainForm3.LabelThree.Text)
+                    _logString.AppendLine(My.Forms.MainForm3.LabelThree.Text)
                 End If
 
                 If SearchParams.IsCancelled Then
@@ -298,10 +298,10 @@ Module ResultPresenter
         End If
 
         'if the imagelist doesn't already contain the image, add it
-        If Not FormHost.AppForms.MainForm3.IconList.Images.ContainsKey(strExt) Then
+        If Not My.Forms.MainForm3.IconList.Images.ContainsKey(strExt) Then
             Try
                 'get the icon for the file extension and add it to the imagelist
-                FormHost.AppForms.MainForm3.IconList.Images.Add(strExt, IconLoader.GetFileIcon(strExt, True, True))
+                My.Forms.MainForm3.IconList.Images.Add(strExt, IconLoader.GetFileIcon(strExt, True, True))
             Catch
                 ' Nothing was added on failure, so the next call for this extension tries to load
                 ' the icon again.
@@ -309,7 +309,7 @@ Module ResultPresenter
             End Try
         End If
 
-        Return FormHost.AppForms.MainForm3.IconList.Images.IndexOfKey(strExt)
+        Return My.Forms.MainForm3.IconList.Images.IndexOfKey(strExt)
     End Function
 
 End Module

@@ -50,9 +50,9 @@ Module SearchController
             If arguments.Source = ReplaceDefaults.SourceType.Folder Then
                 ' Values already present take precedence. The form fields fill only the ones that
                 ' are empty.
-                If arguments.SearchText = String.Empty Then arguments.SearchText = FormHost.AppForms.GetMainForm().LocationInput().Text
-                If arguments.ReplaceText = String.Empty Then arguments.ReplaceText = FormHost.AppForms.GetMainForm().PathInput().Text
-                If arguments.FolderPath = String.Empty Then arguments.FolderPath = FormHost.AppForms.GetMainForm().TitleInput().Text
+                If arguments.SearchText = String.Empty Then arguments.SearchText = My.Forms.GetMainForm().LocationInput().Text
+                If arguments.ReplaceText = String.Empty Then arguments.ReplaceText = My.Forms.GetMainForm().PathInput().Text
+                If arguments.FolderPath = String.Empty Then arguments.FolderPath = My.Forms.GetMainForm().TitleInput().Text
 
                 If arguments.SearchText = String.Empty Then
                     If Not AppState.ArgSkipPreview Then
@@ -76,7 +76,7 @@ Module SearchController
             End If
 
             If arguments.Source = ReplaceDefaults.SourceType.SingleFile Then
-                If arguments.SearchText = String.Empty Then arguments.SearchText = FormHost.AppForms.GetMainForm().GetInputBox().Text
+                If arguments.SearchText = String.Empty Then arguments.SearchText = My.Forms.GetMainForm().GetInputBox().Text
 
                 ' For a single file, SearchText holds the file path.
                 If Not IO.File.Exists(arguments.SearchText) Then
@@ -101,7 +101,7 @@ Module SearchController
             End If
 
             If arguments.Source = ReplaceDefaults.SourceType.Clipboard Then
-                If FormHost.AppForms.GetMainForm().UpdateClipboardStatus() = 0 Then
+                If My.Forms.GetMainForm().UpdateClipboardStatus() = 0 Then
                     If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939109), MsgBoxStyle.Information)
                     arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                     Exit Sub
@@ -122,22 +122,22 @@ Module SearchController
             ' Each branch below fills Destination only while it is still None, so a destination
             ' set beforehand is kept. Tabs are tried in the order log, clipboard, help.
             If arguments.IncludeSubfolders Then
-                If FormHost.AppForms.GetMainForm().MainTabs().SelectedTab Is FormHost.AppForms.GetMainForm().LogTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
-                    If FormHost.AppForms.GetMainForm().OptionTwo().Checked Then
+                If My.Forms.GetMainForm().MainTabs().SelectedTab Is My.Forms.GetMainForm().LogTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
+                    If My.Forms.GetMainForm().OptionTwo().Checked Then
                         arguments.Destination = ReplaceDefaults.PasteDestination.ReplaceFile
-                    ElseIf FormHost.AppForms.GetMainForm().OptionOne().Checked And Trim(FormHost.AppForms.GetMainForm().ContentInput().Text) = String.Empty Then
+                    ElseIf My.Forms.GetMainForm().OptionOne().Checked And Trim(My.Forms.GetMainForm().ContentInput().Text) = String.Empty Then
                         If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938904), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
                         Exit Sub
-                    ElseIf FormHost.AppForms.GetMainForm().OptionOne().Checked Then
-                        arguments.LastError = Trim(FormHost.AppForms.GetMainForm().ContentInput().Text)
-                        arguments.IsPaused = FormHost.AppForms.GetMainForm().CompressCheck().Checked
+                    ElseIf My.Forms.GetMainForm().OptionOne().Checked Then
+                        arguments.LastError = Trim(My.Forms.GetMainForm().ContentInput().Text)
+                        arguments.IsPaused = My.Forms.GetMainForm().CompressCheck().Checked
                         arguments.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
 
-                    ElseIf FormHost.AppForms.GetMainForm().GetModeRadio().Checked Then
+                    ElseIf My.Forms.GetMainForm().GetModeRadio().Checked Then
                         arguments.Destination = ReplaceDefaults.PasteDestination.NewFileName
-                        arguments.CurrentFile = FormHost.AppForms.GetMainForm().GetNameTextBox().Text
-                        arguments.OutputPath = FormHost.AppForms.GetMainForm().GetPathTextBox().Text
+                        arguments.CurrentFile = My.Forms.GetMainForm().GetNameTextBox().Text
+                        arguments.OutputPath = My.Forms.GetMainForm().GetPathTextBox().Text
                         If arguments.CurrentFile = String.Empty And arguments.OutputPath = String.Empty Then
                             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938929), MsgBoxStyle.Information)
                             arguments.Session = ReplaceDefaults.ReplaceSession.notAllowed
@@ -161,18 +161,18 @@ Module SearchController
                     End If
                 End If
 
-                If FormHost.AppForms.GetMainForm().MainTabs().SelectedTab Is FormHost.AppForms.GetMainForm().ClipboardTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
+                If My.Forms.GetMainForm().MainTabs().SelectedTab Is My.Forms.GetMainForm().ClipboardTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
                     arguments.Destination = ReplaceDefaults.PasteDestination.ClipBoard
                     If arguments.Source <> ReplaceDefaults.SourceType.Clipboard Then
                         ' The clipboard is left alone when it is also the source.
-                        If FormHost.AppForms.GetMainForm().AutoSaveCheck().Checked = True Then Clipboard.Clear()
+                        If My.Forms.GetMainForm().AutoSaveCheck().Checked = True Then Clipboard.Clear()
                     End If
                 End If
 
-                If FormHost.AppForms.GetMainForm().MainTabs().SelectedTab Is FormHost.AppForms.GetMainForm().HelpTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
+                If My.Forms.GetMainForm().MainTabs().SelectedTab Is My.Forms.GetMainForm().HelpTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
                     arguments.Destination = ReplaceDefaults.PasteDestination.ScratchPad
-                    If FormHost.AppForms.GetMainForm().ShowHiddenCheck().Checked Then
-                        FormHost.AppForms.GetScratchForm().ScratchPadText().Clear()
+                    If My.Forms.GetMainForm().ShowHiddenCheck().Checked Then
+                        My.Forms.GetScratchForm().ScratchPadText().Clear()
                     End If
                 End If
 
@@ -187,7 +187,7 @@ Module SearchController
 
 
             'Set up the Gui
-            With FormHost.AppForms.GetMainForm()
+            With My.Forms.GetMainForm()
 
                 ' The GUI is reset only after every check has passed, so a rejected run leaves the
                 ' previous results on screen.
@@ -206,23 +206,23 @@ Module SearchController
                 .ProgressLabel().Visible = True
                 .ProgressLabel().Text = String.Empty
 
-                FormHost.AppForms.GetMainForm().LogTextBox().Clear()
-                FormHost.AppForms.GetMainForm().SearchProgress().Style = ProgressBarStyle.Marquee
-                FormHost.AppForms.GetMainForm().LogTextBox().Font = AppState.PreviewFont
-                FormHost.AppForms.GetMainForm().StatusLabel().Text = String.Empty
+                My.Forms.GetMainForm().LogTextBox().Clear()
+                My.Forms.GetMainForm().SearchProgress().Style = ProgressBarStyle.Marquee
+                My.Forms.GetMainForm().LogTextBox().Font = AppState.PreviewFont
+                My.Forms.GetMainForm().StatusLabel().Text = String.Empty
 
                 ' For regex folder runs the result list is kept, because its checked items are
                 ' read below and the list is cleared only after that.
                 If Not arguments.UseRegex Then
-                    FormHost.AppForms.GetMainForm().ResultList().Items.Clear()
-                    FormHost.AppForms.GetMainForm().ResultList().Sorting = SortOrder.None
-                    FormHost.AppForms.GetMainForm().GetStatusLabelThree().Text = String.Empty
-                    FormHost.AppForms.GetMainForm().GetStatusLabelThree().Visible = False
-                    FormHost.AppForms.GetMainForm().ButtonPanel().Visible = False
-                    FormHost.AppForms.GetMainForm().AutoStartCheckBox().Checked = False
+                    My.Forms.GetMainForm().ResultList().Items.Clear()
+                    My.Forms.GetMainForm().ResultList().Sorting = SortOrder.None
+                    My.Forms.GetMainForm().GetStatusLabelThree().Text = String.Empty
+                    My.Forms.GetMainForm().GetStatusLabelThree().Visible = False
+                    My.Forms.GetMainForm().ButtonPanel().Visible = False
+                    My.Forms.GetMainForm().AutoStartCheckBox().Checked = False
                 End If
 
-                FormHost.AppForms.GetMainForm().SetControlsEnabled(False)
+                My.Forms.GetMainForm().SetControlsEnabled(False)
 
                 ' List survives for regex folder runs and non-folder sources. Folder runs without
                 ' regex reset it to NotSet below.
@@ -238,7 +238,7 @@ Module SearchController
 
                 ' Each ReDim Preserve grows the three parallel arrays by one element. With no
                 ' checked items the loop never runs and Offset and Length become 0.
-                For Each myItem As ListViewItem In FormHost.AppForms.GetMainForm().ResultList().CheckedItems
+                For Each myItem As ListViewItem In My.Forms.GetMainForm().ResultList().CheckedItems
                     ReDim Preserve ClipboardReader.l_SingleFileNamePath(myIndex)
                     ReDim Preserve ClipboardReader.l_SingleFileIndex(myIndex)
                     ReDim Preserve ClipboardReader.l_StartList(myIndex)
@@ -254,8 +254,8 @@ Module SearchController
                 arguments.Offset = myIndex
                 arguments.Length = myIndex
 
-                FormHost.AppForms.GetMainForm().ResultList().Items.Clear()
-                FormHost.AppForms.GetMainForm().ResultList().Sorting = SortOrder.None
+                My.Forms.GetMainForm().ResultList().Items.Clear()
+                My.Forms.GetMainForm().ResultList().Sorting = SortOrder.None
 
             ElseIf arguments.Source = ReplaceDefaults.SourceType.Folder Then
                 'reset it for processing
@@ -266,20 +266,20 @@ Module SearchController
             arguments.Timer = New Stopwatch
             arguments.Timer.Start()
 
-            FormHost.AppForms.GetMainForm().Thumbnail().Image = ImageResources.GetBitmap02()
+            My.Forms.GetMainForm().Thumbnail().Image = ImageResources.GetBitmap02()
 
-            FormHost.AppForms.GetMainForm().GetToolTip().SetToolTip(FormHost.AppForms.GetMainForm().Thumbnail(), StringResolver.ResolveString(918939149))
+            My.Forms.GetMainForm().GetToolTip().SetToolTip(My.Forms.GetMainForm().Thumbnail(), StringResolver.ResolveString(918939149))
 
             AppState.IsSearching = True
             AppState.RecentFilterOptions = arguments
 
             ' Started last, after all state is in place. RunWorkerAsync throws if the worker is
             ' still busy, and that lands in the catch below as OtherError.
-            FormHost.AppForms.GetMainForm().Worker().RunWorkerAsync(arguments)
+            My.Forms.GetMainForm().Worker().RunWorkerAsync(arguments)
 
         Catch ex As Exception
             ' Controls disabled above are not re-enabled on this path.
-            FormHost.AppForms.GetMainForm().Cursor = Cursors.Arrow
+            My.Forms.GetMainForm().Cursor = Cursors.Arrow
             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939164) & Err.Description, MsgBoxStyle.Exclamation)
             arguments.Session = ReplaceDefaults.ReplaceSession.OtherError
         End Try
@@ -300,8 +300,8 @@ Module SearchController
             arguments.ProcessedCount = 0
             arguments.RuleCount = 0
             arguments.IsCaseSensitive = AppState.ScanSubs
-            arguments.Scope = FormHost.AppForms.GetMainForm().GetTabControlTwo().SelectedIndex
-            arguments.ReportProgress = FormHost.AppForms.GetMainForm().ReportProgressCheck().Checked
+            arguments.Scope = My.Forms.GetMainForm().GetTabControlTwo().SelectedIndex
+            arguments.ReportProgress = My.Forms.GetMainForm().ReportProgressCheck().Checked
             arguments.Log = New StringBuilder
             arguments.Output = New StringBuilder
             arguments.ShowPreview = AppState.KeepTimeStamps
@@ -313,7 +313,7 @@ Module SearchController
 
             ' Any other index leaves Source at its previous value. Index 1 with UseRegex set does
             ' the same.
-            Select Case FormHost.AppForms.GetMainForm().GetMainTabs().SelectedIndex
+            Select Case My.Forms.GetMainForm().GetMainTabs().SelectedIndex
                 Case 0
                     arguments.Source = ReplaceDefaults.SourceType.Folder
                 Case 1
@@ -328,22 +328,22 @@ Module SearchController
 
             If arguments.Source = ReplaceDefaults.SourceType.Folder Or arguments.Source = ReplaceDefaults.SourceType.SingleFile Then
 
-                If FormHost.AppForms.GetMainForm().FilterTabs().SelectedTab Is FormHost.AppForms.GetMainForm().ExtraTab() Then
-                    arguments.ConfirmEach = FormHost.AppForms.GetMainForm().GetShowHintCheck().Checked
+                If My.Forms.GetMainForm().FilterTabs().SelectedTab Is My.Forms.GetMainForm().ExtraTab() Then
+                    arguments.ConfirmEach = My.Forms.GetMainForm().GetShowHintCheck().Checked
 
                     If arguments.ConfirmEach Then
                         arguments.SkipHidden = False
                     Else
-                        arguments.SkipHidden = FormHost.AppForms.GetMainForm().GetAutoSaveCheck().Checked
+                        arguments.SkipHidden = My.Forms.GetMainForm().GetAutoSaveCheck().Checked
                     End If
 
                 Else
                     arguments.ConfirmEach = True
                     arguments.SkipHidden = False
-                    arguments.LineCount = Convert.ToInt32(FormHost.AppForms.GetMainForm().GetTimeoutInput().Value)
+                    arguments.LineCount = Convert.ToInt32(My.Forms.GetMainForm().GetTimeoutInput().Value)
 
-                    If FormHost.AppForms.GetMainForm().GetEnableLogCheck().Checked Then
-                        arguments.ErrorCount = Convert.ToInt32(FormHost.AppForms.GetMainForm().GetLimitInput().Value)
+                    If My.Forms.GetMainForm().GetEnableLogCheck().Checked Then
+                        arguments.ErrorCount = Convert.ToInt32(My.Forms.GetMainForm().GetLimitInput().Value)
 
                         'Check the values are set OK
                         If arguments.LineCount > arguments.ErrorCount Then
@@ -361,21 +361,21 @@ Module SearchController
             If arguments.Scope = ReplaceDefaults.SearchScope.prune Then
                 ' Val reads leading digits, so "12abc" gives 12 and "abc" gives 0. With no combo
                 ' selection, RuleCount becomes 0.
-                arguments.ProcessedCount = CInt(Val(FormHost.AppForms.GetMainForm().NameInput().Text))
-                arguments.IsRunning = FormHost.AppForms.GetMainForm().EnableCheck().Checked
-                arguments.RuleCount = FormHost.AppForms.GetMainForm().FilterCombo().SelectedIndex + 1
+                arguments.ProcessedCount = CInt(Val(My.Forms.GetMainForm().NameInput().Text))
+                arguments.IsRunning = My.Forms.GetMainForm().EnableCheck().Checked
+                arguments.RuleCount = My.Forms.GetMainForm().FilterCombo().SelectedIndex + 1
             End If
 
 
             Select Case arguments.Scope
 
                 Case ReplaceDefaults.SearchScope.filter
-                    If FormHost.AppForms.GetMainForm().FindInput().Text = String.Empty Then
+                    If My.Forms.GetMainForm().FindInput().Text = String.Empty Then
                         If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939216), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
-                    If arguments.ConfirmEach AndAlso (FormHost.AppForms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or FormHost.AppForms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916561))) Then
+                    If arguments.ConfirmEach AndAlso (My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916561))) Then
                         If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939535), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
@@ -383,20 +383,20 @@ Module SearchController
                     ' A fresh single rule each time, so no flags or matcher carry over from an
                     ' earlier run.
                     ReDim arguments.Rules(0)
-                    arguments.Rules(0).Prefix = FormHost.AppForms.GetMainForm().FindInput().Text
+                    arguments.Rules(0).Prefix = My.Forms.GetMainForm().FindInput().Text
                     ' Suffix is copied before ConvertPatternForMode rewrites Prefix through ByRef,
                     ' so Suffix keeps the text as typed.
                     arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
 
-                    arguments.Rules(0).Label = FormHost.AppForms.GetMainForm().ReplaceInput().Text
+                    arguments.Rules(0).Label = My.Forms.GetMainForm().ReplaceInput().Text
                     ' Indexes above 4 also select a pattern mode. For example, index 6 gives mode
                     ' 2 (IsLiteral) and is also passed whole below as replaceCase 6.
-                    If FormHost.AppForms.GetMainForm().PageSelector().SelectedIndex > 4 Then
-                        ApplyPatternMode(arguments.Rules(0), FormHost.AppForms.GetMainForm().PageSelector().SelectedIndex - 4)
+                    If My.Forms.GetMainForm().PageSelector().SelectedIndex > 4 Then
+                        ApplyPatternMode(arguments.Rules(0), My.Forms.GetMainForm().PageSelector().SelectedIndex - 4)
                     End If
 
 
-                    If ConvertPatternForMode(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, FormHost.AppForms.GetMainForm().ConfirmCheck().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxTwo().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxThree().Checked, FormHost.AppForms.GetMainForm().PageSelector().SelectedIndex) Then
+                    If ConvertPatternForMode(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, My.Forms.GetMainForm().ConfirmCheck().Checked, My.Forms.GetMainForm().GetCheckBoxTwo().Checked, My.Forms.GetMainForm().GetCheckBoxThree().Checked, My.Forms.GetMainForm().PageSelector().SelectedIndex) Then
 
                         ' An invalid pattern makes the Regex constructor throw, and the outer
                         ' catch reports it.
@@ -407,27 +407,27 @@ Module SearchController
 
 
                 Case ReplaceDefaults.SearchScope.transform
-                    If FormHost.AppForms.GetMainForm().TransformFindInput().Text = String.Empty Then
+                    If My.Forms.GetMainForm().TransformFindInput().Text = String.Empty Then
                         If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939571), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
                     ' This check is skipped when RegExIndented is set.
                     If arguments.ConfirmEach And Not AppState.RegExIndented Then
-                        If FormHost.AppForms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or FormHost.AppForms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916561)) Then
+                        If My.Forms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916561)) Then
                             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939628), MsgBoxStyle.Information)
                             arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                             Return False
                         End If
                     End If
                     ReDim arguments.Rules(0)
-                    arguments.Rules(0).Prefix = FormHost.AppForms.GetMainForm().TransformFindInput().Text
+                    arguments.Rules(0).Prefix = My.Forms.GetMainForm().TransformFindInput().Text
                     arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
-                    arguments.Rules(0).Label = FormHost.AppForms.GetMainForm().GetTextBoxTwo().Text
+                    arguments.Rules(0).Label = My.Forms.GetMainForm().GetTextBoxTwo().Text
 
-                    ApplyPatternMode(arguments.Rules(0), FormHost.AppForms.GetMainForm().GetThemeCombo().SelectedIndex)
+                    ApplyPatternMode(arguments.Rules(0), My.Forms.GetMainForm().GetThemeCombo().SelectedIndex)
 
-                    If BuildRegexOptions(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, FormHost.AppForms.GetMainForm().GetCheckBoxFour().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxSix().Checked, FormHost.AppForms.GetMainForm().GetCheckBoxFive().Checked, False) Then
+                    If BuildRegexOptions(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, My.Forms.GetMainForm().GetCheckBoxFour().Checked, My.Forms.GetMainForm().GetCheckBoxSix().Checked, My.Forms.GetMainForm().GetCheckBoxFive().Checked, False) Then
 
                         arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).Prefix, arguments.Rules(0).Options)
                     Else
@@ -436,13 +436,13 @@ Module SearchController
 
 
                 Case ReplaceDefaults.SearchScope.prune
-                    If FormHost.AppForms.GetMainForm().SearchInput().Text = String.Empty Then
+                    If My.Forms.GetMainForm().SearchInput().Text = String.Empty Then
                         If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939412), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
                     ReDim arguments.Rules(0)
-                    arguments.Rules(0).Prefix = FormHost.AppForms.GetMainForm().SearchInput().Text
+                    arguments.Rules(0).Prefix = My.Forms.GetMainForm().SearchInput().Text
                     arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
 
                 Case ReplaceDefaults.SearchScope.changeFileNamePath

@@ -17,7 +17,7 @@ Friend Module TextSearchHelper
     Try
       ' While a search is running this only asks it to cancel. Callers get Nothing here and on the
       ' next two returns.
-      If FormHost.AppForms.MainForm.SearchWorker.IsBusy Then
+      If My.Forms.MainForm.SearchWorker.IsBusy Then
         CancelRequested = True
         Return Nothing
       End If
@@ -34,27 +34,27 @@ Friend Module TextSearchHelper
       If StartHit < 1 Then StartHit = 1
 
       If Not callingFromPreview Then
-        FormHost.AppForms.MainForm.lastResult.Clear()
-        FormHost.AppForms.MainForm.SearchCount.Text = String.Empty
-        FormHost.AppForms.MainForm.CopyToClipboard.Enabled = False
-        FormHost.AppForms.MainForm.CopyToFile.Enabled = False
-        FormHost.AppForms.MainForm.SearchCount.BackColor = Color.WhiteSmoke
+        My.Forms.MainForm.lastResult.Clear()
+        My.Forms.MainForm.SearchCount.Text = String.Empty
+        My.Forms.MainForm.CopyToClipboard.Enabled = False
+        My.Forms.MainForm.CopyToFile.Enabled = False
+        My.Forms.MainForm.SearchCount.BackColor = Color.WhiteSmoke
       End If
 
-      If FormHost.AppForms.MainForm.settings.SelectedItems.Count = 1 Then
+      If My.Forms.MainForm.settings.SelectedItems.Count = 1 Then
         AppState.ReservedFlagB = False
 
         ' Val reads non-numeric text as 0, which skips the load.
-        If Val(FormHost.AppForms.MainForm.settings.SelectedItems(0).SubItems(2).Text) > 0 Then
+        If Val(My.Forms.MainForm.settings.SelectedItems(0).SubItems(2).Text) > 0 Then
           If searchType.Source <> SourceType.Clipboard Then
             fileInfo.SourcePath = Path.Combine(
-               FormHost.AppForms.MainForm.settings.SelectedItems(0).SubItems(1).Text,
-               FormHost.AppForms.MainForm.settings.SelectedItems(0).Text
+               My.Forms.MainForm.settings.SelectedItems(0).SubItems(1).Text,
+               My.Forms.MainForm.settings.SelectedItems(0).Text
              )
 
-            FormHost.AppForms.MainForm.lastResult.Enabled = False
-            FormHost.AppForms.MainForm.Cursor = Cursors.WaitCursor
-            If FormHost.AppForms.MainForm.checkBoxDetectCharacterCode.Checked Then
+            My.Forms.MainForm.lastResult.Enabled = False
+            My.Forms.MainForm.Cursor = Cursors.WaitCursor
+            If My.Forms.MainForm.checkBoxDetectCharacterCode.Checked Then
               ' TargetPath carries the text to search, not a path.
               fileInfo.TargetPath = FileIO2.ReadBinaryFile(fileInfo.SourcePath, False)
             Else
@@ -69,17 +69,17 @@ Friend Module TextSearchHelper
           fileInfo.Operation = searchType
           ' A preview caller gets the loaded text back without the worker being started.
           If Not callingFromPreview Then
-            FormHost.AppForms.MainForm.SearchStatusIcon.Image = ImageResources.GetBitmap02()
-            FormHost.AppForms.MainForm.SearchStatusIcon.Visible = True
-            FormHost.AppForms.MainForm.SearchWorker.RunWorkerAsync(fileInfo)
+            My.Forms.MainForm.SearchStatusIcon.Image = ImageResources.GetBitmap02()
+            My.Forms.MainForm.SearchStatusIcon.Visible = True
+            My.Forms.MainForm.SearchWorker.RunWorkerAsync(fileInfo)
           End If
         End If
       End If
     Catch ex As Exception
-      FormHost.AppForms.MainForm.lastResult.Text = StringResolver.ResolveString(918919667) & ex.Message
+      My.Forms.MainForm.lastResult.Text = StringResolver.ResolveString(918919667) & ex.Message
     End Try
-    FormHost.AppForms.MainForm.lastResult.Enabled = True
-    FormHost.AppForms.MainForm.Cursor = Cursors.Default
+    My.Forms.MainForm.lastResult.Enabled = True
+    My.Forms.MainForm.Cursor = Cursors.Default
     Return (fileInfo)
   End Function
 
@@ -790,7 +790,7 @@ Friend Module TextSearchHelper
       searchType.IncludeSubfolders = True
       searchType.Recursive = True
       If searchType.Source = SourceType.Clipboard Then searchType.StatusText = Clipboard.GetText(TextDataFormat.UnicodeText)
-      FormHost.AppForms.MainForm.Cursor = Cursors.WaitCursor
+      My.Forms.MainForm.Cursor = Cursors.WaitCursor
       Dim lineNumberStarts As Integer
 
       Dim searchAllItemsInDocumentAtOnce = False
@@ -822,13 +822,13 @@ Friend Module TextSearchHelper
       Loop While searchAllItemsInDocumentAtOnce
       If searchType.Marker > 0 Then
         If showInScratchPad Then
-          If FormHost.AppForms.ScratchPadForm.Visible Then
-            FormHost.AppForms.ScratchPadForm.BringToFront()
+          If My.Forms.ScratchPadForm.Visible Then
+            My.Forms.ScratchPadForm.BringToFront()
           Else
-            FormHost.AppForms.ScratchPadForm.Show(FormHost.AppForms.MainForm)
+            My.Forms.ScratchPadForm.Show(My.Forms.MainForm)
           End If
-          FormHost.AppForms.ScratchPadForm.lastSearch.Clear()
-          FormHost.AppForms.ScratchPadForm.lastSearch.Text = searchType.Log.ToString
+          My.Forms.ScratchPadForm.lastSearch.Clear()
+          My.Forms.ScratchPadForm.lastSearch.Text = searchType.Log.ToString
         End If
         If compareInDiffApp Then
           If AppState.DiffApp <> String.Empty Then
@@ -837,7 +837,7 @@ Friend Module TextSearchHelper
             StringHelpers.LaunchWithArguments(filePath, Path.Combine(searchType.LastError, Path.GetFileName(filePath)))
           Else
             MsgBox(StringResolver.ResolveString(918919783), MsgBoxStyle.Information)
-            FormHost.AppForms.OptionsForm.ShowDialog(FormHost.AppForms.MainForm)
+            My.Forms.OptionsForm.ShowDialog(My.Forms.MainForm)
           End If
         End If
       Else
@@ -846,7 +846,7 @@ Friend Module TextSearchHelper
     Catch eX As Exception
       MsgBox(StringResolver.ResolveString(918920136) & eX.Message)
     End Try
-    FormHost.AppForms.MainForm.Cursor = Cursors.Default
+    My.Forms.MainForm.Cursor = Cursors.Default
   End Sub
 
 End Module

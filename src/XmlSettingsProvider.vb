@@ -113,7 +113,7 @@ Public NotInheritable Class XmlSettingsProvider
             Dim selectedNode As XmlNode
 
             ' Global settings sit directly under the root element. All others sit in a group
-            ' element keyed by FormHost.ComputerServices.Name.
+            ' element keyed by My.Computer.Name.
             If IsGlobal(setting) Then
                 selectedNode = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919595) & setting.Name)
                 ' If is global then there is no options group, so we only look for the name of the property.
@@ -123,7 +123,7 @@ Public NotInheritable Class XmlSettingsProvider
                     response = setting.DefaultValue.ToString()
                 End If
             Else
-                selectedNode = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919611) & FormHost.ComputerServices.Name & StringResolver.ResolveString(918926406) & setting.Name)
+                selectedNode = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919611) & My.Computer.Name & StringResolver.ResolveString(918926406) & setting.Name)
                 ' If not global then there is an options group.
                 If selectedNode IsNot Nothing Then
                     response = selectedNode.InnerText
@@ -154,7 +154,7 @@ Public NotInheritable Class XmlSettingsProvider
             If IsGlobal(setting.Property) Then
                 element = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919595) & setting.Name)
             Else
-                element = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919611) & FormHost.ComputerServices.Name & StringResolver.ResolveString(918926406) & setting.Name)
+                element = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919611) & My.Computer.Name & StringResolver.ResolveString(918926406) & setting.Name)
             End If
         Catch
             element = Nothing
@@ -176,14 +176,14 @@ Public NotInheritable Class XmlSettingsProvider
         Try
             ' The group is created once, when the lookup fails or finds nothing. Later settings of
             ' the same group reuse it.
-            groupElement = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919611) & FormHost.ComputerServices.Name)
+            groupElement = SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919611) & My.Computer.Name)
         Catch
-            groupElement = SettingsXML.CreateElement(StringResolver.ResolveString(918919622) & FormHost.ComputerServices.Name)
+            groupElement = SettingsXML.CreateElement(StringResolver.ResolveString(918919622) & My.Computer.Name)
             SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919578)).AppendChild(groupElement)
         End Try
 
         If groupElement Is Nothing Then
-            groupElement = SettingsXML.CreateElement(StringResolver.ResolveString(918919622) & FormHost.ComputerServices.Name)
+            groupElement = SettingsXML.CreateElement(StringResolver.ResolveString(918919622) & My.Computer.Name)
             SettingsXML.SelectSingleNode(StringResolver.ResolveString(918919578)).AppendChild(groupElement)
         End If
         element = SettingsXML.CreateElement(setting.Name)
