@@ -10,7 +10,7 @@ Module TextSearch
 	''' Mode 1 counts words within DistanceThreshold edits of searchWord. Mode 2 counts sound-alike
 	''' words and ignores the threshold.
 	''' </summary>
-	Public Function CountMatches(ByVal searchText As String, ByVal searchWord As String, ByVal DistanceThreshold As Integer, ByVal matchCase As Boolean, ByVal Mode As Integer) As Integer
+	Public Function CountMatches(ByVal searchText As String, ByVal searchWord As String, ByVal DistanceThreshold As Integer, ByVal exactMatches As Boolean, ByVal Mode As Integer) As Integer
 
 		Dim FuzzyMatches As Integer = 0
 		Dim textWords() As String = searchText.Split(delimiters)
@@ -26,7 +26,7 @@ Module TextSearch
 			Word = Word.ToLower
 
 			If (Word = searchWord) Then
-				If (matchCase) Then FuzzyMatches += 1
+				If (exactMatches) Then FuzzyMatches += 1
 			Else
 
 				Select Case Mode
@@ -58,7 +58,7 @@ Module TextSearch
 
 	End Function
 
-	Public Function BuildSearchExpression(ByVal searchText As String, ByVal searchWord As String, ByVal DistanceThreshold As Integer, ByVal matchCase As Boolean, ByVal Mode As Integer) As String
+	Public Function BuildSearchExpression(ByVal searchText As String, ByVal searchWord As String, ByVal DistanceThreshold As Integer, ByVal exactMatches As Boolean, ByVal Mode As Integer) As String
 
 		Dim FuzzyMatches As New System.Collections.ArrayList
 		Dim Matches As String = [String].Empty
@@ -76,7 +76,7 @@ Module TextSearch
 			Word = Word.ToLower
 
 			If (Word = searchWord) Then
-				If (matchCase) Then minDistance = 0 Else minDistance = 99
+				If (exactMatches) Then minDistance = 0 Else minDistance = 99
 			Else
 
 				Select Case Mode
