@@ -868,7 +868,6 @@ Friend Module AppState
         ElseIf fileSize = 1 Then
             ss = String_1byte
         Else
-            fileSize = CDbl(fileSize)
             For i = UBound(fileSS) To 0 Step -1
                 If fileSize >= Math.Pow(1024, i) Then
                     lb = DSFS(fileSize / (Math.Pow(1024, i))) & String_LblBracketOpen & fileSS(i)

@@ -8,7 +8,7 @@ Public NotInheritable Class EnterSubmitComboBox
 	''' </summary>
 	Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
 
-		If e.KeyChar = ChrW(CInt(Keys.Enter)) Then
+		If e.KeyChar = ChrW(Keys.Enter) Then
 			'lets KeyUp handlers react to Enter
 			MyBase.OnKeyUp(New KeyEventArgs(Keys.Enter))
 			'suppresses the default key press handling and its beep

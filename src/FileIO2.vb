@@ -96,16 +96,16 @@ Friend Module FileIO2
                 EncodingSource = StringResolver.ResolveString(918938482)
             ElseIf data(0) = &HFF And data(1) = &HFE Then
                 DetectEncoding = System.Text.Encoding.Unicode
-                EncodingSource = DetectEncoding.EncodingName.ToString
+                EncodingSource = DetectEncoding.EncodingName
             ElseIf data(0) = &HFE And data(1) = &HFF Then
                 DetectEncoding = System.Text.Encoding.BigEndianUnicode
-                EncodingSource = DetectEncoding.EncodingName.ToString
+                EncodingSource = DetectEncoding.EncodingName
             ElseIf data(0) = 0 And data(1) = 0 And data(2) = &HFE And data(3) = &HFF Then
                 DetectEncoding = New System.Text.UTF32Encoding(True, True)
-                EncodingSource = DetectEncoding.EncodingName.ToString
+                EncodingSource = DetectEncoding.EncodingName
             ElseIf data(0) = &H2B And data(1) = &H2F And data(2) = &H76 Then
                 DetectEncoding = System.Text.Encoding.UTF7
-                EncodingSource = DetectEncoding.EncodingName.ToString
+                EncodingSource = DetectEncoding.EncodingName
             Else
                 Using oStreamO As New IO.FileStream(FILE_NAME, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                     ' Without a mark, the whole file is read into memory for the UTF-8 scan.

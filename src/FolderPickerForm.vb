@@ -197,8 +197,7 @@ Public NotInheritable Class FolderPickerForm
         Dim ntd As TreeNode
         For Each sub_nt As TreeNode In nt.Nodes
             If (sub_nt.FullPath.Trim.ToUpper & "\").Replace("\\", "\") = sDir Then
-                ntd = sub_nt
-                Return ntd
+                Return sub_nt
             End If
 
             ntd = SearchDirectory(sub_nt, sDir)

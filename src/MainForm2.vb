@@ -79,7 +79,7 @@ Friend NotInheritable Class MainForm2
     Private Sub DeleteUniqueLines()
         Dim arrayData() As String = Nothing
         Dim arraySize As Integer = 0
-        Dim strCurrentLine, strMessage As String
+        Dim strCurrentLine As String
         Dim i, j, debug_RemovedLines As Integer
         Dim blFound As Boolean
         Try
@@ -138,7 +138,7 @@ Friend NotInheritable Class MainForm2
             If Not (arrayData Is Nothing) Then
                 ProgressBar.Maximum = UBound(arrayData)
                 For i = 0 To UBound(arrayData)
-                    Editor.AppendText(CStr(arrayData(i)))
+                    Editor.AppendText(arrayData(i))
                     ' The separator goes only between lines, never after the last one. For
                     ' example, "a", "b", "a" becomes "a", separator, "b", with 1 removed.
                     If (i < UBound(arrayData)) Then
@@ -149,8 +149,7 @@ Friend NotInheritable Class MainForm2
                 Next i
             End If
 
-            strMessage = CStr(debug_RemovedLines) & StringResolver.ResolveString(918893148)
-            StatusLabel.Text = strMessage
+            StatusLabel.Text = CStr(debug_RemovedLines) & StringResolver.ResolveString(918893148)
             Cursor = Cursors.Default
             ProgressBar.Visible = False
         Catch ex As System.Exception
@@ -218,8 +217,7 @@ Friend NotInheritable Class MainForm2
             strFinalText = String.Empty
             Cursor = Cursors.WaitCursor
 
-            strCurrentLine = StringResolver.ResolveString(918893533)
-            StatusLabel.Text = strCurrentLine
+            StatusLabel.Text = StringResolver.ResolveString(918893533)
             Refresh()
 
             ' Read from textbox
@@ -240,8 +238,7 @@ Friend NotInheritable Class MainForm2
             MsgBox(StringResolver.ResolveString(918893483) + ex.Message)
         End Try
         Cursor = Cursors.Default
-        strCurrentLine = StringResolver.ResolveString(918893536)
-        StatusLabel.Text = strCurrentLine
+        StatusLabel.Text = StringResolver.ResolveString(918893536)
     End Sub
 
     Private Sub RemoveExtraSpaces(ByVal strValue As String)
@@ -294,10 +291,9 @@ Friend NotInheritable Class MainForm2
     End Sub
 
     Private Sub DoEditFindAndReplace(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Editor.KeyUp
-        Dim enter_event As System.Windows.Forms.KeyEventArgs = DirectCast(e, System.Windows.Forms.KeyEventArgs)
         ' Ctrl+F typed in the editor opens the same dialog as the menu item and the toolbar
         ' button.
-        If (enter_event.KeyCode = Keys.F) And (enter_event.Control = True) Then
+        If (e.KeyCode = Keys.F) And (e.Control = True) Then
             FindAndReplaceText()
         End If
     End Sub

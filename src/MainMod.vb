@@ -494,8 +494,6 @@ Module MainMod
         suf(3) = "GB"
         suf(4) = "TB"
 
-        b = CDbl(b)
-
         ' Scans from the largest unit down and uses the first power of 1024 that does not exceed
         ' b. For example, 3,221,225,472 is at least 1024^3 but below 1024^4, so it gives "3 GB".
         ' Values between 0 and 1, and negatives, match no scale and return an empty string.

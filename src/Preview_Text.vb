@@ -44,7 +44,7 @@ Module Preview_Text
 
                     If LastSearchType = 2 Then
                         Dim FuzzyAmount As Integer = CInt(Val(RepForm.FuzzyTolCombo.Text))
-                        Dim FuzzyExact As Integer = RepForm.FuzzyMatchChk.Checked
+                        Dim FuzzyExact As Boolean = RepForm.FuzzyMatchChk.Checked
                         ' SelectedIndex is -1 when nothing is chosen, which gives 0 and so a plain
                         ' regex search in ShowPreview_File.
                         Dim FuzzyDistType As Integer = RepForm.FuzzyType.SelectedIndex + 1
@@ -164,8 +164,8 @@ Module Preview_Text
             Dim matchString2 As String = ""
             Dim StartPr, EndPr, PrevCurrMatchLineNo As Integer
 
-            StartPr = CInt(LineStart - 1)
-            EndPr = CInt(LineEnd - 1)
+            StartPr = LineStart - 1
+            EndPr = LineEnd - 1
 
             ' VB evaluates the loop bounds once on entry, so StartPr and EndPr can be reused below
             ' as Mid start and length without changing which matches are shown.
@@ -215,7 +215,7 @@ Module Preview_Text
                     Else
                         ' Takes the EndPreview characters just before the match. With index 100
                         ' and EndPreview 40, Mid starts at 61 and covers 61..100.
-                        EndPr = CInt(m.Index - (MainMod.EndPreview - 1))
+                        EndPr = m.Index - (MainMod.EndPreview - 1)
                         StartPr = MainMod.EndPreview
                     End If
 
@@ -229,8 +229,8 @@ Module Preview_Text
                 Else
                     ' PrevCurlineStart is a 0-based index and Mid is 1-based, hence the +1.
                     ' StartPr is the gap length.
-                    EndPr = CInt(PrevCurlineStart + 1)
-                    StartPr = CInt(m.Index - PrevCurlineStart)
+                    EndPr = PrevCurlineStart + 1
+                    StartPr = m.Index - PrevCurlineStart
 
                     If StartPr > 0 Then
                         HiLiteColour = False
@@ -333,7 +333,7 @@ Module Preview_Text
 
                 ' 0-based index just past this match, where the next gap or trailing context
                 ' starts.
-                PrevCurlineStart = CInt(m.Index + m.Value.Length)
+                PrevCurlineStart = m.Index + m.Value.Length
 
                 ' StopOperation is cleared at the start of ShowPreview and checked once per match.
                 If StopOperation Then

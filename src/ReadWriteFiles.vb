@@ -45,23 +45,23 @@ Optional ByRef EncName As String = "", Optional ByRef ReadError As Boolean = Fal
             file.Read(buffer, 0, 5)
             file.Close()
         Finally
-            If Not file Is Nothing Then CType(file, System.IDisposable).Dispose()
+            If Not file Is Nothing Then file.Dispose()
         End Try
         If buffer(0) = &HEF And buffer(1) = &HBB And buffer(2) = &HBF Then
             enc = System.Text.Encoding.UTF8
             EncName = "UTF8"
         ElseIf buffer(0) = &HFF And buffer(1) = &HFE Then
             enc = System.Text.Encoding.Unicode
-            EncName = enc.EncodingName.ToString
+            EncName = enc.EncodingName
         ElseIf buffer(0) = &HFE And buffer(1) = &HFF Then
             enc = System.Text.Encoding.BigEndianUnicode
-            EncName = enc.EncodingName.ToString
+            EncName = enc.EncodingName
         ElseIf buffer(0) = 0 And buffer(1) = 0 And buffer(2) = &HFE And buffer(3) = &HFF Then
             enc = New System.Text.UTF32Encoding(True, True)
-            EncName = enc.EncodingName.ToString
+            EncName = enc.EncodingName
         ElseIf buffer(0) = &H2B And buffer(1) = &H2F And buffer(2) = &H76 Then
             enc = System.Text.Encoding.UTF7
-            EncName = enc.EncodingName.ToString
+            EncName = enc.EncodingName
         Else
             Dim file1 As New System.IO.FileStream(srcFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
             Try
@@ -82,7 +82,7 @@ Optional ByRef EncName As String = "", Optional ByRef ReadError As Boolean = Fal
                     EncName = "ANSI"
                 End If
             Finally
-                If Not file1 Is Nothing Then CType(file1, System.IDisposable).Dispose()
+                If Not file1 Is Nothing Then file1.Dispose()
             End Try
         End If
         Return enc

@@ -79,7 +79,7 @@ Friend Class RegExLibFrm
             If RegExList.Items.Count > 0 And RegExList.SelectedItems.Count > 0 Then
                 Dim SelStr As String = RegExList.SelectedItems(0).Text
                 If SelStr <> "" Then
-                    GetXMLItem((SelStr))
+                    GetXMLItem(SelStr)
                 End If
                 If RegExList.SelectedItems.Count > 1 Then
                     lvButtons_H1.Text = "Batch All Selected"
@@ -179,7 +179,7 @@ Friend Class RegExLibFrm
         If RegExList.Items.Count > 0 And RegExList.SelectedItems.Count = 1 Then
             Dim SelStr As String = RegExList.SelectedItems(0).Text
             If SelStr <> "" Then
-                GetXMLItem((SelStr))
+                GetXMLItem(SelStr)
                 ' The item is reloaded from the file first, so unsaved edits in the boxes are
                 ' replaced before the values are handed back.
                 RegExSel = REtxt.Text
@@ -428,7 +428,7 @@ Friend Class RegExLibFrm
                 Loop
                 F.Close()
             Finally
-                If Not F Is Nothing Then DirectCast(F, IDisposable).Dispose()
+                If Not F Is Nothing Then F.Dispose()
             End Try
             myDoc.Save(XMLLib)
             ' The library is saved once after all lines are read. A read error before this point

@@ -142,15 +142,13 @@ Friend Class RegExTestFrm
 
                 Case 1  'Matches (Text)
 
-                    Dim dummyReplace As String = ""
-                    Preview_Text.ShowPreview_File(instring, dummyReplace, findstring, regexoptions, True, MatchTxtRTB, False, "", 0, 0, True)
+                    Preview_Text.ShowPreview_File(instring, "", findstring, regexoptions, True, MatchTxtRTB, False, "", 0, 0, True)
 
 
                 Case 2  'Replacements Per Match
 
                     'use dummy replace text so all matches show replacement preview
-                    Dim dummyReplace As String = ""
-                    Preview_Text.ShowPreview_File(instring, dummyReplace, findstring, regexoptions, True, RRes, True, replacestring, 0, 0, True)
+                    Preview_Text.ShowPreview_File(instring, "", findstring, regexoptions, True, RRes, True, replacestring, 0, 0, True)
 
                 Case 3  'Full Text with Replacements
 

@@ -448,7 +448,7 @@ Partial Friend Class RepForm
 
             With FolderBrowserDialog1
                 .Description = "Please select base folder for search:"
-                .SelectedPath = StartDir.Text.ToString
+                .SelectedPath = StartDir.Text
                 .ShowNewFolderButton = False
                 .ShowDialog()
             End With

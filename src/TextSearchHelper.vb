@@ -286,7 +286,7 @@ Friend Module TextSearchHelper
                   For resultLoop = 0 To results.Count - 1
                     matchesShown = matchesShown + 1
                     If matchesShown >= StartHit Then
-                      result = CType(CObj(results(resultLoop)), System.Text.RegularExpressions.Match)
+                      result = results(resultLoop)
                       colorItemFixed = positionOfLastMatchEnd + 1
                       itemSize = result.Index - positionOfLastMatchEnd
                       If itemSize > 0 Then
@@ -438,7 +438,7 @@ Friend Module TextSearchHelper
           ' StartHit and HitLimit are 1-based counts, so the loop runs from StartHit-1 to
           ' HitLimit-1. It does not run at all when StartHit is greater than HitLimit.
           For resultLoop = StartHit - 1 To HitLimit - 1
-            result = CType(CObj(results(resultLoop)), System.Text.RegularExpressions.Match)
+            result = results(resultLoop)
             lineNumbers = StringHelpers.CountLinesBefore(fileContents, result.Index)
             If firstLineWithResult = 0 Then firstLineWithResult = lineNumbers
             If lineNumbers > lineNumberNeeded Then
@@ -791,7 +791,6 @@ Friend Module TextSearchHelper
       searchType.Recursive = True
       If searchType.Source = SourceType.Clipboard Then searchType.StatusText = Clipboard.GetText(TextDataFormat.UnicodeText)
       My.Forms.MainForm.Cursor = Cursors.WaitCursor
-      Dim lineNumberStarts As Integer
 
       Dim searchAllItemsInDocumentAtOnce = False
       If searchType.IsDirty Then
@@ -810,8 +809,6 @@ Friend Module TextSearchHelper
         searchType.LastError = Path.GetTempPath()
       End If
       Do
-        lineNumberStarts = searchType.MatchCount
-        searchType.MatchCount = lineNumberStarts
         searchType.Marker += SearchEngine.SearchFile(filePath, searchType, False)
         ' Each further rule is run against the file until ApplyOptions reports no more, and Depth
         ' is reset for each pass.

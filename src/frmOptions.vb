@@ -73,8 +73,8 @@ Partial Friend Class frmOptions
 				.Insert(1, "ANSI")
 				.Insert(2, "UTF8")
 				.Insert(3, "UTF8 (No BOM)")
-				.Insert(4, System.Text.Encoding.Unicode.EncodingName.ToString)
-				.Insert(5, System.Text.Encoding.BigEndianUnicode.EncodingName.ToString)
+				.Insert(4, System.Text.Encoding.Unicode.EncodingName)
+				.Insert(5, System.Text.Encoding.BigEndianUnicode.EncodingName)
 			End With
 
 			' If the index is outside 0 to 5, SelectedIndex throws and the Catch shows the message
