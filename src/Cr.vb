@@ -152,7 +152,7 @@ End Class
 Public Module StringHelpers
 
 
-    Private ReadOnly Delimiters() As String = {Chr(13) & Chr(10), Chr(13), Chr(10)}
+    Private ReadOnly Delimiters() As String = {vbCrLf, vbCr, vbLf}
 
     'Get lines
     Public Function SplitOnLineBreaks(ByVal Text As String) As String()

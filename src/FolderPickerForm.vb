@@ -37,7 +37,7 @@ Public NotInheritable Class FolderPickerForm
                 If Dir.Length > 0 AndAlso Not SelectFolder(Dir) Then
                     If Dir.Length > 2 AndAlso Dir.Substring(0, 2) = "\\" Then
                         'Network shared resource
-                        AddFolderNode(Dir, 4)
+                        AddFolderNode(Dir, IO.DriveType.Network)
                         SelectFolder(Dir)
                     End If
                 End If

@@ -36,8 +36,7 @@ Public Class FolderViewer
                     If Not CheckIfPrensent(cd) Then
                         If cd.Length > 2 Then
                             If cd.Substring(0, 2) = My.Resources.id_440681001 Then
-                                ' 4 is the image index a DriveType.Network drive gets.
-                                LoadFolderTree(cd, 4)
+                                LoadFolderTree(cd, DriveType.Network)
                                 CheckIfPrensent(cd)
                             End If
                         End If

@@ -8,7 +8,7 @@ Public Class MyComboBox
 
     Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' Enter arrives as a carriage return; KeyPress handlers never receive it.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             MyBase.OnKeyUp(New KeyEventArgs(Keys.Enter))
             suppressEnterKeyUp = True
             e.Handled = True

@@ -144,7 +144,7 @@ Friend Class ScratchPadFrm
                     ExtTxt.AppendText(NewUpdatesList(cnt))
                     '        For Lines API
                     If cnt < UBound(NewUpdatesList) Then
-                        ExtTxt.AppendText(Chr(13) & Chr(10))
+                        ExtTxt.AppendText(vbCrLf)
                     End If
                     ToolStripProgressBar1.PerformStep()
                 Next
