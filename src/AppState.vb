@@ -870,7 +870,7 @@ Friend Module AppState
         Else
             For i = UBound(fileSS) To 0 Step -1
                 If fileSize >= Math.Pow(1024, i) Then
-                    lb = DSFS(fileSize / (Math.Pow(1024, i))) & String_LblBracketOpen & fileSS(i)
+                    lb = ThreeNonZeroDigits(fileSize / (Math.Pow(1024, i))) & String_LblBracketOpen & fileSS(i)
                     Exit For
                 End If
             Next
@@ -885,7 +885,7 @@ Friend Module AppState
     ''' values of 100 and above are rounded to an integer, values of 10 and above use
     ''' String_FormatNumOne, and smaller values use String_FormatNumTwo.
     ''' </summary>
-    Private Function DSFS(ByVal ls As Double) As String
+    Private Function ThreeNonZeroDigits(ByVal ls As Double) As String
         Dim size As String
         Dim li As Integer
 
@@ -1049,16 +1049,15 @@ Friend Module AppState
 
         Try
 
-            ' Despite their names, Length holds the upper bound and LastIdx the lower bound, so
             ' UBnd is the element count minus one for a zero-based array.
-            Dim Length As Integer = arr.GetUpperBound(0)
+            Dim UpperIdx As Integer = arr.GetUpperBound(0)
 
-            Dim LastIdx As Integer = arr.GetLowerBound(0)
-            Dim UBnd As Integer = Length - LastIdx
+            Dim LowerIdx As Integer = arr.GetLowerBound(0)
+            Dim UBnd As Integer = UpperIdx - LowerIdx
 
             ' An out-of-range Index is caught below like any other failure and only shows a
             ' message.
-            If Index < LastIdx OrElse Index > Length Then Throw New ArgumentOutOfRangeException(String.Format("index should be between {0} and {1}", LastIdx, Length))
+            If Index < LowerIdx OrElse Index > UpperIdx Then Throw New ArgumentOutOfRangeException(String.Format("index should be between {0} and {1}", LowerIdx, UpperIdx))
 
             ' This is sized one item shorter than arr. With five items the bounds are 0 to 4, UBnd
             ' is 4, and NewArray(3) holds four items. A single item gives NewArray(-1), which is
@@ -1068,8 +1067,8 @@ Friend Module AppState
             Array.Copy(arr, 0, NewArray, 0, Index)
 
             ' With five items and Index 2, the first copy takes items 0 and 1. This copy takes
-            ' Length - Index = 2 items, starting at 3, into slots 2 and 3.
-            Array.Copy(arr, Index + 1, NewArray, Index, Length - Index)
+            ' UpperIdx - Index = 2 items, starting at 3, into slots 2 and 3.
+            Array.Copy(arr, Index + 1, NewArray, Index, UpperIdx - Index)
 
             ' arr is replaced only after both copies succeed, so a failure leaves it unchanged.
             arr = NewArray

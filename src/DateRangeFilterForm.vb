@@ -63,12 +63,12 @@ Public NotInheritable Class DateRangeFilterForm
     End Sub
 
     ''' <summary>
-    ''' Resets the time of day on the passed date: the start of the day when _asyearstart is True,
+    ''' Resets the time of day on the passed date: the start of the day when _asdaystart is True,
     ''' or 23:59:59 otherwise. When a property such as .Value is passed here, VB copies the new date
     ''' back into that property after the call.
     ''' </summary>
-    Private Sub ReconstructDate(ByRef _datetopass As Date, ByVal _asyearstart As Boolean)
-        If _asyearstart Then
+    Private Sub ReconstructDate(ByRef _datetopass As Date, ByVal _asdaystart As Boolean)
+        If _asdaystart Then
             _datetopass = New Date(_datetopass.Year, _datetopass.Month, _datetopass.Day, 0, 0, 0)
         Else
             _datetopass = New Date(_datetopass.Year, _datetopass.Month, _datetopass.Day, 23, 59, 59)

@@ -33,11 +33,11 @@ Public Class FolderViewer
             For Each path As String In paths
                 cd = Trim(path)
                 If cd.Length > 0 Then
-                    If Not CheckIfPrensent(cd) Then
+                    If Not SelectFolder(cd) Then
                         If cd.Length > 2 Then
                             If cd.Substring(0, 2) = My.Resources.id_440681001 Then
                                 LoadFolderTree(cd, DriveType.Network)
-                                CheckIfPrensent(cd)
+                                SelectFolder(cd)
                             End If
                         End If
                     End If
@@ -73,7 +73,7 @@ Public Class FolderViewer
     End Sub
 
     ''' <summary>
-    ''' Checks set by CheckIfPrensent also arrive here, so cs includes the preselected folders.
+    ''' Checks set by SelectFolder also arrive here, so cs includes the preselected folders.
     ''' </summary>
     Private Sub MyTreeView_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles MyTreeView.AfterCheck
         If e.Node.Checked Then
@@ -145,7 +145,7 @@ Public Class FolderViewer
         Next
     End Sub
 
-    Private Function CheckIfPrensent(ByVal selPath As String) As Boolean
+    Private Function SelectFolder(ByVal selPath As String) As Boolean
         Dim ok As Boolean = False
         Dim key As String = String.Empty
 

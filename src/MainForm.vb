@@ -312,12 +312,12 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
-        Removeablable()
+        RemoveSelectedTasks()
         renumerateFirstColumn()
     End Sub
 
     Private Sub btnDuplicate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDuplicate.Click
-        MenuSort()
+        DuplicateSelectedTasks()
         renumerateFirstColumn()
     End Sub
 
@@ -339,7 +339,7 @@ Friend NotInheritable Class MainForm
 
         ' Delete removes the selection like the Remove button.
         If e.KeyCode = Keys.Delete Then
-            Removeablable()
+            RemoveSelectedTasks()
             renumerateFirstColumn()
         End If
 
@@ -504,7 +504,7 @@ Friend NotInheritable Class MainForm
     ''' selection is plain text the boxes are hidden.
     ''' </summary>
     Private Sub showMultiSelectionData()
-        Dim selectiedItemsData(5) As Integer
+        Dim optionCounts(5) As Integer
         Dim readItemCount As Integer = 0
 
         For Each lvSelected As ListViewItem In lvTasks.SelectedItems
@@ -514,51 +514,51 @@ Friend NotInheritable Class MainForm
                 Dim variations As String = lvSelected.SubItems(4).Text
 
                 If variations.Contains("a") Then
-                    selectiedItemsData(0) += 1
+                    optionCounts(0) += 1
                 End If
                 If variations.Contains("w") Then
-                    selectiedItemsData(1) += 1
+                    optionCounts(1) += 1
                 End If
                 If variations.Contains("d") Then
-                    selectiedItemsData(2) += 1
+                    optionCounts(2) += 1
                 End If
                 If variations.Contains("m") Then
-                    selectiedItemsData(3) += 1
+                    optionCounts(3) += 1
                 End If
                 If variations.Contains("s") Then
-                    selectiedItemsData(4) += 1
+                    optionCounts(4) += 1
                 End If
                 If variations.Contains("c") Then
-                    selectiedItemsData(5) += 1
+                    optionCounts(5) += 1
                 End If
             End If
         Next
 
         If readItemCount > 0 Then
-            If selectiedItemsData(0) = 0 Then
+            If optionCounts(0) = 0 Then
                 cbWordBegining.CheckState = CheckState.Unchecked
             Else
-                If selectiedItemsData(0) < readItemCount Then
+                If optionCounts(0) < readItemCount Then
                     cbWordBegining.CheckState = CheckState.Indeterminate
                 Else
                     cbWordBegining.CheckState = CheckState.Checked
                 End If
             End If
 
-            If selectiedItemsData(1) = 0 Then
+            If optionCounts(1) = 0 Then
                 cbWholeWord.CheckState = CheckState.Unchecked
             Else
-                If selectiedItemsData(1) < readItemCount Then
+                If optionCounts(1) < readItemCount Then
                     cbWholeWord.CheckState = CheckState.Indeterminate
                 Else
                     cbWholeWord.CheckState = CheckState.Checked
                 End If
             End If
 
-            If selectiedItemsData(2) = 0 Then
+            If optionCounts(2) = 0 Then
                 cbAllVariations.CheckState = CheckState.Unchecked
             Else
-                If selectiedItemsData(2) < readItemCount Then
+                If optionCounts(2) < readItemCount Then
                     cbAllVariations.CheckState = CheckState.Indeterminate
                 Else
                     cbAllVariations.CheckState = CheckState.Checked
@@ -566,30 +566,30 @@ Friend NotInheritable Class MainForm
             End If
 
             ' Inverted for "m": all having it means match case Unchecked.
-            If selectiedItemsData(3) = 0 Then
+            If optionCounts(3) = 0 Then
                 cbMatchCase.CheckState = CheckState.Checked
             Else
-                If selectiedItemsData(3) < readItemCount Then
+                If optionCounts(3) < readItemCount Then
                     cbMatchCase.CheckState = CheckState.Indeterminate
                 Else
                     cbMatchCase.CheckState = CheckState.Unchecked
                 End If
             End If
 
-            If selectiedItemsData(4) = 0 Then
+            If optionCounts(4) = 0 Then
                 cbSkipControl.CheckState = CheckState.Unchecked
             Else
-                If selectiedItemsData(4) < readItemCount Then
+                If optionCounts(4) < readItemCount Then
                     cbSkipControl.CheckState = CheckState.Indeterminate
                 Else
                     cbSkipControl.CheckState = CheckState.Checked
                 End If
             End If
 
-            If selectiedItemsData(5) = 0 Then
+            If optionCounts(5) = 0 Then
                 cbMatchCharacters.CheckState = CheckState.Unchecked
             Else
-                If selectiedItemsData(5) < readItemCount Then
+                If optionCounts(5) < readItemCount Then
                     cbMatchCharacters.CheckState = CheckState.Indeterminate
                 Else
                     cbMatchCharacters.CheckState = CheckState.Checked
@@ -608,7 +608,7 @@ Friend NotInheritable Class MainForm
     ''' order, and the copies become the selection. Example: tasks 1 and 3 selected gives copies at
     ''' 4 and 5.
     ''' </summary>
-    Private Sub MenuSort()
+    Private Sub DuplicateSelectedTasks()
         isFormLoadAllowItemCallFromControls = True
 
         Try
@@ -642,7 +642,7 @@ Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub Removeablable()
+    Private Sub RemoveSelectedTasks()
         ' Keeps the check handlers quiet while items leave the list.
         isFormLoadAllowItemCallFromControls = True
 
@@ -1215,7 +1215,7 @@ Friend NotInheritable Class MainForm
                 cntActionIndex = cmbActionType.SelectedIndex
                 actionMenuData = AppState.Sessions.VariationProperty(cntActionIndex)
 
-                Dim Renamed As String = String.Empty
+                Dim findText As String = String.Empty
                 changeTypeText = String.Empty
                 Dim note As String = String.Empty
 
@@ -1226,7 +1226,7 @@ Friend NotInheritable Class MainForm
                         Exit Sub
                     End If
 
-                    Renamed = txtFind.Text
+                    findText = txtFind.Text
                     changeTypeText = txtReplace.Text
                     variations = ReadLvsiProperty(String.Empty)
                     changeType = cmbSelectNumber.SelectedIndex
@@ -1273,7 +1273,7 @@ Friend NotInheritable Class MainForm
                     isFormLoadAllowItemCallFromControls = True
                     newLvsi = New ListViewItem
                     newLvsi.SubItems.Add(actionMenuData.VariationName)
-                    newLvsi.SubItems.Add(Renamed)
+                    newLvsi.SubItems.Add(findText)
                     Dim lvsi2 As New ListViewItem.ListViewSubItem(newLvsi, changeTypeText) With {.Tag = changeType}
                     newLvsi.SubItems.Add(lvsi2)
                     newLvsi.SubItems.Add(variations)
@@ -1308,7 +1308,7 @@ Friend NotInheritable Class MainForm
                 Else
                     selectedLVSI = lvTasks.SelectedItems(0)
                     selectedLVSI.SubItems(1).Text = actionMenuData.VariationName
-                    selectedLVSI.SubItems(2).Text = Renamed
+                    selectedLVSI.SubItems(2).Text = findText
                     selectedLVSI.SubItems(3).Text = changeTypeText
                     selectedLVSI.SubItems(3).Tag = changeType
                     selectedLVSI.SubItems(4).Text = variations
@@ -1782,7 +1782,7 @@ Friend NotInheritable Class MainForm
     Friend Shared Function BuildRegexOptions(ByRef myPattern As String, _
                                 ByRef myReplaceString As String, _
                                 ByRef optionsCombination As RegexOptions, _
-                                ByVal ignoreCaseCheck As Boolean, _
+                                ByVal matchCaseCheck As Boolean, _
                                 ByVal singleLineCheck As Boolean, _
                                 ByVal multiLineCheck As Boolean, _
                                 ByVal usingGlobalString As Boolean) As Boolean
@@ -1793,7 +1793,7 @@ Friend NotInheritable Class MainForm
 
         ' The flag is inverted: IgnoreCase is added when the box is unchecked. For example, False,
         ' True, False gives Compiled Or IgnoreCase Or Singleline.
-        If Not ignoreCaseCheck Then
+        If Not matchCaseCheck Then
             optionsCombination = optionsCombination Or RegexOptions.IgnoreCase 'insensitive case
         End If
 

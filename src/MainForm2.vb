@@ -76,14 +76,14 @@ Friend NotInheritable Class MainForm2
     End Sub
 
     ' Extract unique lines
-    Private Sub DeleteUniqueLines()
+    Private Sub DeleteDuplicateLines()
         Dim arrayData() As String = Nothing
         Dim arraySize As Integer = 0
         Dim strCurrentLine As String
-        Dim i, j, debug_RemovedLines As Integer
+        Dim i, j, RemovedLines As Integer
         Dim blFound As Boolean
         Try
-            debug_RemovedLines = 0
+            RemovedLines = 0
             Cursor = Cursors.WaitCursor
 
             ' Updates progress bar
@@ -110,7 +110,7 @@ Friend NotInheritable Class MainForm2
                     For j = 0 To arraySize - 1 Step 1
                         If (arrayData(j) = strCurrentLine) Then
                             blFound = False
-                            debug_RemovedLines = debug_RemovedLines + 1
+                            RemovedLines = RemovedLines + 1
                             Exit For
                         End If
                     Next j
@@ -149,7 +149,7 @@ Friend NotInheritable Class MainForm2
                 Next i
             End If
 
-            StatusLabel.Text = CStr(debug_RemovedLines) & StringResolver.ResolveString(918893148)
+            StatusLabel.Text = CStr(RemovedLines) & StringResolver.ResolveString(918893148)
             Cursor = Cursors.Default
             ProgressBar.Visible = False
         Catch ex As System.Exception
@@ -256,7 +256,7 @@ Friend NotInheritable Class MainForm2
         End Try
     End Sub
 
-    Private Sub ChangeCaseSelectedText(ByVal blToUpperCase As Boolean)
+    Private Sub ChangeCaseAllText(ByVal blToUpperCase As Boolean)
         Try
             With Editor
                 ' The whole text is selected first, so this changes the case of everything, not
@@ -320,14 +320,14 @@ Friend NotInheritable Class MainForm2
 
     Private Sub DoConvertToUppercase(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpperCaseMenuItem.Click
         Try
-            Dim debug_Start As Integer
-            Dim debug_Length As Integer
+            Dim SelStart As Integer
+            Dim SelLength As Integer
             ' Assigning SelectedText collapses the selection, so the start and length are saved
             ' here and the same range is selected again afterwards.
-            debug_Start = Editor.SelectionStart
-            debug_Length = Editor.SelectionLength
+            SelStart = Editor.SelectionStart
+            SelLength = Editor.SelectionLength
             Editor.SelectedText = Editor.SelectedText.ToUpper
-            Editor.Select(debug_Start, debug_Length)
+            Editor.Select(SelStart, SelLength)
         Catch ex As System.Exception
             MsgBox(ex.Message)
         End Try
@@ -335,12 +335,12 @@ Friend NotInheritable Class MainForm2
 
     Private Sub DoConvertToLowercase(ByVal sender As Object, ByVal e As System.EventArgs) Handles LowerCaseMenuItem.Click
         Try
-            Dim debug_Start As Integer
-            Dim debug_Length As Integer
-            debug_Start = Editor.SelectionStart
-            debug_Length = Editor.SelectionLength
+            Dim SelStart As Integer
+            Dim SelLength As Integer
+            SelStart = Editor.SelectionStart
+            SelLength = Editor.SelectionLength
             Editor.SelectedText = Editor.SelectedText.ToLower
-            Editor.Select(debug_Start, debug_Length)
+            Editor.Select(SelStart, SelLength)
         Catch ex As System.Exception
             MsgBox(ex.Message)
         End Try
@@ -381,7 +381,7 @@ Friend NotInheritable Class MainForm2
         Try
             Select Case OperationBox.SelectedIndex
                 Case 0
-                    Call DeleteUniqueLines()
+                    Call DeleteDuplicateLines()
                 Case 1
                     Call RemoveSpacesExtraSpaces()
                 Case 2
@@ -389,9 +389,9 @@ Friend NotInheritable Class MainForm2
                 Case 3
                     Call ReadSortDataFromText(True)
                 Case 4
-                    Call ChangeCaseSelectedText(True)
+                    Call ChangeCaseAllText(True)
                 Case 5
-                    Call ChangeCaseSelectedText(False)
+                    Call ChangeCaseAllText(False)
                 Case 6
                     Call RemoveExtraSpaces(String.Empty)
                 Case 7

@@ -92,7 +92,7 @@ Module PathLogger
             ReDim aFilenames(0)
             ReDim aPointers(0)
 
-            Dim hFiles1 As Integer = 0
+            Dim EntriesSinceRefresh As Integer = 0
             Dim fData As New WIN32_FIND_DATA
             ' aFolders acts as a queue. New subfolders are appended at the end while pFolder walks
             ' forward, so folders are scanned breadth-first until pFolder passes the last entry.
@@ -154,14 +154,14 @@ Module PathLogger
                                         hFiles += 1
                                     End If
                                 End If
-                                hFiles1 += 1
+                                EntriesSinceRefresh += 1
                                 ' Every 100 entries (folders and files both count) the status text
                                 ' is refreshed. DoEvents lets the UI process a stop request, which
                                 ' ends the inner loop.
-                                If hFiles1 = 100 Then
+                                If EntriesSinceRefresh = 100 Then
                                     RepForm.ToolStripStatusLabel1.Text = "Building File List. Found " & hFiles & " Files..."
                                     Application.DoEvents()
-                                    hFiles1 = 0
+                                    EntriesSinceRefresh = 0
                                 End If
                             Loop While FindNextFileW(hFile, fData) And Not StopOperation
                         Catch ex As Exception

@@ -40,7 +40,7 @@ Module Preview_Text
                         t = ReadWriteFiles.ReadTextFile3(e)
                     End If
 
-                    Dim TotalHits As Integer = 0
+                    Dim FirstMatchLineNo As Integer = 0
 
                     If LastSearchType = 2 Then
                         Dim FuzzyAmount As Integer = CInt(Val(RepForm.FuzzyTolCombo.Text))
@@ -48,19 +48,19 @@ Module Preview_Text
                         ' SelectedIndex is -1 when nothing is chosen, which gives 0 and so a plain
                         ' regex search in ShowPreview_File.
                         Dim FuzzyDistType As Integer = RepForm.FuzzyType.SelectedIndex + 1
-                        TotalHits = ShowPreview_File(t, e, LastMatched, Nothing, False, RepForm.RTB1, False, "", FuzzyDistType, FuzzyAmount, FuzzyExact)
+                        FirstMatchLineNo = ShowPreview_File(t, e, LastMatched, Nothing, False, RepForm.RTB1, False, "", FuzzyDistType, FuzzyAmount, FuzzyExact)
                     Else
                         ' With no new pattern, re-run the last search with its stored options and
                         ' no replacement text.
                         If FindText = "" Then
-                            TotalHits = ShowPreview_File(t, e, LastMatched, LastRXOpts, False, RepForm.RTB1)
+                            FirstMatchLineNo = ShowPreview_File(t, e, LastMatched, LastRXOpts, False, RepForm.RTB1)
                         Else
-                            TotalHits = ShowPreview_File(t, e, FindText, RXOpts, False, RepForm.RTB1, True, RepText)
+                            FirstMatchLineNo = ShowPreview_File(t, e, FindText, RXOpts, False, RepForm.RTB1, True, RepText)
                         End If
                     End If
 
                     ' Stores the first match's line number for that file.
-                    RepForm.ListView1.SelectedItems(0).SubItems(2).Tag = TotalHits
+                    RepForm.ListView1.SelectedItems(0).SubItems(2).Tag = FirstMatchLineNo
 
                     t = ""
                     RepForm.RTB1.SelectionStart = 0
@@ -99,7 +99,7 @@ Module Preview_Text
 
         Dim ERE As New Regex(RegExp, RegExOpts)
         Dim ERM As MatchCollection = ERE.Matches(FileText)
-        Dim TotalHits As Integer = 0
+        Dim FirstMatchLineNo As Integer = 0
 
         If ERM.Count < 1 Then
         Else
@@ -177,10 +177,10 @@ Module Preview_Text
                 ' length, plus one. With "ab\r\ncd\r\n" before the match, (8 - 4) / 2 + 1 = 3.
                 Dim CurrMatchLineNo As Integer = CInt((Strings.Len(s1) - Strings.Len(Replace(s1, LineSep, ""))) / LineSepLen + 1)
 
-                ' The returned value is the line number of the first shown match, not a count; it
+                ' The returned value is the line number of the first shown match; it
                 ' is 0 when nothing matched.
-                If TotalHits = 0 Then
-                    TotalHits = CurrMatchLineNo
+                If FirstMatchLineNo = 0 Then
+                    FirstMatchLineNo = CurrMatchLineNo
                 End If
 
                 If CurrMatchLineNo > PrevCurrMatchLineNo Then
@@ -350,7 +350,7 @@ Module Preview_Text
             RTB.SelectedText = MatchString & vbCrLf & vbCrLf
 
         End If
-        Return TotalHits
+        Return FirstMatchLineNo
     End Function
 
     Private Function CurlineOnly(ByRef s As String, Optional ByRef DirLeft As Boolean = False) As String

@@ -192,7 +192,7 @@ Module Process
                 RepForm.ListView1.Items.Clear()
                 RepForm.ListView1.Sorting = SortOrder.None
             End If
-            RepForm.DisableControls(False)
+            RepForm.SetControlsEnabled(False)
             RepForm.Cursor = Cursors.WaitCursor
             RepForm.Refresh()
 
@@ -234,7 +234,7 @@ Module Process
                 End If
             End If
             If PathLogger.aFilenames Is Nothing Then
-                RepForm.DisableControls(True)
+                RepForm.SetControlsEnabled(True)
                 RepForm.Cursor = Cursors.Default
                 '----- exit if no files were found
                 Exit Sub
@@ -315,14 +315,14 @@ Module Process
             If StopOperation = True And RepChkStatus > 0 Then
                 Rep = False
             End If
-            Dim sFiles, ResultMessage, Modercation As String
+            Dim sFiles, ResultMessage, CacheNote As String
             If FileCount <> 1 Then sFiles = "s" Else sFiles = ""
-            Modercation = ""
-            If get_cache Then Modercation = " (Using Cached file list)"
+            CacheNote = ""
+            If get_cache Then CacheNote = " (Using Cached file list)"
             If Rep = True Then
                 ' cnt counts every list entry visited, including skipped ones.
                 ResultMessage = cnt & " files searched, " & TotalMatchCount & " occurrences changed in " & FileCount & " file" & sFiles
-                RepForm.ToolStripStatusLabel1.Text = ResultMessage & Modercation
+                RepForm.ToolStripStatusLabel1.Text = ResultMessage & CacheNote
                 LastMatched = FindReplace.AddEscapeChars(rTerm(1))
                 If StopOperation = True Then
                     MsgBox("Replace operation stopped. Any replacements already made will not be undone.")
@@ -332,7 +332,7 @@ Module Process
                 MsgBox(ResultMessage, MsgBoxStyle.Information, "Replace Operation Complete")
             Else
                 ResultMessage = cnt & " files searched, " & TotalMatchCount & " occurrences found in " & FileCount & " file" & sFiles
-                RepForm.ToolStripStatusLabel1.Text = ResultMessage & Modercation
+                RepForm.ToolStripStatusLabel1.Text = ResultMessage & CacheNote
                 If StopOperation = True Then MsgBox("Search operation stopped.")
             End If
 
@@ -371,7 +371,7 @@ Module Process
             If TotalMatchCount > 0 And Extract = True Then ScratchPadFrm.ToolStripStatusLabel1.Text = _
                 TotalMatchCount & " items extracted to scratchpad."
             RepForm.Cursor = Cursors.Arrow
-            RepForm.DisableControls(True)
+            RepForm.SetControlsEnabled(True)
             RepForm.ProgressBar1.Value = 0
             Exit Sub
         Catch ex As Exception

@@ -72,7 +72,7 @@ Friend Class RegExTestFrm
             End If
 
             Dim regexmatches As MatchCollection
-            Dim regex_Renamed As Regex
+            Dim regexMatcher As Regex
 
             Dim regexoptions As RegexOptions
 
@@ -114,8 +114,8 @@ Friend Class RegExTestFrm
 
             ' An invalid pattern throws here and the message appears in foundlbl. ECMAScript
             ' together with Dot Matches Newline (Singleline) is also rejected by Regex.
-            regex_Renamed = New Regex(findstring, regexoptions)
-            regexmatches = regex_Renamed.Matches(instring)
+            regexMatcher = New Regex(findstring, regexoptions)
+            regexmatches = regexMatcher.Matches(instring)
 
 
             If regexmatches.Count > 0 Then

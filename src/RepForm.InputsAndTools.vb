@@ -251,33 +251,33 @@ Partial Friend Class RepForm
     End Sub
 
 
-    Sub DisableControls(ByVal ControlState As Boolean)
+    Sub SetControlsEnabled(ByVal isEnabled As Boolean)
         'this sub used to allow or disallow access
         'to main window controls (and disable edits when
         'working with other windows).
 
         'Used when setting whether other windows are visible
-        OptBtn.Enabled = ControlState
-        ShowLibBtn.Enabled = ControlState
+        OptBtn.Enabled = isEnabled
+        ShowLibBtn.Enabled = isEnabled
 
-        mnuFile.Enabled = ControlState
-        mView.Enabled = ControlState
-        mAbout.Enabled = ControlState
-        RTB1.Enabled = ControlState
-        ListView1.Enabled = ControlState
+        mnuFile.Enabled = isEnabled
+        mView.Enabled = isEnabled
+        mAbout.Enabled = isEnabled
+        RTB1.Enabled = isEnabled
+        ListView1.Enabled = isEnabled
 
-        FindBtn.Visible = ControlState
-        ExtrBtn.Enabled = ControlState
+        FindBtn.Visible = isEnabled
+        ExtrBtn.Enabled = isEnabled
         ' On tab 2 the replace button is only disabled and its visibility is left as it was. This
         ' matches UpdateButtonStates, where tab 2 never allows replace.
         If TabControl2.SelectedIndex = 2 Then
             RepBtn.Enabled = False
         Else
-            RepBtn.Visible = ControlState
+            RepBtn.Visible = isEnabled
         End If
 
-        'Toggle 'Stop Btn' visability (opposite of ControlState)
-        StopBtn.Visible = Not ControlState
+        'Toggle 'Stop Btn' visability (opposite of isEnabled)
+        StopBtn.Visible = Not isEnabled
 
         ' Focus moves to the logo panel so it does not stay on a control that may just have been
         ' disabled or hidden.
