@@ -1,6 +1,6 @@
 Public Class CopyFiles
     ''' <summary>
-    ''' Parallel to ListBox1.Items: entry i holds the MainForm.FilesListView index of listbox item
+    ''' Parallel to ListBox1.Items: entry i holds the RepForm.ListView1 index of listbox item
     ''' i. Move and delete set an entry to -1 so that its row is left untouched.
     ''' </summary>
     Dim selIndexes() As Integer
@@ -13,7 +13,7 @@ Public Class CopyFiles
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
     End Sub
     Private Sub CopyFiles_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The list reflects MainForm's selection or check marks at the moment the form loads.
+        ' The list reflects RepForm's selection or check marks at the moment the form loads.
         fillFileNames()
     End Sub
     ''' <summary>
@@ -30,7 +30,7 @@ Public Class CopyFiles
     Private Sub fillFileNames()
         Try
             ' Starts at -1 so the first increment gives index 0.
-            Dim idx As Integer = -1 'To enable the form to update the Files list in MainForm
+            Dim idx As Integer = -1 'To enable the form to update the match list in RepForm
             ' Leaves an empty array, so the Length > 0 checks in the button handlers fail when no
             ' files are listed.
             ReDim selIndexes(-1) 'erase the selection indexes array
@@ -184,7 +184,7 @@ nextFile:
             If MsgBox("Do you wish to move " & CStr(Me.ListBox1.Items.Count) & " file(s) to this folder?", MsgBoxStyle.OkCancel, "Move Files") = MsgBoxResult.Ok Then
                 Try
                     Dim NbF As Integer = 0 'Counter of moved files
-                    ' Set before any FilesListView update. The reset after the Try runs even when
+                    ' Set before any RepForm.ListView1 update. The reset after the Try runs even when
                     ' an error is caught.
                     AppState.MovePause = True 'Prevents EndEdit during MainForm.refreshListfromFolder call
                     For Each item As String In Me.ListBox1.Items
@@ -224,7 +224,7 @@ nextitem:
                         End If
                     Next
                     ' These indexes were recorded when the list was filled, so they only point at
-                    ' the right rows while FilesListView keeps the same order.
+                    ' the right rows while RepForm.ListView1 keeps the same order.
                     For idx As Integer = 0 To selIndexes.Length - 1
                         If selIndexes(idx) > -1 Then RepForm.ListView1.Items(selIndexes(idx)).SubItems(1).Text = DestP
                     Next

@@ -291,7 +291,7 @@ Friend Class FindReplaceForm
         'on synchronise les coches
         RegExLibFrm.RE_CS_Chk.Checked = MatchCaseCheck.Checked
 
-        ' The builder starts from this form's current check states.
+        ' The library starts from this form's current check states.
         RegExLibFrm.RE_Multi_Chk.Checked = RegexCheck.Checked
 
         RegExLibFrm.RE_SL_Chk.Checked = WholeWordCheck.Checked
@@ -307,7 +307,7 @@ Friend Class FindReplaceForm
         If MainMod.RegExSel <> Nothing Then
 
             ' VB also treats an empty RegExSel as Nothing, so values are copied back only
-            ' when the builder returned a non-empty pattern.
+            ' when the library returned a non-empty pattern.
             PatternBox.Text = MainMod.RegExSel
 
             ReplacementBox.Text = MainMod.RegExRep

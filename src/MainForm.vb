@@ -74,7 +74,7 @@ Friend NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' One-time setup: column layout, autocomplete history from MainForm3, the option list and the
+    ''' One-time setup: column layout, autocomplete history from RepForm's regular expression boxes, the option list and the
     ''' variation types. The AddVariationType order sets each type's index, and index 0, "Plain
     ''' text", is what every "= 0" test in this form means. cmbActionType is filled in the same
     ''' order, so its index equals the item Tag.

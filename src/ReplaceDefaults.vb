@@ -138,24 +138,21 @@ Partial Friend Module ReplaceDefaults
     End Structure
 
     ''' <summary>
-    ''' Phase and mode of a run. Built code names no member; an enum needs one, so NotSet, the
-    ''' value of a new OperationState, is kept.
+    ''' Phase and mode of a run; NotSet is the value of a new OperationState.
     ''' </summary>
     Public Enum MatchOptions As Integer
         NotSet = 0
     End Enum
 
     ''' <summary>
-    ''' How a run ended. Built code names no member; an enum needs one, so None, the unset value
-    ''' and the value of a new OperationState, is kept.
+    ''' How a run ended; None is the unset value and the value of a new OperationState.
     ''' </summary>
     Public Enum ReplaceSession As Integer
         None = 0
     End Enum
 
     ''' <summary>
-    ''' The search tab's index. Built code names no member; an enum needs one, so StringSearch,
-    ''' the text tab's 0 and the value of a new OperationState, is kept.
+    ''' The search tab's index; StringSearch, the text tab's 0, is the value of a new OperationState.
     ''' </summary>
     Public Enum SearchScope As Integer
         StringSearch = 0

@@ -725,8 +725,8 @@ Module SearchEngine
                             System.IO.File.SetLastWriteTime(outputPath, originalTime)
                         End If
 
-                        '--Fix 03/12/2015: Caused crash if source and destination file encodings were different and the binary search and replace option was selected. After the writer was
-                        '--disposed, the icon retrieval process would try to reacquire the icon and crash.
+                        ' A new FileInfo is taken after the write: with different source and destination encodings
+                        ' in binary mode, reusing the old one crashed the icon lookup once the writer was disposed.
                         info = New FileInfo(filePath)
                     Else
                         ' Read-only files skipped in place are logged and counted in EndIndex.

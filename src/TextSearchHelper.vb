@@ -180,7 +180,7 @@ Friend Module TextSearchHelper
       searchPhrase = settings.Rules(settings.MatchCount).SearchPattern
       patternOptions = settings.Rules(settings.MatchCount).PatternOptions
       ' In whole-text mode the simple-text expression is built once from the full contents. Line
-      ' mode rebuilds it for every line at 214, from the rule's original pattern.
+      ' mode rebuilds it for every line in the loop below, from the rule's original pattern.
       If settings.Scope = SearchScope.SimpleText And Not settings.ConfirmEach Then
         searchPhrase = TextSearch.BuildSearchExpression(fileContents, searchPhrase, settings.ProcessedCount, settings.IsRunning, settings.RuleCount)
         patternOptions = RegexOptions.IgnoreCase
