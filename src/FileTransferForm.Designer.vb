@@ -145,12 +145,12 @@ Partial Class FileTransferForm
         Me.DestinationGroup.TabStop = False
         Me.DestinationGroup.Text = "File Destination"
         '
-        'PreserveDatesCheck
+        'OverwriteCheck
         '
         Me.PreserveDatesCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.PreserveDatesCheck.AutoSize = True
         Me.PreserveDatesCheck.Location = New System.Drawing.Point(6, 49)
-        Me.PreserveDatesCheck.Name = "PreserveDatesCheck"
+        Me.PreserveDatesCheck.Name = "OverwriteCheck"
         Me.PreserveDatesCheck.Size = New System.Drawing.Size(175, 17)
         Me.PreserveDatesCheck.TabIndex = 2
         Me.PreserveDatesCheck.Text = "Overwrite exising files, if differ"
@@ -228,6 +228,6 @@ Partial Class FileTransferForm
     Friend WithEvents CheckedItemsRadio As System.Windows.Forms.RadioButton
     Friend WithEvents SelectedItemsRadio As System.Windows.Forms.RadioButton
     Friend WithEvents DeleteButton As System.Windows.Forms.Button
-    Friend WithEvents PreserveDatesCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OverwriteCheck As System.Windows.Forms.CheckBox
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
 End Class

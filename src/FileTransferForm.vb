@@ -4,26 +4,26 @@ Imports Microsoft.VisualBasic.FileIO
 Public Class FileTransferForm
 
     ''' <summary>
-    ''' Main-list indices of the rows shown in FileList, in the same order, so slcd(i) belongs to
+    ''' Main-list indices of the rows shown in FileList, in the same order, so selIndexes(i) belongs to
     ''' FileList.Items(i). A value of -1 marks a row whose file operation failed, so it stays in the
     ''' main list.
     ''' </summary>
-    Dim slcd As Integer()
+    Dim selIndexes As Integer()
 
     Private Sub FileTransferForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        slis()
+        FillFileNames()
         DestinationBox.Text = AppState.CopyDestination
-        PreserveDatesCheck.Checked = AppState.CopyOverwrite
-        ' Check the buttons again. The slis call above ran while the destination box was still
+        OverwriteCheck.Checked = AppState.CopyOverwrite
+        ' Check the buttons again. The FillFileNames call above ran while the destination box was still
         ' empty.
-        tbfdck()
+        SetButtons()
     End Sub
 
     Private Sub FileTransferForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' This runs on every close, Cancel included, so the last folder and overwrite choice are
         ' always kept.
         AppState.CopyDestination = DestinationBox.Text
-        AppState.CopyOverwrite = PreserveDatesCheck.Checked
+        AppState.CopyOverwrite = OverwriteCheck.Checked
     End Sub
 
     ''' <summary>
@@ -37,15 +37,15 @@ Public Class FileTransferForm
         Text = "File Delete"
     End Sub
 
-    Private Sub slis()
+    Private Sub FillFileNames()
 
         Try
 
             ' inc is the last filled index, so the number of files listed is inc + 1.
             Dim inc As Integer = -1
             ' Start with an empty array. The Copy, Move and Delete handlers do nothing while
-            ' slcd.Length is 0.
-            ReDim slcd(-1)
+            ' selIndexes.Length is 0.
+            ReDim selIndexes(-1)
 
             FileList.Items.Clear()
 
@@ -53,12 +53,12 @@ Public Class FileTransferForm
 
                 For Each lv As ListViewItem In My.Forms.MainForm.FileList.SelectedItems
 
-                    Dim tlv As String = IO.Path.Combine(lv.SubItems(1).Text, lv.Text)
+                    Dim filePath As String = IO.Path.Combine(lv.SubItems(1).Text, lv.Text)
 
-                    FileList.Items.Add(tlv)
+                    FileList.Items.Add(filePath)
                     inc += 1
-                    ReDim Preserve slcd(inc)
-                    slcd(inc) = lv.Index
+                    ReDim Preserve selIndexes(inc)
+                    selIndexes(inc) = lv.Index
 
                 Next
 
@@ -66,19 +66,19 @@ Public Class FileTransferForm
 
                 For Each lv As ListViewItem In My.Forms.MainForm.FileList.CheckedItems
 
-                    Dim tlv As String = IO.Path.Combine(lv.SubItems(1).Text, lv.Text)
+                    Dim filePath As String = IO.Path.Combine(lv.SubItems(1).Text, lv.Text)
 
-                    FileList.Items.Add(tlv)
+                    FileList.Items.Add(filePath)
                     inc += 1
-                    ReDim Preserve slcd(inc)
-                    slcd(inc) = lv.Index
+                    ReDim Preserve selIndexes(inc)
+                    selIndexes(inc) = lv.Index
 
                 Next
 
             End If
 
             StatusLabel.Text = inc + 1 & " files"
-            tbfdck()
+            SetButtons()
 
         Catch
             MsgBox("Program Error - Can't get file list from main window.")
@@ -89,7 +89,7 @@ Public Class FileTransferForm
     ''' <summary>
     ''' Copy and Move need a destination and at least one file. Delete needs only a file.
     ''' </summary>
-    Private Sub tbfdck()
+    Private Sub SetButtons()
 
         If DestinationBox.Text = String.Empty Or FileList.Items.Count = 0 Then
             CopyButton.Enabled = False
@@ -108,13 +108,13 @@ Public Class FileTransferForm
 
     End Sub
 
-    Private Sub formclose() Handles CancelFormButton.Click
+    Private Sub CancelFormButton_Click() Handles CancelFormButton.Click
         Close()
     End Sub
 
-    Private Sub filecopy() Handles CopyButton.Click
+    Private Sub CopyButton_Click() Handles CopyButton.Click
 
-        If slcd.Length > 0 Then
+        If selIndexes.Length > 0 Then
 
             ' A missing destination is created only if the user agrees. Declining or failing to
             ' create it stops the copy.
@@ -132,30 +132,30 @@ Public Class FileTransferForm
             End If
 
             ' Read the overwrite choice once, so the whole batch uses the same setting.
-            Dim bb As Boolean = PreserveDatesCheck.Checked
+            Dim overwrite As Boolean = OverwriteCheck.Checked
 
             If MsgBox("Copy " & FileList.Items.Count & " Files?", MsgBoxStyle.OkCancel, Title:="File copy") = MsgBoxResult.Ok Then
 
                 Try
 
-                    Dim cc As Integer = 0
+                    Dim fileCount As Integer = 0
 
                     For Each sf As String In FileList.Items
                         If File.Exists(sf) Then
                             Try
-                                Dim df As String = IO.Path.Combine(DestinationBox.Text, IO.Path.GetFileName(sf))
+                                Dim destPath As String = IO.Path.Combine(DestinationBox.Text, IO.Path.GetFileName(sf))
                                 ' Skip a file that already sits in the destination folder. It is
                                 ' not counted.
-                                If sf <> df Then
+                                If sf <> destPath Then
                                     ' When overwrite is on, an existing file is replaced.
                                     ' Otherwise the copy gets a new name on collision. A return of
                                     ' 0 counts as copied.
-                                    If bb Then
-                                        File.Copy(sf, df, True)
-                                        cc += 1
+                                    If overwrite Then
+                                        File.Copy(sf, destPath, True)
+                                        fileCount += 1
                                     Else
-                                        If FileOperations.CopyFile(sf, df, FileOperations.FileOperationFlags.FOF_RENAMEONCOLLISION) = 0 Then
-                                            cc += 1
+                                        If FileOperations.CopyFile(sf, destPath, FileOperations.FileOperationFlags.FOF_RENAMEONCOLLISION) = 0 Then
+                                            fileCount += 1
                                         End If
                                     End If
                                 End If
@@ -165,7 +165,7 @@ Public Class FileTransferForm
                         End If
                     Next
 
-                    MsgBox(cc & " Files copied to " & DestinationBox.Text, MsgBoxStyle.Information, Title:="Success")
+                    MsgBox(fileCount & " Files copied to " & DestinationBox.Text, MsgBoxStyle.Information, Title:="Success")
 
                     Close()
 
@@ -179,7 +179,7 @@ Public Class FileTransferForm
 
     End Sub
 
-    Private Sub fdir() Handles BrowseButton.Click
+    Private Sub BrowseButton_Click() Handles BrowseButton.Click
 
         Try
 
@@ -192,7 +192,7 @@ Public Class FileTransferForm
                 End If
 
                 ' Check the buttons even if the folder dialog was cancelled.
-                tbfdck()
+                SetButtons()
             End With
 
         Catch
@@ -206,24 +206,24 @@ Public Class FileTransferForm
     ''' <summary>
     ''' Check the buttons again as the user types a destination.
     ''' </summary>
-    Private Sub sckn() Handles DestinationBox.KeyUp
-        tbfdck()
+    Private Sub DestinationBox_KeyUp() Handles DestinationBox.KeyUp
+        SetButtons()
     End Sub
 
-    Private Sub filemove() Handles MoveButton.Click
+    Private Sub MoveButton_Click() Handles MoveButton.Click
 
         Dim inc As Integer = -1
 
-        If slcd.Length > 0 Then
+        If selIndexes.Length > 0 Then
 
-            Dim ds As String = DestinationBox.Text
+            Dim destFolder As String = DestinationBox.Text
 
-            If Not System.IO.Directory.Exists(ds) Then
+            If Not System.IO.Directory.Exists(destFolder) Then
 
-                If MsgBox(ds & " - Destination directory doesn't exist. Create directory?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+                If MsgBox(destFolder & " - Destination directory doesn't exist. Create directory?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
                     Try
-                        System.IO.Directory.CreateDirectory(ds)
+                        System.IO.Directory.CreateDirectory(destFolder)
                     Catch ex As Exception
                         MsgBox("Can't create directory - " & ex.Message)
                         Exit Sub
@@ -237,13 +237,13 @@ Public Class FileTransferForm
 
             End If
 
-            Dim bb As Boolean = PreserveDatesCheck.Checked
+            Dim overwrite As Boolean = OverwriteCheck.Checked
 
             If MsgBox("Move " & FileList.Items.Count & " Files?", MsgBoxStyle.OkCancel, Title:="File move") = MsgBoxResult.Ok Then
 
                 Try
 
-                    Dim cc As Integer = 0
+                    Dim fileCount As Integer = 0
 
                     ' Set for the whole move. It is cleared after the Try, and that runs even when
                     ' the batch fails.
@@ -251,46 +251,46 @@ Public Class FileTransferForm
 
                     For Each sf As String In FileList.Items
 
-                        ' The index goes up before any file test, so it stays in step with slcd
+                        ' The index goes up before any file test, so it stays in step with selIndexes
                         ' even when a file is missing or skipped.
                         inc += 1
 
                         If File.Exists(sf) Then
 
                             Try
-                                Dim df As String = IO.Path.Combine(ds, IO.Path.GetFileName(sf))
-                                If sf <> df Then
-                                    If bb Then
-                                        If FileOperations.MoveFile(sf, df, FileOperations.FileOperationFlags.FOF_NOCONFIRMATION) = 0 Then
-                                            cc += 1
+                                Dim destPath As String = IO.Path.Combine(destFolder, IO.Path.GetFileName(sf))
+                                If sf <> destPath Then
+                                    If overwrite Then
+                                        If FileOperations.MoveFile(sf, destPath, FileOperations.FileOperationFlags.FOF_NOCONFIRMATION) = 0 Then
+                                            fileCount += 1
                                         Else
-                                            slcd(inc) = -1
+                                            selIndexes(inc) = -1
                                         End If
                                     Else
-                                        If FileOperations.MoveFile(sf, df, FileOperations.FileOperationFlags.FOF_RENAMEONCOLLISION) = 0 Then
-                                            cc += 1
+                                        If FileOperations.MoveFile(sf, destPath, FileOperations.FileOperationFlags.FOF_RENAMEONCOLLISION) = 0 Then
+                                            fileCount += 1
                                         Else
-                                            slcd(inc) = -1
+                                            selIndexes(inc) = -1
                                         End If
                                     End If
                                 Else
-                                    slcd(inc) = -1
+                                    selIndexes(inc) = -1
                                 End If
                             Catch ex As Exception
                                 MsgBox("Can't move file " & sf & " - " & ex.Message)
-                                slcd(inc) = -1
+                                selIndexes(inc) = -1
                             End Try
                         End If
                     Next
 
-                    ' Mark every row first and remove afterwards. The indices in slcd refer to the
+                    ' Mark every row first and remove afterwards. The indices in selIndexes refer to the
                     ' list as it was, and removing rows straight away would shift them.
-                    For i As Integer = 0 To slcd.Length - 1
-                        If slcd(i) > -1 Then
+                    For i As Integer = 0 To selIndexes.Length - 1
+                        If selIndexes(i) > -1 Then
                             ' Rows are tagged through their folder column. Any main-list row whose
                             ' folder text is "Moved" is removed below.
-                            My.Forms.MainForm.FileList.Items(slcd(i)).SubItems(1).Text = "Moved"
-                            My.Forms.MainForm.FileList.Items(slcd(i)).Font = New System.Drawing.Font(My.Forms.MainForm.FileList.Font, FontStyle.Strikeout)
+                            My.Forms.MainForm.FileList.Items(selIndexes(i)).SubItems(1).Text = "Moved"
+                            My.Forms.MainForm.FileList.Items(selIndexes(i)).Font = New System.Drawing.Font(My.Forms.MainForm.FileList.Font, FontStyle.Strikeout)
                         End If
                     Next
 
@@ -303,7 +303,7 @@ Public Class FileTransferForm
                     Next
 
                     My.Forms.MainForm.fileCounter()
-                    MsgBox(cc & " Files moved to " & ds, MsgBoxStyle.Information, Title:="Success")
+                    MsgBox(fileCount & " Files moved to " & destFolder, MsgBoxStyle.Information, Title:="Success")
                     Close()
 
                 Catch ex As Exception
@@ -322,24 +322,24 @@ Public Class FileTransferForm
     ''' CheckedChanged fires on both radios when the choice changes. Acting only on the newly
     ''' checked one rebuilds the list once.
     ''' </summary>
-    Private Sub sview() Handles SelectedItemsRadio.CheckedChanged
+    Private Sub SelectedItemsRadio_CheckedChanged() Handles SelectedItemsRadio.CheckedChanged
         If SelectedItemsRadio.Checked Then
-            slis()
+            FillFileNames()
         End If
     End Sub
 
-    Private Sub cview() Handles CheckedItemsRadio.CheckedChanged
+    Private Sub CheckedItemsRadio_CheckedChanged() Handles CheckedItemsRadio.CheckedChanged
         If CheckedItemsRadio.Checked Then
-            slis()
+            FillFileNames()
         End If
     End Sub
 
-    Private Sub delf() Handles DeleteButton.Click
+    Private Sub DeleteButton_Click() Handles DeleteButton.Click
 
-        Dim ei As Integer = -1
+        Dim itemIdx As Integer = -1
         Dim inc As Integer = 0                                                      'File counter
 
-        If slcd.Length > 0 Then
+        If selIndexes.Length > 0 Then
 
             If MsgBox("Delete " & FileList.Items.Count & " Files?", MsgBoxStyle.OkCancel, Title:="File Delete") = MsgBoxResult.Ok Then
 
@@ -349,8 +349,8 @@ Public Class FileTransferForm
 
                     For Each sf As String In FileList.Items
 
-                        ' Incremented before the delete, so a failure marks the right slcd entry.
-                        ei += 1
+                        ' Incremented before the delete, so a failure marks the right selIndexes entry.
+                        itemIdx += 1
 
                         Try
                             ' The file goes to the recycle bin. Only error dialogs are shown, so
@@ -359,17 +359,17 @@ Public Class FileTransferForm
                             inc += 1
                         Catch ex As Exception
                             MsgBox("Can't remove file " & sf & " - " & ex.Message)
-                            slcd(ei) = -1
+                            selIndexes(itemIdx) = -1
                         End Try
 
                     Next
 
-                    For i As Integer = 0 To slcd.Length - 1
-                        If slcd(i) > -1 Then
+                    For i As Integer = 0 To selIndexes.Length - 1
+                        If selIndexes(i) > -1 Then
                             ' Deleted rows reuse the "Moved" tag so the same removal pass below
                             ' drops them.
-                            My.Forms.MainForm.FileList.Items(slcd(i)).SubItems(1).Text = "Moved"
-                            My.Forms.MainForm.FileList.Items(slcd(i)).Font = New System.Drawing.Font(My.Forms.MainForm.FileList.Font, FontStyle.Strikeout)
+                            My.Forms.MainForm.FileList.Items(selIndexes(i)).SubItems(1).Text = "Moved"
+                            My.Forms.MainForm.FileList.Items(selIndexes(i)).Font = New System.Drawing.Font(My.Forms.MainForm.FileList.Font, FontStyle.Strikeout)
                         End If
                     Next
 
