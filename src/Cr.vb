@@ -4,81 +4,81 @@ Partial Friend NotInheritable Class MainForm3
     Inherits Form
 
     Private Sub UpdateStatusText()
-        Dim abc As String = String.Empty
-        Dim iVrStmt As Integer = 0
+        Dim filterSummary As String = String.Empty
+        Dim activeFilterCount As Integer = 0
 
         If Not AppState.FileFilter.ByModifiedDate Then
         Else
             If Not AppState.FileFilter.UseDayCount Then
-                abc = Messages.op + AppState.FileFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FileFilter.DateTo.ToString("dd/MM/yyyy")
+                filterSummary = Messages.op + AppState.FileFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FileFilter.DateTo.ToString("dd/MM/yyyy")
             Else
-                abc = Messages.oq + AppState.FileFilter.DayCount.ToString
+                filterSummary = Messages.oq + AppState.FileFilter.DayCount.ToString
             End If
             ' Counts every active filter for the footer, whatever text ends up in the summary.
-            iVrStmt = iVrStmt + 1
+            activeFilterCount = activeFilterCount + 1
         End If
 
         If Not AppState.FileFilter.ByCreationDate Then
         Else
-            If abc <> String.Empty Then
-                abc = abc + vbCrLf
+            If filterSummary <> String.Empty Then
+                filterSummary = filterSummary + vbCrLf
             End If
             If Not AppState.FileFilter.UseDayCount Then
-                abc = abc + Messages.[or] + AppState.FileFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FileFilter.DateTo.ToString("dd/MM/yyyy")
+                filterSummary = filterSummary + Messages.[or] + AppState.FileFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FileFilter.DateTo.ToString("dd/MM/yyyy")
             Else
-                abc = abc + Messages.os + AppState.FileFilter.DayCount.ToString
+                filterSummary = filterSummary + Messages.os + AppState.FileFilter.DayCount.ToString
             End If
-            iVrStmt = iVrStmt + 1
+            activeFilterCount = activeFilterCount + 1
         End If
 
         If AppState.FolderFilter.ByModifiedDate Or AppState.FolderFilter.ByCreationDate Then
-            If abc <> String.Empty Then
-                abc = abc + vbCrLf
+            If filterSummary <> String.Empty Then
+                filterSummary = filterSummary + vbCrLf
             End If
 
             If AppState.FolderFilter.ByModifiedDate Then
-                abc = abc + Messages.ot + AppState.FolderFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FolderFilter.DateTo.ToString("dd/MM/yyyy")
-                iVrStmt = iVrStmt + 1
+                filterSummary = filterSummary + Messages.ot + AppState.FolderFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FolderFilter.DateTo.ToString("dd/MM/yyyy")
+                activeFilterCount = activeFilterCount + 1
             End If
 
             If AppState.FolderFilter.ByCreationDate Then
                 If AppState.FolderFilter.ByModifiedDate Then
-                    abc = abc + vbCrLf
+                    filterSummary = filterSummary + vbCrLf
                 End If
-                abc = abc + Messages.ou + AppState.FolderFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FolderFilter.DateTo.ToString("dd/MM/yyyy")
-                iVrStmt = iVrStmt + 1
+                filterSummary = filterSummary + Messages.ou + AppState.FolderFilter.DateFrom.ToString("dd/MM/yyyy") + Messages.v + AppState.FolderFilter.DateTo.ToString("dd/MM/yyyy")
+                activeFilterCount = activeFilterCount + 1
             End If
         End If
 
         ' Both hidden filters get one combined message but count as two.
         If AppState.FilterNoHiddenFiles And AppState.FilterNoHiddenFolders Then
-            If abc <> String.Empty Then
-                abc = abc + vbCrLf
+            If filterSummary <> String.Empty Then
+                filterSummary = filterSummary + vbCrLf
             End If
-            abc = abc + Messages.ow
-            iVrStmt = iVrStmt + 2
+            filterSummary = filterSummary + Messages.ow
+            activeFilterCount = activeFilterCount + 2
         Else
             If AppState.FilterNoHiddenFiles Then
-                If abc <> String.Empty Then
-                    abc = abc + vbCrLf
+                If filterSummary <> String.Empty Then
+                    filterSummary = filterSummary + vbCrLf
                 End If
-                abc = abc + Messages.ox
-                iVrStmt = iVrStmt + 1
+                filterSummary = filterSummary + Messages.ox
+                activeFilterCount = activeFilterCount + 1
             Else
                 If AppState.FilterNoHiddenFolders Then
-                    If abc <> String.Empty Then
-                        abc = abc + vbCrLf
+                    If filterSummary <> String.Empty Then
+                        filterSummary = filterSummary + vbCrLf
                     End If
-                    abc = abc + Messages.oy
-                    iVrStmt = iVrStmt + 1
+                    filterSummary = filterSummary + Messages.oy
+                    activeFilterCount = activeFilterCount + 1
                 End If
             End If
         End If
 
         ' With no active filters, the label shows a plain gray italic text and its tooltip is
         ' cleared.
-        If iVrStmt = 0 Then
-            abc = Messages.vt
+        If activeFilterCount = 0 Then
+            filterSummary = Messages.vt
             GetFooterLabel().ForeColor = Color.DimGray
             GetToolTip().SetToolTip(GetFooterLabel(), Nothing)
             GetFooterLabel().Font = New Font(GetFooterLabel().Font, FontStyle.Italic)
@@ -86,11 +86,11 @@ Partial Friend NotInheritable Class MainForm3
             GetFooterLabel().ForeColor = Color.Green
             ' The tooltip must take the full summary before the label text is replaced by the
             ' count.
-            GetToolTip().SetToolTip(GetFooterLabel(), abc)
-            abc = CStr(iVrStmt) + Messages.oz
+            GetToolTip().SetToolTip(GetFooterLabel(), filterSummary)
+            filterSummary = CStr(activeFilterCount) + Messages.oz
             GetFooterLabel().Font = New Font(GetFooterLabel().Font, FontStyle.Underline Or FontStyle.Bold)
         End If
-        GetFooterLabel().Text = abc
+        GetFooterLabel().Text = filterSummary
 
     End Sub
 
@@ -119,17 +119,17 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Public Sub ToggleTabView()
-        Dim abc As Boolean = MainTabs().Visible
+        Dim showTabs As Boolean = MainTabs().Visible
 
-        abc = Not abc
+        showTabs = Not showTabs
         ' The captions are read from the selected tabs before the tab controls are hidden.
         GetCaptionLabel().Text = MainTabs().SelectedTab.Text
         GetVersionLabel().Text = GetDocumentationTabs().SelectedTab.Text
-        MainTabs().Visible = abc
-        GetDocumentationTabs().Visible = abc
+        MainTabs().Visible = showTabs
+        GetDocumentationTabs().Visible = showTabs
         ' The button panel is always shown in the opposite state to the tab controls.
-        GetButtonPanel().Visible = Not abc
-        If abc Then
+        GetButtonPanel().Visible = Not showTabs
+        If showTabs Then
             GetCloseButton().Text = Messages.vv
         Else
             GetCloseButton().Text = ">>>"
