@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 Public Class FolderViewer
 
-    Dim cs As Integer
+    Dim SelectionCount As Integer
 
     Private Sub FolderViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -11,9 +11,9 @@ Public Class FolderViewer
 
             MyTreeView.Nodes.Clear()
             FolderSelLbl.Text = My.Resources.id_1088745598
-            ' cs must be zero before any node is checked, because AfterCheck only adds to it and
-            ' subtracts from it.
-            cs = 0
+            ' SelectionCount must be zero before any node is checked, because AfterCheck only adds to
+            ' it and subtracts from it.
+            SelectionCount = 0
 
             'load Desktop folder
             LoadFolderTree(My.Computer.FileSystem.SpecialDirectories.Desktop, 7)
@@ -73,15 +73,16 @@ Public Class FolderViewer
     End Sub
 
     ''' <summary>
-    ''' Checks set by SelectFolder also arrive here, so cs includes the preselected folders.
+    ''' Checks set by SelectFolder also arrive here, so SelectionCount includes the preselected
+    ''' folders.
     ''' </summary>
     Private Sub MyTreeView_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles MyTreeView.AfterCheck
         If e.Node.Checked Then
-            cs = cs + 1
+            SelectionCount = SelectionCount + 1
         Else
-            cs = cs - 1
+            SelectionCount = SelectionCount - 1
         End If
-        FolderSelLbl.Text = cs & My.Resources.id_1103262177
+        FolderSelLbl.Text = SelectionCount & My.Resources.id_1103262177
     End Sub
 
     ''' <summary>

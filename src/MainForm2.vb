@@ -81,7 +81,7 @@ Friend NotInheritable Class MainForm2
         Dim arraySize As Integer = 0
         Dim strCurrentLine As String
         Dim i, j, RemovedLines As Integer
-        Dim blFound As Boolean
+        Dim blIsNew As Boolean
         Try
             RemovedLines = 0
             Cursor = Cursors.WaitCursor
@@ -103,19 +103,19 @@ Friend NotInheritable Class MainForm2
             For Each strCurrentLine In Editor.Lines
                 ' This flag is True while the line has not been kept before. Only the first
                 ' occurrence of each line survives, and every later copy is counted as removed.
-                blFound = True
+                blIsNew = True
                 If Not (arrayData Is Nothing) Then
                     ' Each line is compared with every kept line, so the work grows with the
                     ' square of the line count.
                     For j = 0 To arraySize - 1 Step 1
                         If (arrayData(j) = strCurrentLine) Then
-                            blFound = False
+                            blIsNew = False
                             RemovedLines = RemovedLines + 1
                             Exit For
                         End If
                     Next j
                 End If
-                If blFound Then
+                If blIsNew Then
                     ' The array grows by one slot for each kept line, and arraySize is always the
                     ' number of filled slots.
                     ReDim Preserve arrayData(arraySize)

@@ -128,7 +128,7 @@ Module Process
         Dim cnt As Integer
         Dim SearchType As Integer
         Dim RXOpts(0) As RegexOptions
-        Dim FuzzyMatch As Boolean
+        Dim FuzzyExact As Boolean
         Dim FuzzyTolerance As Integer = 0
         Dim Fuzzy As Integer = 0
         Dim get_cache As Boolean = False
@@ -143,7 +143,7 @@ Module Process
             If SearchType = 2 Then
                 ' Val gives 0 for non-numeric text.
                 FuzzyTolerance = Val(RepForm.FuzzyTolCombo.Text)
-                FuzzyMatch = RepForm.FuzzyMatchChk.Checked
+                FuzzyExact = RepForm.FuzzyMatchChk.Checked
                 ' Fuzzy stays 0 outside the fuzzy tab; any fuzzy type gives 1 or more, which is
                 ' what Process_a_file tests.
                 Fuzzy = RepForm.FuzzyType.SelectedIndex + 1
@@ -279,7 +279,7 @@ Module Process
                                 Progress = cnt / UBound(PathLogger.aFilenames) * 100
                             End If
                             RepForm.ProgressBar1.Value = Progress
-                            MatchCount = Process_a_file(InpFileNm, Rep, RepChkStatus, Extract, fTerm, rTerm, RXOpts, ListLine, MarkedFiles, Fuzzy, FuzzyTolerance, FuzzyMatch)
+                            MatchCount = Process_a_file(InpFileNm, Rep, RepChkStatus, Extract, fTerm, rTerm, RXOpts, ListLine, MarkedFiles, Fuzzy, FuzzyTolerance, FuzzyExact)
                             ' Runs at cnt 1, 21, 41 and so on, letting the UI process a Stop
                             ' request that sets StopOperation.
                             If cnt Mod 20 = 1 Then Application.DoEvents()

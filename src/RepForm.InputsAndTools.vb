@@ -524,23 +524,23 @@ Partial Friend Class RepForm
         'use new line as separator
         Try
             If ListView1.Items.Count > 0 Then
-                Dim tlist As String
-                Dim d As String = ""
+                Dim FilePath As String
+                Dim PathList As String = ""
                 Dim SelItem As ListViewItem
                 For Each SelItem In ListView1.SelectedItems
                     ' A newline goes between paths but not after the last one.
-                    If d <> "" Then d = d & vbNewLine
+                    If PathList <> "" Then PathList = PathList & vbNewLine
                     ' SubItems(1) holds the folder and Text holds the file name, e.g. "C:\a" and
                     ' "b.txt" give "C:\a\b.txt". Only selected rows are copied, not marked ones.
-                    tlist = IO.Path.Combine(SelItem.SubItems(1).Text, SelItem.Text)
-                    d = d & tlist
+                    FilePath = IO.Path.Combine(SelItem.SubItems(1).Text, SelItem.Text)
+                    PathList = PathList & FilePath
                 Next
 
                 'copy to clipboard
-                If d <> "" Then
+                If PathList <> "" Then
                     ' Clipboard.SetText throws on an empty string, which is why the call is
-                    ' guarded by d <> "".
-                    Clipboard.SetText(d)
+                    ' guarded by PathList <> "".
+                    Clipboard.SetText(PathList)
                 End If
 
             End If

@@ -509,12 +509,12 @@ Partial Friend Class RepForm
                 Try
                     If ExternalApp = "" Then
                         If DblClick_Default = True Then
-                            Dim W2 As New System.Diagnostics.ProcessStartInfo(FullPth)
-                            System.Diagnostics.Process.Start(W2)
+                            Dim StartInfo As New System.Diagnostics.ProcessStartInfo(FullPth)
+                            System.Diagnostics.Process.Start(StartInfo)
 
                         Else
 
-                            Dim W2 As New System.Diagnostics.ProcessStartInfo(DblClick_App)
+                            Dim StartInfo As New System.Diagnostics.ProcessStartInfo(DblClick_App)
 
                             Dim Params As String = DblClick_Params
 
@@ -524,15 +524,15 @@ Partial Friend Class RepForm
                             Params = Params.Replace("[Line]", LineNbr)
                             Params = Params.Replace("[File]", FullPth)
 
-                            W2.Arguments = Params
-                            System.Diagnostics.Process.Start(W2)
+                            StartInfo.Arguments = Params
+                            System.Diagnostics.Process.Start(StartInfo)
 
                         End If
                     Else
-                        Dim W2 As New System.Diagnostics.ProcessStartInfo(ExternalApp)
+                        Dim StartInfo As New System.Diagnostics.ProcessStartInfo(ExternalApp)
 
-                        W2.Arguments = FullPth
-                        System.Diagnostics.Process.Start(W2)
+                        StartInfo.Arguments = FullPth
+                        System.Diagnostics.Process.Start(StartInfo)
 
                     End If
                 Catch Ex As Exception

@@ -78,15 +78,15 @@ Friend Class ScratchPadFrm
     Private Sub RemoveDupeLines()
 
         Try
-            Dim NewUpdatesList() As String
+            Dim KeptLines() As String
             Dim cnt As Integer
-            Dim Found As String
+            Dim IsNewLine As String
             Dim StoredLine, CurrentLine As String
-            Dim Found2 As Integer
+            Dim RemovedCount As Integer
 
             ' clear vars
-            NewUpdatesList = Nothing
-            Found2 = 0
+            KeptLines = Nothing
+            RemovedCount = 0
 
             ' set cursor
             Me.Cursor = Cursors.WaitCursor
@@ -108,22 +108,22 @@ Friend Class ScratchPadFrm
             ' store final array in a temp array
             For Each CurrentLine In ExtTxt.Lines
                 ' assume this line is not in the list
-                Found = "True"
+                IsNewLine = "True"
                 ' search final array for lines
-                If Not (NewUpdatesList) Is Nothing Then
-                    For Each StoredLine In NewUpdatesList
+                If Not (KeptLines) Is Nothing Then
+                    For Each StoredLine In KeptLines
                         If (StoredLine = CurrentLine) Then
-                            Found = "False"
-                            Found2 = Found2 + 1
+                            IsNewLine = "False"
+                            RemovedCount = RemovedCount + 1
                             Exit For
                         End If
                     Next
                 End If
-                ' if not found then add to the final array
-                If (Found) Then
+                ' a new line is added to the final array
+                If (IsNewLine) Then
                     ' The array grows by one slot for each kept line.
-                    ReDim Preserve NewUpdatesList(cnt)
-                    NewUpdatesList(cnt) = CurrentLine
+                    ReDim Preserve KeptLines(cnt)
+                    KeptLines(cnt) = CurrentLine
                     cnt = cnt + 1
                 End If
                 ToolStripProgressBar1.PerformStep()
@@ -138,19 +138,19 @@ Friend Class ScratchPadFrm
 
             ' Empty text gives no lines, so the list stays Nothing and the status reports 0
             ' removed.
-            If Not (NewUpdatesList Is Nothing) Then
-                ToolStripProgressBar1.Maximum = UBound(NewUpdatesList)
-                For cnt = 0 To UBound(NewUpdatesList)
-                    ExtTxt.AppendText(NewUpdatesList(cnt))
+            If Not (KeptLines Is Nothing) Then
+                ToolStripProgressBar1.Maximum = UBound(KeptLines)
+                For cnt = 0 To UBound(KeptLines)
+                    ExtTxt.AppendText(KeptLines(cnt))
                     '        For Lines API
-                    If cnt < UBound(NewUpdatesList) Then
+                    If cnt < UBound(KeptLines) Then
                         ExtTxt.AppendText(vbCrLf)
                     End If
                     ToolStripProgressBar1.PerformStep()
                 Next
             End If
 
-            ToolStripStatusLabel1.Text = Found2 & " line(s) removed."
+            ToolStripStatusLabel1.Text = RemovedCount & " line(s) removed."
             Me.Cursor = Cursors.Default
 
             ToolStripProgressBar1.Visible = False
