@@ -14,8 +14,8 @@ Public Class FileTransferForm
         FillFileNames()
         DestinationBox.Text = AppState.CopyDestination
         OverwriteCheck.Checked = AppState.CopyOverwrite
-        ' Check the buttons again. The FillFileNames call above ran while the destination box was still
-        ' empty.
+        ' Check the buttons again. The FillFileNames call above ran while the destination box was
+        ' still empty.
         SetButtons()
     End Sub
 
