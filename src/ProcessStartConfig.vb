@@ -5,19 +5,19 @@ Imports System.Runtime.InteropServices
 ''' reordering or retyping one field shifts every field after it.
 ''' </summary>
 Public Structure ProcessStartConfig
-    Public Size As Integer
-    Public Reserved As Integer
-    Public ReservedPointer As IntPtr
-    <MarshalAs(UnmanagedType.LPTStr)> Public Desktop As String
-    <MarshalAs(UnmanagedType.LPTStr)> Public Title As String
-    <MarshalAs(UnmanagedType.LPTStr)> Public Label As String
-    <MarshalAs(UnmanagedType.LPTStr)> Public ReservedText As String
-    Public OffsetX As Integer
-    Public OffsetY As IntPtr
-    Public SizeX As IntPtr
-    <MarshalAs(UnmanagedType.LPStr)> Public AnsiText As String
-    Public Flags As IntPtr
-    Public ShowState As Integer
-    Public InputHandle As IntPtr
-    Public OutputHandle As IntPtr
+    Public cbSize As Integer
+    Public fMask As Integer
+    Public hwnd As IntPtr
+    <MarshalAs(UnmanagedType.LPTStr)> Public lpVerb As String
+    <MarshalAs(UnmanagedType.LPTStr)> Public lpFile As String
+    <MarshalAs(UnmanagedType.LPTStr)> Public lpParameters As String
+    <MarshalAs(UnmanagedType.LPTStr)> Public lpDirectory As String
+    Public nShow As Integer
+    Public hInstApp As IntPtr
+    Public lpIDList As IntPtr
+    <MarshalAs(UnmanagedType.LPStr)> Public lpClass As String
+    Public hkeyClass As IntPtr
+    Public dwHotKey As Integer
+    Public hIcon As IntPtr
+    Public hProcess As IntPtr
 End Structure

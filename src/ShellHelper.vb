@@ -18,13 +18,13 @@ Module ShellHelper
 		Dim info As ProcessStartConfig
 		info = New ProcessStartConfig()
 
-		' Size must hold the marshaled size of the structure before the call.
-		info.Size = Marshal.SizeOf(info)
-		info.Desktop = "runas"
-		info.ReservedPointer = parent
-		info.Title = target
-		info.OffsetX = SW_SHOW
-		info.Reserved = SEE_MASK_INVOKEIDLIST
+		' cbSize must hold the marshaled size of the structure before the call.
+		info.cbSize = Marshal.SizeOf(info)
+		info.lpVerb = "runas"
+		info.hwnd = parent
+		info.lpFile = target
+		info.nShow = SW_SHOW
+		info.fMask = SEE_MASK_INVOKEIDLIST
 
 		' Failure, including a declined elevation prompt, shows the last Win32 error, which
 		' SetLastError makes readable.
