@@ -143,7 +143,7 @@ Partial Friend NotInheritable Class OptionsForm
     ''' AppState is updated only after a successful browse. Text typed straight into the box does
     ''' not reach DoubleClickApp here.
     ''' </summary>
-    Private Sub ValidateAndStoreId(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub BrowseDoubleClickApp(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         If BrowseFileInto(ShortcutTextBox) = True Then
             AppState.DoubleClickApp = ShortcutTextBox.Text
         End If
@@ -156,13 +156,13 @@ Partial Friend NotInheritable Class OptionsForm
 	''' <summary>
 	''' Same rule as above: LastOpenedFile changes only when a file is chosen through the dialog.
 	''' </summary>
-	Private Sub ValidateAndStoreIg(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub BrowseLastOpenedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		If BrowseFileInto(ShortcutKeysTextBox) = True Then
 			AppState.LastOpenedFile = ShortcutKeysTextBox.Text
 		End If
 	End Sub
 
-	Private Sub ValidateAndStoreIh(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub BrowseDiffApp(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		If BrowseFileInto(DiffAppTextBox) = True Then
 			AppState.DiffApp = DiffAppTextBox.Text
 		End If
@@ -175,14 +175,13 @@ Partial Friend NotInheritable Class OptionsForm
     ''' the text box overwritten.
     ''' </summary>
     Private Function BrowseFileInto(ByVal sender As TextBox) As Boolean
-        Dim defaultCap2 As OpenFileDialog = ImportFileDialog
-        defaultCap2.FileName = String.Empty
-        defaultCap2.Filter = StringResolver.ResolveString(918888841)
-        defaultCap2.Title = StringResolver.ResolveString(918883311)
+        ImportFileDialog.FileName = String.Empty
+        ImportFileDialog.Filter = StringResolver.ResolveString(918888841)
+        ImportFileDialog.Title = StringResolver.ResolveString(918883311)
         ' InitialDirectory is not cleared when the box is empty, so the dialog keeps the previous
         ' folder. GetDirectoryName gives an empty string for a bare file name.
-        If sender.Text  <>  String.Empty Then defaultCap2.InitialDirectory = System.IO.Path.GetDirectoryName(sender.Text)
-        defaultCap2.CheckFileExists = True
+        If sender.Text  <>  String.Empty Then ImportFileDialog.InitialDirectory = System.IO.Path.GetDirectoryName(sender.Text)
+        ImportFileDialog.CheckFileExists = True
         If ImportFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' With Option Strict Off, comparing a String with Nothing treats Nothing as an empty
             ' string, so this tests for a non-empty name.
@@ -202,14 +201,13 @@ Partial Friend NotInheritable Class OptionsForm
     End Sub
 
     Private Sub BrowseOutputFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim defaultCap1 As OpenFileDialog = ImportFileDialog
-        defaultCap1.FileName = String.Empty
-        defaultCap1.Filter = StringResolver.ResolveString(918883098)
-        defaultCap1.Title = StringResolver.ResolveString(918883104)
-        If OutputFileTextBox.Text  <>  String.Empty Then defaultCap1.InitialDirectory = System.IO.Path.GetDirectoryName(OutputFileTextBox.Text)
+        ImportFileDialog.FileName = String.Empty
+        ImportFileDialog.Filter = StringResolver.ResolveString(918883098)
+        ImportFileDialog.Title = StringResolver.ResolveString(918883104)
+        If OutputFileTextBox.Text  <>  String.Empty Then ImportFileDialog.InitialDirectory = System.IO.Path.GetDirectoryName(OutputFileTextBox.Text)
         ' Unlike the helper-program pickers, this accepts a file that does not exist yet. The path
         ' only goes into the text box, not into AppState.
-        defaultCap1.CheckFileExists = False
+        ImportFileDialog.CheckFileExists = False
         If ImportFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If ImportFileDialog.FileName  <>  Nothing Then
                 OutputFileTextBox.Text = ImportFileDialog.FileName
