@@ -89,14 +89,14 @@ Module MainMod
 
     '   Read in previous state
     Public Sub ReadSettings()
-        Dim Value As String
-        Dim Histry As String
+        Dim FuzzyHist As String
+        Dim FolderHist As String
         Dim FindHist As String
         Dim RepHist As String
         Dim RE_FindHist As String
         Dim RE_RepHist As String
-        Dim FileKeep As String
-        Dim FileFilter As String
+        Dim FilterHist As String
+        Dim ExcludeHist As String
         Dim SingleList As String
 
         ' One failing setting ends the whole block. Settings applied before it stay applied, and
@@ -225,8 +225,8 @@ Module MainMod
             RepForm.FuzzyTolCombo.Text = My.Settings.FuzzyTol
 
             If My.Settings.FuzzyFindHist IsNot Nothing Then
-                For Each Value In My.Settings.FuzzyFindHist
-                    RepForm.FuzzyFindCombo.Items.Add(Value)
+                For Each FuzzyHist In My.Settings.FuzzyFindHist
+                    RepForm.FuzzyFindCombo.Items.Add(FuzzyHist)
                 Next
             End If
 
@@ -234,8 +234,8 @@ Module MainMod
 
             ' And then do history for ComboBoxes
             If My.Settings.FolderHistory IsNot Nothing Then
-                For Each Histry In My.Settings.FolderHistory
-                    RepForm.StartDir.Items.Add(Histry)
+                For Each FolderHist In My.Settings.FolderHistory
+                    RepForm.StartDir.Items.Add(FolderHist)
                 Next
             End If
 
@@ -244,16 +244,16 @@ Module MainMod
             RepForm.StartDir.Text = My.Settings.LastDir
 
             If My.Settings.FilterList IsNot Nothing Then
-                For Each FileKeep In My.Settings.FilterList
-                    RepForm.FilterCombo.Items.Add(FileKeep)
+                For Each FilterHist In My.Settings.FilterList
+                    RepForm.FilterCombo.Items.Add(FilterHist)
                 Next
             End If
 
             RepForm.FilterCombo.Text = My.Settings.LastFilter
 
             If My.Settings.Exclude_List IsNot Nothing Then
-                For Each FileFilter In My.Settings.Exclude_List
-                    RepForm.ExcludeCombo.Items.Add(FileFilter)
+                For Each ExcludeHist In My.Settings.Exclude_List
+                    RepForm.ExcludeCombo.Items.Add(ExcludeHist)
                 Next
             End If
 
