@@ -272,16 +272,16 @@ Partial Friend NotInheritable Class MainForm3
             ' The skip flags hold one slot per entry in SourceFiles and are recreated for every
             ' new search.
             SearchEngine._fileSkipped = New Boolean(ClipboardReader.SourceFiles.Length - 1) {}
-            ' Only with both IncludeSubfolders and IgnoreCase set does the search take two passes.
+            ' Only with both Replace and ConfirmReplaceCount set does the search take two passes.
             ' This pass runs as continueSearchInFiles and may be followed by a second one;
             ' otherwise a single pass runs as pauseSearch.
-            If state.IncludeSubfolders And state.IgnoreCase Then
+            If state.Replace And state.ConfirmReplaceCount Then
                 state.Options = ReplaceDefaults.MatchOptions.continueSearchInFiles
                 Thumbnail.Image = ImageResources.GetBitmap02()
                 GetToolTip.SetToolTip(Thumbnail, StringResolver.ResolveString(918937827))
             Else
                 state.Options = ReplaceDefaults.MatchOptions.pauseSearch
-                If state.IncludeSubfolders Then
+                If state.Replace Then
                     Thumbnail.Image = ImageResources.GetBitmap03()
                     GetToolTip.SetToolTip(Thumbnail, StringResolver.ResolveString(918889212))
                 Else
@@ -295,10 +295,10 @@ Partial Friend NotInheritable Class MainForm3
             ' counters in state are zeroed so the worker starts from a clean position.
             _loadedCount = 0
             _isLoaded = True
-            state.Depth = 0
-            state.Marker = 0
-            state.StartIndex = 0
-            state.EndIndex = 0
+            state.FileIndex = 0
+            state.TotalMatchCount = 0
+            state.MatchedFileCount = 0
+            state.ReadOnlyCount = 0
             ' This handler runs after the worker has finished, so the worker can be started again
             ' here with the same state object.
             Worker.RunWorkerAsync(state)
@@ -306,8 +306,8 @@ Partial Friend NotInheritable Class MainForm3
 
         ElseIf state.Options = ReplaceDefaults.MatchOptions.continueSearchInFiles Then
             UpdateListItems()
-            If state.IncludeSubfolders And state.Marker > 0 And Not AppState.ReservedFlagB Then   ' a search result was found... refresh the screen 
-                If state.ReportProgress Then
+            If state.Replace And state.TotalMatchCount > 0 And Not AppState.ReservedFlagB Then   ' a search result was found... refresh the screen 
+                If state.ShowPreview Then
 
                     If AppState.PreviewAll Then
                         LogTextBox.Rtf = state.Header
@@ -315,18 +315,18 @@ Partial Friend NotInheritable Class MainForm3
                         If state.Source = ReplaceDefaults.SourceType.Clipboard Then
                             StatusLabel.Text = StringResolver.ResolveString(918888969)
                         Else
-                            StatusLabel.Text = StringResolver.ResolveString(918889021) & CStr(state.StartIndex) & StringResolver.ResolveString(918928861)
+                            StatusLabel.Text = StringResolver.ResolveString(918889021) & CStr(state.MatchedFileCount) & StringResolver.ResolveString(918928861)
                         End If
                     Else
                         TextSearchHelper.StartHit = 1
                         TextSearchHelper.HitLimit = AppState.LinePreview
                         If ResultList.Items.Count > 0 Then
-                            ' Recursive is set only while the first item is being selected, so
+                            ' ShowReplacements is set only while the first item is being selected, so
                             ' handlers raised by that selection see it. It is cleared straight
                             ' after.
-                            AppState.RecentFilterOptions.Recursive = True
+                            AppState.RecentFilterOptions.ShowReplacements = True
                             ResultList.Items.Item(0).Selected = True
-                            AppState.RecentFilterOptions.Recursive = False
+                            AppState.RecentFilterOptions.ShowReplacements = False
                             ' HasConflict marks the preview as coming from the first pass. The
                             ' paste completion handler colours the status PaleVioletRed while it
                             ' is set.
@@ -342,7 +342,7 @@ Partial Friend NotInheritable Class MainForm3
                 Dim RefinedFilter As String = StringResolver.ResolveString(918924374)
                 ' PageSelector text replaces the default filter only in Filtered scope with an
                 ' entry past the first one selected.
-                If state.Scope = ReplaceDefaults.SearchScope.Filtered And PageSelector.SelectedIndex > 0 Then
+                If state.SearchType = ReplaceDefaults.SearchScope.Filtered And PageSelector.SelectedIndex > 0 Then
                     RefinedFilter = PageSelector.Text
                 End If
 
@@ -351,17 +351,17 @@ Partial Friend NotInheritable Class MainForm3
                 Dim FolderToSearch As String = String.Empty
                 If state.Source = ReplaceDefaults.SourceType.Clipboard Or state.Source = ReplaceDefaults.SourceType.ScratchPad Then
                     If state.Destination = ReplaceDefaults.PasteDestination.ClipBoard Then
-                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.Marker) & StringResolver.ResolveString(918889058)
+                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.TotalMatchCount) & StringResolver.ResolveString(918889058)
                     ElseIf state.Destination = ReplaceDefaults.PasteDestination.ScratchPad Then
-                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.Marker) & StringResolver.ResolveString(918889349)
+                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.TotalMatchCount) & StringResolver.ResolveString(918889349)
                     End If
                 Else
                     If state.Destination = ReplaceDefaults.PasteDestination.ClipBoard Then
-                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.Marker) & StringResolver.ResolveString(918889383) & CStr(state.StartIndex) & StringResolver.ResolveString(918889396)
+                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.TotalMatchCount) & StringResolver.ResolveString(918889383) & CStr(state.MatchedFileCount) & StringResolver.ResolveString(918889396)
                     ElseIf state.Destination = ReplaceDefaults.PasteDestination.ScratchPad Then
-                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.Marker) & StringResolver.ResolveString(918889383) & CStr(state.StartIndex) & StringResolver.ResolveString(918889431)
+                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.TotalMatchCount) & StringResolver.ResolveString(918889383) & CStr(state.MatchedFileCount) & StringResolver.ResolveString(918889431)
                     Else
-                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.Marker) & StringResolver.ResolveString(918889383) & CStr(state.StartIndex) & StringResolver.ResolveString(918889465)
+                        FolderToSearch = RefinedFilter & StringResolver.ResolveString(918924295) & CStr(state.TotalMatchCount) & StringResolver.ResolveString(918889383) & CStr(state.MatchedFileCount) & StringResolver.ResolveString(918889465)
                     End If
                 End If
 
@@ -371,17 +371,17 @@ Partial Friend NotInheritable Class MainForm3
                 ' runs the second pass as pauseSearch, which then ends as Done.
                 If MsgBox(FolderToSearch, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, StringResolver.ResolveString(918889051)) = MsgBoxResult.No Then
                     state.Options = ReplaceDefaults.MatchOptions.Done
-                    state.IncludeSubfolders = False
+                    state.Replace = False
                 Else
                     HasConflict = False
                     ResultList.Items.Clear()
                     Thumbnail.Image = ImageResources.GetBitmap03()
                     state.Options = ReplaceDefaults.MatchOptions.pauseSearch
 
-                    state.Depth = 0
-                    state.Marker = 0
-                    state.StartIndex = 0
-                    state.EndIndex = 0
+                    state.FileIndex = 0
+                    state.TotalMatchCount = 0
+                    state.MatchedFileCount = 0
+                    state.ReadOnlyCount = 0
                     Worker.RunWorkerAsync(state)
                 End If
             Else  ' Nothing of interest was found
@@ -392,12 +392,12 @@ Partial Friend NotInheritable Class MainForm3
             state.Options = ReplaceDefaults.MatchOptions.Done
             ' The status is written here only for single-pass searches; a two-pass search reports
             ' in the continueSearchInFiles branch instead.
-            If state.ReportProgress And AppState.PreviewAll And Not (state.IncludeSubfolders And state.IgnoreCase) Then
+            If state.ShowPreview And AppState.PreviewAll And Not (state.Replace And state.ConfirmReplaceCount) Then
                 StatusLabel.BackColor = Color.LightSteelBlue
                 If state.Source = ReplaceDefaults.SourceType.Clipboard Then
                     StatusLabel.Text = StringResolver.ResolveString(918889224)
                 Else
-                    StatusLabel.Text = StringResolver.ResolveString(918889252) & CStr(state.StartIndex) & StringResolver.ResolveString(918928861)
+                    StatusLabel.Text = StringResolver.ResolveString(918889252) & CStr(state.MatchedFileCount) & StringResolver.ResolveString(918928861)
                 End If
                 LogTextBox.Rtf = state.Header
             End If
@@ -570,13 +570,13 @@ Partial Friend NotInheritable Class MainForm3
                         End If
                     Else
                         hitCount = TextSearchHelper.TotalMatches
-                        ' ConfirmEach takes the hit count from the row's third column instead of
+                        ' LineMode takes the hit count from the row's third column instead of
                         ' TotalMatches. Non-numeric text there throws and lands in the catch.
-                        If queued.Operation.ConfirmEach Then
+                        If queued.Operation.LineMode Then
                             hitCount = CInt(ResultList.SelectedItems(0).SubItems(2).Text)
                         End If
                         If hitCount > 0 Then
-                            If HasConflict Or queued.Operation.Recursive Then
+                            If HasConflict Or queued.Operation.ShowReplacements Then
                                 StatusLabel.Text = StringResolver.ResolveString(918891683) & CStr(TextSearchHelper.StartHit) & StringResolver.ResolveString(918944117) & CStr(TextSearchHelper.HitLimit) & StringResolver.ResolveString(918920008) & CStr(hitCount) & StringResolver.ResolveString(918888600) & queued.SourcePath
                                 StatusLabel.BackColor = Color.PaleVioletRed
                             Else
@@ -602,7 +602,7 @@ Partial Friend NotInheritable Class MainForm3
                         End If
                     End If
                     ' Names-only searches never enable GetApplyButton.
-                    If queued.Operation.Scope = ReplaceDefaults.SearchScope.NamesOnly Then
+                    If queued.Operation.SearchType = ReplaceDefaults.SearchScope.NamesOnly Then
                         GetApplyButton.Enabled = False
                     Else
                         GetApplyButton.Enabled = Not AppState.PreviewAll

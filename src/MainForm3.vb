@@ -128,9 +128,9 @@ Partial Friend NotInheritable Class MainForm3
 
                 ' Subfolders are always searched here, whatever the saved options say; a
                 ' single-file scope aborts without a message.
-                doc.Recursive = True
-                doc.IncludeSubfolders = True
-                If doc.Scope = ReplaceDefaults.SearchScope.SingleFile Then Exit Sub
+                doc.ShowReplacements = True
+                doc.Replace = True
+                If doc.SearchType = ReplaceDefaults.SearchScope.SingleFile Then Exit Sub
 
                 Call TextSearchHelper.PrepareFileSearch(False, doc, False)
 
@@ -652,7 +652,7 @@ Partial Friend NotInheritable Class MainForm3
         If GetMainTabs.SelectedTab IsNot SettingsTab Then RefreshAllCommand.Enabled = True Else RefreshAllCommand.Enabled = False
 
         ' Apply stays off for a single-file scope; otherwise it is off while PreviewAll is set.
-        If AppState.RecentFilterOptions.Scope = ReplaceDefaults.SearchScope.SingleFile Then
+        If AppState.RecentFilterOptions.SearchType = ReplaceDefaults.SearchScope.SingleFile Then
             GetApplyButton.Enabled = False
         Else
             GetApplyButton.Enabled = Not AppState.PreviewAll

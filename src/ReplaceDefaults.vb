@@ -87,54 +87,54 @@ Partial Friend Module ReplaceDefaults
 
         Dim Source As SourceType
         Dim Destination As PasteDestination
-        Dim Scope As SearchScope
-        Dim IncludeSubfolders As Boolean
-        Dim IgnoreCase As Boolean
-        Dim UseRegex As Boolean
-        Dim KeepBackup As Boolean
-        Dim ConfirmEach As Boolean
-        Dim SkipHidden As Boolean
+        Dim SearchType As SearchScope
+        Dim Replace As Boolean
+        Dim ConfirmReplaceCount As Boolean
+        Dim MarkedFiles As Boolean
+        Dim Extract As Boolean
+        Dim LineMode As Boolean
+        Dim BinaryMode As Boolean
         Dim StopOnError As Boolean
+        Dim KeepTimeStamps As Boolean
         Dim ShowPreview As Boolean
-        Dim ReportProgress As Boolean
-        Dim Recursive As Boolean
-        Dim SearchText As String
-        Dim IsCaseSensitive As Boolean
-        Dim ReplaceText As String
-        Dim FolderPath As String
-        Dim ModifiedRange As TimeRange
-        Dim CreatedRange As TimeRange
-        Dim LastError As String
-        Dim IsPaused As Boolean
-        Dim CurrentFile As String
-        Dim OutputPath As String
+        Dim ShowReplacements As Boolean
+        Dim StartPath As String
+        Dim ScanSubfolders As Boolean
+        Dim FileTypeFilter As String
+        Dim ExcludeFilter As String
+        Dim FileDateFilter As TimeRange
+        Dim FolderDateFilter As TimeRange
+        Dim OutputFolder As String
+        Dim KeepFolderStructure As Boolean
+        Dim NamePrefix As String
+        Dim NameSuffix As String
         Dim Options As MatchOptions
         Dim IsDirty As Boolean
-        Dim MatchCount As Integer
-        Dim ReplaceCount As Integer
-        Dim IsFirstPass As Boolean
+        Dim RuleIndex As Integer
+        Dim FirstRuleIndex As Integer
+        Dim RequireAllRules As Boolean
         Dim IsLastPass As Boolean
         Dim HasChanges As Boolean
         Dim Rules() As RegexRule
-        Dim RuleCount As Integer
-        Dim ProcessedCount As Integer
-        Dim IsRunning As Boolean
-        Dim StatusText As String
+        Dim FuzzyType As Integer
+        Dim FuzzyTolerance As Integer
+        Dim FuzzyExactMatches As Boolean
+        Dim ClipboardText As String
         Dim Log As StringBuilder
         Dim Header As String
-        Dim LineCount As Integer
-        Dim ErrorCount As Integer
-        Dim Depth As Integer
+        Dim FirstLine As Integer
+        Dim LastLine As Integer
+        Dim FileIndex As Integer
         Dim Timer As System.Diagnostics.Stopwatch
         Dim IsCancelled As Boolean
         Dim Session As ReplaceSession
         Dim Buffer As String
         Dim Output As StringBuilder
-        Dim Offset As Integer
+        Dim TotalFiles As Integer
         Dim Length As Integer
-        Dim StartIndex As Integer
-        Dim EndIndex As Integer
-        Dim Marker As Integer
+        Dim MatchedFileCount As Integer
+        Dim ReadOnlyCount As Integer
+        Dim TotalMatchCount As Integer
     End Structure
 
     ''' <summary>

@@ -1,6 +1,6 @@
 Module ResultPresenter
     ''' <summary>
-    ''' Changes fields of SearchParams (IncludeSubfolders, Session, Log) and then stores it as
+    ''' Changes fields of SearchParams (Replace, Session, Log) and then stores it as
     ''' AppState.RecentFilterOptions. The clipboard and scratch pad steps read Log before it is
     ''' emptied, so that order must hold.
     ''' </summary>
@@ -31,11 +31,11 @@ Module ResultPresenter
                 ' reset the progress bar to 0
                 My.Forms.MainForm3.SearchProgressBar.Value = 0
 
-                ' Clearing IncludeSubfolders on a cancelled run sends every later branch (summary
+                ' Clearing Replace on a cancelled run sends every later branch (summary
                 ' text, clipboard, scratch pad, log file) down the non-subfolder path. It must
                 ' stay ahead of those tests.
                 If AppState.ReservedFlagB And SearchParams.Options > 0 Then
-                    SearchParams.IncludeSubfolders = False
+                    SearchParams.Replace = False
                 End If
                 My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap15()
                 My.Forms.MainForm3.ToolTip.SetToolTip(My.Forms.MainForm3.Thumbnail, StringResolver.ResolveString(918937820))
@@ -54,8 +54,8 @@ Module ResultPresenter
                     End If
                 End If
             Else
-                If SearchParams.StartIndex > 0 Then
-                    If SearchParams.IncludeSubfolders Then
+                If SearchParams.MatchedFileCount > 0 Then
+                    If SearchParams.Replace Then
                         My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap11()
                         My.Forms.MainForm3.ToolTip.SetToolTip(My.Forms.MainForm3.Thumbnail, StringResolver.ResolveString(918937827))
                     Else
@@ -69,9 +69,9 @@ Module ResultPresenter
             End If
 
             Dim strPlural As String
-            ' The plural suffix is left off only when StartIndex is exactly 1; both 0 and 2 or
+            ' The plural suffix is left off only when MatchedFileCount is exactly 1; both 0 and 2 or
             ' more get it.
-            If SearchParams.StartIndex <> 1 Then
+            If SearchParams.MatchedFileCount <> 1 Then
                 strPlural = StringResolver.ResolveString(918923779)
             Else
                 strPlural = String.Empty
@@ -82,19 +82,19 @@ Module ResultPresenter
                 strStopped = StringResolver.ResolveString(918937677)
             End If
 
-            If SearchParams.IncludeSubfolders Then
+            If SearchParams.Replace Then
                 If SearchParams.Source = ReplaceDefaults.SourceType.Clipboard Or SearchParams.Source = ReplaceDefaults.SourceType.ScratchPad Then
                     If SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard Then
-                        strMessage = SearchParams.Marker & StringResolver.ResolveString(918937709)
+                        strMessage = SearchParams.TotalMatchCount & StringResolver.ResolveString(918937709)
                     ElseIf SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Then
-                        strMessage = SearchParams.Marker & StringResolver.ResolveString(918937992)
+                        strMessage = SearchParams.TotalMatchCount & StringResolver.ResolveString(918937992)
                     End If
                 ElseIf SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard Then
-                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.Marker & StringResolver.ResolveString(918938078) & SearchParams.StartIndex & StringResolver.ResolveString(918938085) & strPlural & StringResolver.ResolveString(918938105)
+                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.TotalMatchCount & StringResolver.ResolveString(918938078) & SearchParams.MatchedFileCount & StringResolver.ResolveString(918938085) & strPlural & StringResolver.ResolveString(918938105)
                 ElseIf SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Then
-                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.Marker & StringResolver.ResolveString(918938078) & SearchParams.StartIndex & StringResolver.ResolveString(918938085) & strPlural & StringResolver.ResolveString(918937876)
+                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.TotalMatchCount & StringResolver.ResolveString(918938078) & SearchParams.MatchedFileCount & StringResolver.ResolveString(918938085) & strPlural & StringResolver.ResolveString(918937876)
                 Else
-                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.Marker & StringResolver.ResolveString(918937934) & SearchParams.StartIndex & StringResolver.ResolveString(918938085) & strPlural
+                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.TotalMatchCount & StringResolver.ResolveString(918937934) & SearchParams.MatchedFileCount & StringResolver.ResolveString(918938085) & strPlural
                 End If
                 My.Forms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
 
@@ -102,20 +102,20 @@ Module ResultPresenter
                     MsgBox(StringResolver.ResolveString(918937939))
                 End If
 
-                If SearchParams.EndIndex > 0 Then
-                    strMessage = strMessage & StringResolver.ResolveString(918938272) & SearchParams.EndIndex & StringResolver.ResolveString(918938318)
+                If SearchParams.ReadOnlyCount > 0 Then
+                    strMessage = strMessage & StringResolver.ResolveString(918938272) & SearchParams.ReadOnlyCount & StringResolver.ResolveString(918938318)
                 End If
 
                 ' The summary box appears only for runs that did not paste to the clipboard or
-                ' scratch pad, had Marker above zero, and were not told to skip the preview.
-                If Not (SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Or SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard) And SearchParams.Marker > 0 AndAlso Not AppState.ArgSkipPreview Then
+                ' scratch pad, had TotalMatchCount above zero, and were not told to skip the preview.
+                If Not (SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Or SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard) And SearchParams.TotalMatchCount > 0 AndAlso Not AppState.ArgSkipPreview Then
                     MsgBox(strMessage, MsgBoxStyle.Information, StringResolver.ResolveString(918938120))
                 End If
             Else
                 If SearchParams.Source = ReplaceDefaults.SourceType.Clipboard Then
-                    strMessage = SearchParams.Marker & StringResolver.ResolveString(918938151)
+                    strMessage = SearchParams.TotalMatchCount & StringResolver.ResolveString(918938151)
                 Else
-                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.Marker & StringResolver.ResolveString(918938078) & SearchParams.StartIndex & StringResolver.ResolveString(918938085) & strPlural
+                    strMessage = SearchParams.Length & StringResolver.ResolveString(918938038) & SearchParams.TotalMatchCount & StringResolver.ResolveString(918938078) & SearchParams.MatchedFileCount & StringResolver.ResolveString(918938085) & strPlural
                 End If
                 My.Forms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
             End If
@@ -125,9 +125,9 @@ Module ResultPresenter
                 My.Forms.MainForm3.StatusLabel2.Text = StringResolver.ResolveString(918938180)
                 My.Forms.MainForm3.StatusLabel2.Visible = True
             End If
-            ' With items processed but Marker at zero, an empty result list also unchecks
+            ' With items processed but TotalMatchCount at zero, an empty result list also unchecks
             ' AutoStartCheckBox.
-            If SearchParams.Length > 0 And SearchParams.Marker = 0 Then
+            If SearchParams.Length > 0 And SearchParams.TotalMatchCount = 0 Then
                 If My.Forms.MainForm3.ResultList.Items.Count = 0 Then
                     My.Forms.MainForm3.AutoStartCheckBox.Checked = False
                 End If
@@ -135,29 +135,29 @@ Module ResultPresenter
                 My.Forms.MainForm3.StatusLabel2.Visible = True
             End If
 
-            If SearchParams.UseRegex And My.Forms.MainForm3.ResultList.Items.Count > 0 Then
+            If SearchParams.MarkedFiles And My.Forms.MainForm3.ResultList.Items.Count > 0 Then
                 My.Forms.MainForm3.AutoStartCheckBox.Enabled = True
             End If
 
-            If SearchParams.Scope = ReplaceDefaults.SearchScope.StringSearch Then
+            If SearchParams.SearchType = ReplaceDefaults.SearchScope.StringSearch Then
                 AppState.AddToHistory(My.Forms.MainForm3.InputKey.Text, My.Forms.MainForm3.InputKey)
-                If SearchParams.IncludeSubfolders Then
+                If SearchParams.Replace Then
                     AppState.AddToHistory(My.Forms.MainForm3.ReplaceKeyInput.Text, My.Forms.MainForm3.ReplaceKeyInput)
                 End If
             End If
 
-            If SearchParams.Scope = ReplaceDefaults.SearchScope.RegularExpression Then
+            If SearchParams.SearchType = ReplaceDefaults.SearchScope.RegularExpression Then
                 AppState.AddToHistory(My.Forms.MainForm3.InputTwo.Text, My.Forms.MainForm3.InputTwo)
-                If SearchParams.IncludeSubfolders Then
+                If SearchParams.Replace Then
                     AppState.AddToHistory(My.Forms.MainForm3.TextBoxTwo.Text, My.Forms.MainForm3.TextBoxTwo)
                 End If
             End If
 
-            If SearchParams.IncludeSubfolders And Not SearchParams.LastError = String.Empty Then
-                AppState.AddToHistory(SearchParams.LastError, My.Forms.MainForm3.ContentInput)
+            If SearchParams.Replace And Not SearchParams.OutputFolder = String.Empty Then
+                AppState.AddToHistory(SearchParams.OutputFolder, My.Forms.MainForm3.ContentInput)
             End If
 
-            If SearchParams.Scope = ReplaceDefaults.SearchScope.WildcardPattern Then
+            If SearchParams.SearchType = ReplaceDefaults.SearchScope.WildcardPattern Then
                 AppState.AddToHistory(My.Forms.MainForm3.SearchInput.Text, My.Forms.MainForm3.SearchInput)
             End If
 
@@ -166,15 +166,15 @@ Module ResultPresenter
             If My.Forms.MainForm3.MainTabs.SelectedIndex = 1 Then
                 AppState.AddToHistory(My.Forms.MainForm3.InputBox.Text, My.Forms.MainForm3.InputBox)
             Else
-                AppState.AddToHistory(SearchParams.SearchText, My.Forms.MainForm3.SearchBox)
-                AppState.AddToHistory(SearchParams.ReplaceText, My.Forms.MainForm3.PathInput)
-                AppState.AddToHistory(SearchParams.FolderPath, My.Forms.MainForm3.TitleInput)
+                AppState.AddToHistory(SearchParams.StartPath, My.Forms.MainForm3.SearchBox)
+                AppState.AddToHistory(SearchParams.FileTypeFilter, My.Forms.MainForm3.PathInput)
+                AppState.AddToHistory(SearchParams.ExcludeFilter, My.Forms.MainForm3.TitleInput)
             End If
 
             '...................
             'Write the Clipboard
             '...................
-            If SearchParams.IncludeSubfolders And SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard And SearchParams.Marker > 0 Then
+            If SearchParams.Replace And SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard And SearchParams.TotalMatchCount > 0 Then
                 If My.Forms.MainForm3.AutoSaveCheck.Checked Then
                     Clipboard.Clear()
                 End If
@@ -195,10 +195,10 @@ Module ResultPresenter
             '...................
             'Write the Scratch Pad 
             '...................
-            If ((SearchParams.IncludeSubfolders And SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad) Or SearchParams.KeepBackup) And SearchParams.Marker > 0 Then
+            If ((SearchParams.Replace And SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad) Or SearchParams.Extract) And SearchParams.TotalMatchCount > 0 Then
                 My.Forms.ScratchPad.ScratchPadText.AppendText(SearchParams.Log.ToString)
-                If SearchParams.KeepBackup Then
-                    My.Forms.ScratchPad.InstructionsLabel.Text = SearchParams.Marker & StringResolver.ResolveString(918938230)
+                If SearchParams.Extract Then
+                    My.Forms.ScratchPad.InstructionsLabel.Text = SearchParams.TotalMatchCount & StringResolver.ResolveString(918938230)
                 End If
 
                 If My.Forms.ScratchPad.Visible Then
@@ -211,7 +211,7 @@ Module ResultPresenter
 
             ' Write NewFileInFolder
             If SearchParams.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
-                AppState.AddToHistory(SearchParams.LastError, My.Forms.MainForm3.ContentInput)
+                AppState.AddToHistory(SearchParams.OutputFolder, My.Forms.MainForm3.ContentInput)
             End If
 
             ' reset the output for the next search
@@ -228,7 +228,7 @@ Module ResultPresenter
             End If
 
             AppState.ReservedFlagB = False
-            If SearchParams.IncludeSubfolders And AppState.LogToFile Then
+            If SearchParams.Replace And AppState.LogToFile Then
                 Dim _logString As New System.Text.StringBuilder
 
                 If SearchParams.IsDirty Then
@@ -238,16 +238,16 @@ Module ResultPresenter
                 _logString.AppendLine(StringResolver.ResolveString(918938571) & SearchParams.Source.ToString)
                 ' Only folder and single-file sources have their path written to the log.
                 If SearchParams.Source = ReplaceDefaults.SourceType.Folder Or SearchParams.Source = ReplaceDefaults.SourceType.SingleFile Then
-                    _logString.AppendLine(SearchParams.SearchText)
+                    _logString.AppendLine(SearchParams.StartPath)
                 End If
 
                 _logString.AppendLine(StringResolver.ResolveString(918938590) & SearchParams.Destination.ToString)
                 If SearchParams.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
-                    _logString.AppendLine(SearchParams.LastError)
+                    _logString.AppendLine(SearchParams.OutputFolder)
                 End If
 
                 If Not SearchParams.IsDirty Then
-                    If SearchParams.Scope = ReplaceDefaults.SearchScope.RegularExpression Then
+                    If SearchParams.SearchType = ReplaceDefaults.SearchScope.RegularExpression Then
                         _logString.Append(StringResolver.ResolveString(918922657))
                     Else
                         _logString.Append(StringResolver.ResolveString(918927226))

@@ -18,9 +18,9 @@ Module SearchController
             ' ReadSearchOptions resets IsDirty and sets it only for the changeFileNamePath scope,
             ' so this block runs only for that scope.
             If arguments.IsDirty Then
-                ' -1 marks the count as not yet computed. ReplaceCount takes whatever ApplyOptions
+                ' -1 marks the count as not yet computed. FirstRuleIndex takes whatever ApplyOptions
                 ' leaves here.
-                arguments.MatchCount = -1
+                arguments.RuleIndex = -1
 
                 If Not SearchEngine.ApplyOptions(arguments) Then
                     If Not AppState.ArgSkipPreview Then
@@ -30,37 +30,37 @@ Module SearchController
                     Exit Sub
                 End If
 
-                arguments.ReplaceCount = arguments.MatchCount
+                arguments.FirstRuleIndex = arguments.RuleIndex
 
             End If
 
 
             If arguments.Source <> ReplaceDefaults.SourceType.Folder Then
-                arguments.UseRegex = False
+                arguments.MarkedFiles = False
             End If
 
             ' Because And does not short-circuit, Rules(0) is read on every run, so
             ' ReadSearchOptions must leave at least one rule. The prompt appears only when the
             ' replacement Label is empty and no pattern-mode flag is set. Answering No returns
             ' without setting Session.
-            If arguments.IncludeSubfolders And Not AppState.ArgSkipPreview And arguments.Rules(0).Label = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).IsEnabled Or arguments.Rules(0).IsLiteral Or arguments.Rules(0).StopsOnMatch) Then
+            If arguments.Replace And Not AppState.ArgSkipPreview And arguments.Rules(0).Label = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).IsEnabled Or arguments.Rules(0).IsLiteral Or arguments.Rules(0).StopsOnMatch) Then
                 If MsgBox(arguments.Rules(0).Prefix & StringResolver.ResolveString(918938661), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
 
             If arguments.Source = ReplaceDefaults.SourceType.Folder Then
                 ' Values already present take precedence. The form fields fill only the ones that
                 ' are empty.
-                If arguments.SearchText = String.Empty Then arguments.SearchText = My.Forms.GetMainForm().LocationInput().Text
-                If arguments.ReplaceText = String.Empty Then arguments.ReplaceText = My.Forms.GetMainForm().PathInput().Text
-                If arguments.FolderPath = String.Empty Then arguments.FolderPath = My.Forms.GetMainForm().TitleInput().Text
+                If arguments.StartPath = String.Empty Then arguments.StartPath = My.Forms.GetMainForm().LocationInput().Text
+                If arguments.FileTypeFilter = String.Empty Then arguments.FileTypeFilter = My.Forms.GetMainForm().PathInput().Text
+                If arguments.ExcludeFilter = String.Empty Then arguments.ExcludeFilter = My.Forms.GetMainForm().TitleInput().Text
 
-                If arguments.SearchText = String.Empty Then
+                If arguments.StartPath = String.Empty Then
                     If Not AppState.ArgSkipPreview Then
                         MsgBox(StringResolver.ResolveString(918938727), MsgBoxStyle.Information)
                     End If
                     arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                     Exit Sub
-                ElseIf arguments.ReplaceText = String.Empty Then
+                ElseIf arguments.FileTypeFilter = String.Empty Then
                     If Not AppState.ArgSkipPreview Then
                         MsgBox(StringResolver.ResolveString(918939010), MsgBoxStyle.Information)
                     End If
@@ -70,16 +70,16 @@ Module SearchController
 
                 ' The global filter is used only when neither bound is set. A range with one bound
                 ' is kept as it is.
-                If Not arguments.ModifiedRange.HasEnd And Not arguments.ModifiedRange.HasStart Then arguments.ModifiedRange = AppState.FileFilter
-                If Not arguments.CreatedRange.HasEnd And Not arguments.CreatedRange.HasStart Then arguments.CreatedRange = AppState.FolderFilter
+                If Not arguments.FileDateFilter.HasEnd And Not arguments.FileDateFilter.HasStart Then arguments.FileDateFilter = AppState.FileFilter
+                If Not arguments.FolderDateFilter.HasEnd And Not arguments.FolderDateFilter.HasStart Then arguments.FolderDateFilter = AppState.FolderFilter
 
             End If
 
             If arguments.Source = ReplaceDefaults.SourceType.SingleFile Then
-                If arguments.SearchText = String.Empty Then arguments.SearchText = My.Forms.GetMainForm().GetInputBox().Text
+                If arguments.StartPath = String.Empty Then arguments.StartPath = My.Forms.GetMainForm().GetInputBox().Text
 
-                ' For a single file, SearchText holds the file path.
-                If Not IO.File.Exists(arguments.SearchText) Then
+                ' For a single file, StartPath holds the file path.
+                If Not IO.File.Exists(arguments.StartPath) Then
                     If Not AppState.ArgSkipPreview Then
                         MsgBox(StringResolver.ResolveString(918939082), MsgBoxStyle.Information)
                     End If
@@ -87,16 +87,16 @@ Module SearchController
                     Exit Sub
                 End If
                 ' A one-element list (upper bound 0) in the same three-array layout the folder
-                ' branch builds. Offset and Length equal the entry count, as at the folder branch.
+                ' branch builds. TotalFiles and Length equal the entry count, as at the folder branch.
                 ClipboardReader.l_SingleFileNamePath = New String(0) {}
                 ClipboardReader.l_SingleFileIndex = New Integer(0) {}
 
                 ClipboardReader.l_StartList = New String(0) {}
-                ClipboardReader.l_SingleFileNamePath(0) = Path.GetFileName(arguments.SearchText)
+                ClipboardReader.l_SingleFileNamePath(0) = Path.GetFileName(arguments.StartPath)
                 ClipboardReader.l_SingleFileIndex(0) = 0
-                ClipboardReader.l_StartList(0) = Path.GetDirectoryName(arguments.SearchText) & StringResolver.ResolveString(918916597)
+                ClipboardReader.l_StartList(0) = Path.GetDirectoryName(arguments.StartPath) & StringResolver.ResolveString(918916597)
 
-                arguments.Offset = 1
+                arguments.TotalFiles = 1
                 arguments.Length = 1
             End If
 
@@ -112,16 +112,16 @@ Module SearchController
                 ClipboardReader.l_SingleFileNamePath(0) = StringResolver.ResolveString(918919653)
                 ClipboardReader.l_SingleFileIndex(0) = 0
                 ClipboardReader.l_StartList(0) = String.Empty
-                arguments.Offset = 1
+                arguments.TotalFiles = 1
                 arguments.Length = 1
                 ' The clipboard text is captured here on the UI thread, because the Windows Forms
                 ' Clipboard needs an STA thread and BackgroundWorker threads are not STA.
-                arguments.StatusText = Clipboard.GetText(TextDataFormat.UnicodeText)
+                arguments.ClipboardText = Clipboard.GetText(TextDataFormat.UnicodeText)
             End If
 
             ' Each branch below fills Destination only while it is still None, so a destination
             ' set beforehand is kept. Tabs are tried in the order log, clipboard, help.
-            If arguments.IncludeSubfolders Then
+            If arguments.Replace Then
                 If My.Forms.GetMainForm().MainTabs().SelectedTab Is My.Forms.GetMainForm().LogTab() And arguments.Destination = ReplaceDefaults.PasteDestination.None Then
                     If My.Forms.GetMainForm().OptionTwo().Checked Then
                         arguments.Destination = ReplaceDefaults.PasteDestination.ReplaceFile
@@ -130,15 +130,15 @@ Module SearchController
                         arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
                         Exit Sub
                     ElseIf My.Forms.GetMainForm().OptionOne().Checked Then
-                        arguments.LastError = Trim(My.Forms.GetMainForm().ContentInput().Text)
-                        arguments.IsPaused = My.Forms.GetMainForm().CompressCheck().Checked
+                        arguments.OutputFolder = Trim(My.Forms.GetMainForm().ContentInput().Text)
+                        arguments.KeepFolderStructure = My.Forms.GetMainForm().CompressCheck().Checked
                         arguments.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
 
                     ElseIf My.Forms.GetMainForm().GetModeRadio().Checked Then
                         arguments.Destination = ReplaceDefaults.PasteDestination.NewFileName
-                        arguments.CurrentFile = My.Forms.GetMainForm().GetNameTextBox().Text
-                        arguments.OutputPath = My.Forms.GetMainForm().GetPathTextBox().Text
-                        If arguments.CurrentFile = String.Empty And arguments.OutputPath = String.Empty Then
+                        arguments.NamePrefix = My.Forms.GetMainForm().GetNameTextBox().Text
+                        arguments.NameSuffix = My.Forms.GetMainForm().GetPathTextBox().Text
+                        If arguments.NamePrefix = String.Empty And arguments.NameSuffix = String.Empty Then
                             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938929), MsgBoxStyle.Information)
                             arguments.Session = ReplaceDefaults.ReplaceSession.notAllowed
                             Exit Sub
@@ -150,9 +150,9 @@ Module SearchController
                 If arguments.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
                     ' The folder is created before the worker starts, so a bad path fails here
                     ' with a message instead of partway through the run.
-                    If Not Directory.Exists(arguments.LastError) Then
+                    If Not Directory.Exists(arguments.OutputFolder) Then
                         Try
-                            Directory.CreateDirectory(arguments.LastError)
+                            Directory.CreateDirectory(arguments.OutputFolder)
                         Catch ex As Exception
                             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918928685) & ex.Message, MsgBoxStyle.OkOnly)
                             arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
@@ -213,7 +213,7 @@ Module SearchController
 
                 ' For regex folder runs the result list is kept, because its checked items are
                 ' read below and the list is cleared only after that.
-                If Not arguments.UseRegex Then
+                If Not arguments.MarkedFiles Then
                     My.Forms.GetMainForm().ResultList().Items.Clear()
                     My.Forms.GetMainForm().ResultList().Sorting = SortOrder.None
                     My.Forms.GetMainForm().GetStatusLabelThree().Text = String.Empty
@@ -232,12 +232,12 @@ Module SearchController
 
 
             'Set up folder values for the thread
-            If arguments.UseRegex And arguments.Source = ReplaceDefaults.SourceType.Folder Then
+            If arguments.MarkedFiles And arguments.Source = ReplaceDefaults.SourceType.Folder Then
 
                 Dim myIndex As Integer = 0
 
                 ' Each ReDim Preserve grows the three parallel arrays by one element. With no
-                ' checked items the loop never runs and Offset and Length become 0.
+                ' checked items the loop never runs and TotalFiles and Length become 0.
                 For Each myItem As ListViewItem In My.Forms.GetMainForm().ResultList().CheckedItems
                     ReDim Preserve ClipboardReader.l_SingleFileNamePath(myIndex)
                     ReDim Preserve ClipboardReader.l_SingleFileIndex(myIndex)
@@ -251,7 +251,7 @@ Module SearchController
                 Next
 
                 AppState.ReservedFlagD = False
-                arguments.Offset = myIndex
+                arguments.TotalFiles = myIndex
                 arguments.Length = myIndex
 
                 My.Forms.GetMainForm().ResultList().Items.Clear()
@@ -295,30 +295,30 @@ Module SearchController
 
         Try
             'Set up values for the search
-            arguments.MatchCount = 0
+            arguments.RuleIndex = 0
             arguments.IsDirty = False
-            arguments.ProcessedCount = 0
-            arguments.RuleCount = 0
-            arguments.IsCaseSensitive = AppState.ScanSubs
-            arguments.Scope = My.Forms.GetMainForm().GetTabControlTwo().SelectedIndex
-            arguments.ReportProgress = My.Forms.GetMainForm().ReportProgressCheck().Checked
+            arguments.FuzzyTolerance = 0
+            arguments.FuzzyType = 0
+            arguments.ScanSubfolders = AppState.ScanSubs
+            arguments.SearchType = My.Forms.GetMainForm().GetTabControlTwo().SelectedIndex
+            arguments.ShowPreview = My.Forms.GetMainForm().ReportProgressCheck().Checked
             arguments.Log = New StringBuilder
             arguments.Output = New StringBuilder
-            arguments.ShowPreview = AppState.KeepTimeStamps
+            arguments.KeepTimeStamps = AppState.KeepTimeStamps
             If AppState.ArgReplaceRequested Then
-                arguments.IgnoreCase = False
+                arguments.ConfirmReplaceCount = False
             Else
-                arguments.IgnoreCase = AppState.ConfirmReplaceCount
+                arguments.ConfirmReplaceCount = AppState.ConfirmReplaceCount
             End If
 
-            ' Any other index leaves Source at its previous value. Index 1 with UseRegex set does
+            ' Any other index leaves Source at its previous value. Index 1 with MarkedFiles set does
             ' the same.
             Select Case My.Forms.GetMainForm().GetMainTabs().SelectedIndex
                 Case 0
                     arguments.Source = ReplaceDefaults.SourceType.Folder
                 Case 1
 
-                    If Not arguments.UseRegex Then
+                    If Not arguments.MarkedFiles Then
                         arguments.Source = ReplaceDefaults.SourceType.SingleFile
                     End If
 
@@ -329,45 +329,45 @@ Module SearchController
             If arguments.Source = ReplaceDefaults.SourceType.Folder Or arguments.Source = ReplaceDefaults.SourceType.SingleFile Then
 
                 If My.Forms.GetMainForm().FilterTabs().SelectedTab Is My.Forms.GetMainForm().ExtraTab() Then
-                    arguments.ConfirmEach = My.Forms.GetMainForm().GetShowHintCheck().Checked
+                    arguments.LineMode = My.Forms.GetMainForm().GetShowHintCheck().Checked
 
-                    If arguments.ConfirmEach Then
-                        arguments.SkipHidden = False
+                    If arguments.LineMode Then
+                        arguments.BinaryMode = False
                     Else
-                        arguments.SkipHidden = My.Forms.GetMainForm().GetAutoSaveCheck().Checked
+                        arguments.BinaryMode = My.Forms.GetMainForm().GetAutoSaveCheck().Checked
                     End If
 
                 Else
-                    arguments.ConfirmEach = True
-                    arguments.SkipHidden = False
-                    arguments.LineCount = Convert.ToInt32(My.Forms.GetMainForm().GetTimeoutInput().Value)
+                    arguments.LineMode = True
+                    arguments.BinaryMode = False
+                    arguments.FirstLine = Convert.ToInt32(My.Forms.GetMainForm().GetTimeoutInput().Value)
 
                     If My.Forms.GetMainForm().GetEnableLogCheck().Checked Then
-                        arguments.ErrorCount = Convert.ToInt32(My.Forms.GetMainForm().GetLimitInput().Value)
+                        arguments.LastLine = Convert.ToInt32(My.Forms.GetMainForm().GetLimitInput().Value)
 
                         'Check the values are set OK
-                        If arguments.LineCount > arguments.ErrorCount Then
+                        If arguments.FirstLine > arguments.LastLine Then
                             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939193), MsgBoxStyle.Exclamation)
                             arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                             Return False
                         End If
                     Else
-                        arguments.ErrorCount = 0
+                        arguments.LastLine = 0
                     End If
 
                 End If
             End If
 
-            If arguments.Scope = ReplaceDefaults.SearchScope.prune Then
+            If arguments.SearchType = ReplaceDefaults.SearchScope.prune Then
                 ' Val reads leading digits, so "12abc" gives 12 and "abc" gives 0. With no combo
-                ' selection, RuleCount becomes 0.
-                arguments.ProcessedCount = CInt(Val(My.Forms.GetMainForm().NameInput().Text))
-                arguments.IsRunning = My.Forms.GetMainForm().EnableCheck().Checked
-                arguments.RuleCount = My.Forms.GetMainForm().FilterCombo().SelectedIndex + 1
+                ' selection, FuzzyType becomes 0.
+                arguments.FuzzyTolerance = CInt(Val(My.Forms.GetMainForm().NameInput().Text))
+                arguments.FuzzyExactMatches = My.Forms.GetMainForm().EnableCheck().Checked
+                arguments.FuzzyType = My.Forms.GetMainForm().FilterCombo().SelectedIndex + 1
             End If
 
 
-            Select Case arguments.Scope
+            Select Case arguments.SearchType
 
                 Case ReplaceDefaults.SearchScope.filter
                     If My.Forms.GetMainForm().FindInput().Text = String.Empty Then
@@ -375,7 +375,7 @@ Module SearchController
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
-                    If arguments.ConfirmEach AndAlso (My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916561))) Then
+                    If arguments.LineMode AndAlso (My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916561))) Then
                         If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939535), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
@@ -413,7 +413,7 @@ Module SearchController
                         Return False
                     End If
                     ' This check is skipped when RegExIndented is set.
-                    If arguments.ConfirmEach And Not AppState.RegExIndented Then
+                    If arguments.LineMode And Not AppState.RegExIndented Then
                         If My.Forms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916561)) Then
                             If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939628), MsgBoxStyle.Information)
                             arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox

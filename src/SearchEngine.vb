@@ -59,8 +59,8 @@ Module SearchEngine
     End Function
 
     ''' <summary>
-    ''' Reads rules from state.MatchCount + 1 onward as option directives and copies their settings
-    ''' into state. It returns True on reaching either stop keyword, leaving MatchCount on that
+    ''' Reads rules from state.RuleIndex + 1 onward as option directives and copies their settings
+    ''' into state. It returns True on reaching either stop keyword, leaving RuleIndex on that
     ''' rule. It returns False once the rules run out.
     ''' </summary>
     Public Function ApplyOptions(ByRef state As ReplaceDefaults.OperationState) As Boolean
@@ -70,16 +70,16 @@ Module SearchEngine
         Dim rule As ReplaceDefaults.RegexRule
 
         ' On a resumed call, first skip a run of rules whose Pattern is the first stop keyword,
-        ' then step back one so the main loop reads the first other rule. Example: MatchCount 2,
+        ' then step back one so the main loop reads the first other rule. Example: RuleIndex 2,
         ' rules 3 and 4 are that keyword, rule 5 is not; this ends at 4 and the loop below starts
         ' at 5.
-        If state.MatchCount > -1 Then
+        If state.RuleIndex > -1 Then
 
-            While state.MatchCount < state.Rules.Length - 1
-                state.MatchCount += 1
-                rule = state.Rules(state.MatchCount)
+            While state.RuleIndex < state.Rules.Length - 1
+                state.RuleIndex += 1
+                rule = state.Rules(state.RuleIndex)
                 If rule.Pattern <> StringResolver.ResolveString(918924685) Then
-                    state.MatchCount -= 1
+                    state.RuleIndex -= 1
                     Exit While
                 End If
             End While
@@ -88,10 +88,10 @@ Module SearchEngine
 
         ' The Not ApplyOptions test ends the loop right after a stop keyword, so later directives
         ' wait for the next call.
-        While state.MatchCount < state.Rules.Length - 1 And Not ApplyOptions
+        While state.RuleIndex < state.Rules.Length - 1 And Not ApplyOptions
 
-            state.MatchCount += 1
-            rule = state.Rules(state.MatchCount)
+            state.RuleIndex += 1
+            rule = state.Rules(state.RuleIndex)
 
             Select Case rule.Pattern
 
@@ -102,28 +102,28 @@ Module SearchEngine
                     ApplyOptions = True
 
                 Case StringResolver.ResolveString(918924716)
-                    state.SearchText = rule.Replacement
+                    state.StartPath = rule.Replacement
                     state.Source = ReplaceDefaults.SourceType.Folder
                     state.HasChanges = True
 
                 Case StringResolver.ResolveString(918924757)
-                    state.ReplaceText = rule.Replacement
+                    state.FileTypeFilter = rule.Replacement
                     state.HasChanges = True
 
                 Case StringResolver.ResolveString(918924550)
-                    state.FolderPath = rule.Replacement
+                    state.ExcludeFilter = rule.Replacement
                     state.HasChanges = True
 
                 Case StringResolver.ResolveString(918924595)
-                    state.IsCaseSensitive = True
+                    state.ScanSubfolders = True
                     state.HasChanges = True
 
                 Case StringResolver.ResolveString(918924647)
-                    state.IsCaseSensitive = False
+                    state.ScanSubfolders = False
                     state.HasChanges = True
 
                 Case StringResolver.ResolveString(918924953)
-                    state.SearchText = rule.Replacement
+                    state.StartPath = rule.Replacement
                     state.Source = ReplaceDefaults.SourceType.SingleFile
                     state.HasChanges = True
 
@@ -131,40 +131,40 @@ Module SearchEngine
                     Try
                         ' Both the IsActive and IsAltActive rules for a range write the same
                         ' FromDate and ToDate, so the last such rule read decides the dates.
-                        state.ModifiedRange.IsActive = True
+                        state.FileDateFilter.IsActive = True
                         ' ParseRangeDate returns Date.MinValue instead of throwing for a missing
                         ' or malformed end, so the range is still switched on.
-                        state.ModifiedRange.FromDate = ParseRangeDate(rule.Replacement, True)
-                        state.ModifiedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                        state.FileDateFilter.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.FileDateFilter.ToDate = ParseRangeDate(rule.Replacement, False)
                     Catch
-                        state.ModifiedRange.IsActive = False
+                        state.FileDateFilter.IsActive = False
                     End Try
 
                 Case StringResolver.ResolveString(918924829)
                     Try
-                        state.ModifiedRange.IsAltActive = True
-                        state.ModifiedRange.FromDate = ParseRangeDate(rule.Replacement, True)
-                        state.ModifiedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                        state.FileDateFilter.IsAltActive = True
+                        state.FileDateFilter.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.FileDateFilter.ToDate = ParseRangeDate(rule.Replacement, False)
                     Catch
-                        state.ModifiedRange.IsAltActive = False
+                        state.FileDateFilter.IsAltActive = False
                     End Try
 
                 Case StringResolver.ResolveString(918924911)
                     Try
-                        state.CreatedRange.IsActive = True
-                        state.CreatedRange.FromDate = ParseRangeDate(rule.Replacement, True)
-                        state.CreatedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                        state.FolderDateFilter.IsActive = True
+                        state.FolderDateFilter.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.FolderDateFilter.ToDate = ParseRangeDate(rule.Replacement, False)
                     Catch
-                        state.CreatedRange.IsActive = False
+                        state.FolderDateFilter.IsActive = False
                     End Try
 
                 Case StringResolver.ResolveString(918925246)
                     Try
-                        state.CreatedRange.IsAltActive = True
-                        state.CreatedRange.FromDate = ParseRangeDate(rule.Replacement, True)
-                        state.CreatedRange.ToDate = ParseRangeDate(rule.Replacement, False)
+                        state.FolderDateFilter.IsAltActive = True
+                        state.FolderDateFilter.FromDate = ParseRangeDate(rule.Replacement, True)
+                        state.FolderDateFilter.ToDate = ParseRangeDate(rule.Replacement, False)
                     Catch
-                        state.CreatedRange.IsAltActive = False
+                        state.FolderDateFilter.IsAltActive = False
                     End Try
 
                 Case StringResolver.ResolveString(918925151)
@@ -173,14 +173,14 @@ Module SearchEngine
 
                 Case StringResolver.ResolveString(918923402)
                     state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
-                    state.LastError = rule.Replacement
-                    state.IsPaused = False
+                    state.OutputFolder = rule.Replacement
+                    state.KeepFolderStructure = False
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923467)
                     state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder
-                    state.LastError = rule.Replacement
-                    state.IsPaused = True
+                    state.OutputFolder = rule.Replacement
+                    state.KeepFolderStructure = True
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923291)
@@ -192,10 +192,10 @@ Module SearchEngine
                         state.Destination = ReplaceDefaults.PasteDestination.NewFileName
 
                         Dim parts As String() = rule.Replacement.Split(","c)
-                        state.CurrentFile = parts(0)
+                        state.NamePrefix = parts(0)
 
                         If UBound(parts) > 0 Then
-                            state.OutputPath = parts(1)
+                            state.NameSuffix = parts(1)
                         End If
 
                         state.IsLastPass = True
@@ -203,40 +203,40 @@ Module SearchEngine
                     End If
 
                 Case StringResolver.ResolveString(918923736)
-                    state.SkipHidden = True
+                    state.BinaryMode = True
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923533)
-                    state.SkipHidden = False
+                    state.BinaryMode = False
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923552)
-                    state.ConfirmEach = True
+                    state.LineMode = True
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923609)
-                    state.ConfirmEach = False
+                    state.LineMode = False
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923632)
-                    state.ConfirmEach = True
+                    state.LineMode = True
                     ' A non-numeric value makes CInt throw out of ApplyOptions.
-                    state.LineCount = CInt(rule.Replacement)
+                    state.FirstLine = CInt(rule.Replacement)
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923937)
-                    state.ConfirmEach = True
-                    state.ErrorCount = CInt(rule.Replacement)
+                    state.LineMode = True
+                    state.LastLine = CInt(rule.Replacement)
                     state.IsLastPass = True
 
                 Case StringResolver.ResolveString(918923356)
-                    state.ShowPreview = True
+                    state.KeepTimeStamps = True
 
                 Case StringResolver.ResolveString(918923670)
-                    state.ShowPreview = False
+                    state.KeepTimeStamps = False
 
                 Case StringResolver.ResolveString(918925068)
-                    state.IsFirstPass = True
+                    state.RequireAllRules = True
 
             End Select
 
@@ -245,8 +245,8 @@ Module SearchEngine
     End Function
 
     ''' <summary>
-    ''' Walks files from state.Depth to state.Offset - 1 and stops early once AppState.ReservedFlagB
-    ''' is set. Depth is left one past the last file visited.
+    ''' Walks files from state.FileIndex to state.TotalFiles - 1 and stops early once AppState.ReservedFlagB
+    ''' is set. FileIndex is left one past the last file visited.
     ''' </summary>
     Sub RunSearch(ByRef worker As BackgroundWorker, ByRef state As ReplaceDefaults.OperationState)
 
@@ -259,31 +259,31 @@ Module SearchEngine
 
         ' The preview box exists only under this condition. SearchFile touches _previewBox only
         ' under the same two flags, so both tests must stay in step.
-        If AppState.PreviewAll = True And state.ReportProgress = True Then
+        If AppState.PreviewAll = True And state.ShowPreview = True Then
             _previewBox = New RichTextBox
             _previewBox.Font = AppState.PreviewFont
         End If
 
-        While state.Depth <= state.Offset - 1 And AppState.ReservedFlagB = False
+        While state.FileIndex <= state.TotalFiles - 1 And AppState.ReservedFlagB = False
 
             ' Progress is throttled to at most one report per half second.
             If Now - lastReport > interval Then
 
-                ' Offset 1 would make the divisor zero, and CInt cannot convert the resulting
+                ' TotalFiles 1 would make the divisor zero, and CInt cannot convert the resulting
                 ' infinity.
-                If state.Offset = 1 Then
+                If state.TotalFiles = 1 Then
                     percent = 100
                 Else
-                    ' Example: Depth 49 with Offset 100 gives 49 / 99 * 100 = 49.49, reported as
+                    ' Example: FileIndex 49 with TotalFiles 100 gives 49 / 99 * 100 = 49.49, reported as
                     ' 49.
-                    percent = CInt((state.Depth / (state.Offset - 1)) * 100)
+                    percent = CInt((state.FileIndex / (state.TotalFiles - 1)) * 100)
                 End If
 
-                If state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And state.IncludeSubfolders = True Then
-                    progressInfo.Key = StringResolver.ResolveString(918919938) & state.Marker & StringResolver.ResolveString(918919954) & state.StartIndex & StringResolver.ResolveString(918919975)
+                If state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And state.Replace = True Then
+                    progressInfo.Key = StringResolver.ResolveString(918919938) & state.TotalMatchCount & StringResolver.ResolveString(918919954) & state.MatchedFileCount & StringResolver.ResolveString(918919975)
                     worker.ReportProgress(percent, progressInfo)
                 Else
-                    progressInfo.Key = StringResolver.ResolveString(918919993) & state.Depth & StringResolver.ResolveString(918920008) & state.Offset & StringResolver.ResolveString(918920029) & state.Marker & StringResolver.ResolveString(918919954) & state.StartIndex & StringResolver.ResolveString(918919975)
+                    progressInfo.Key = StringResolver.ResolveString(918919993) & state.FileIndex & StringResolver.ResolveString(918920008) & state.TotalFiles & StringResolver.ResolveString(918920029) & state.TotalMatchCount & StringResolver.ResolveString(918919954) & state.MatchedFileCount & StringResolver.ResolveString(918919975)
                     worker.ReportProgress(percent, progressInfo)
                 End If
 
@@ -291,30 +291,30 @@ Module SearchEngine
 
             End If
 
-            If Not _fileSkipped(state.Depth) = True Then
+            If Not _fileSkipped(state.FileIndex) = True Then
                 Try
 
                     If Not state.Source = ReplaceDefaults.SourceType.Clipboard Then
-                        filePath = System.IO.Path.Combine(ClipboardReader.FolderNames(ClipboardReader.FolderIndexes(state.Depth)), ClipboardReader.FileNames(state.Depth))
-                        progressInfo.Value = ClipboardReader.FileNames(state.Depth)
+                        filePath = System.IO.Path.Combine(ClipboardReader.FolderNames(ClipboardReader.FolderIndexes(state.FileIndex)), ClipboardReader.FileNames(state.FileIndex))
+                        progressInfo.Value = ClipboardReader.FileNames(state.FileIndex)
                         ' -99 is not a percentage; it carries only the current file name in
                         ' progressInfo.Value.
                         worker.ReportProgress(-99, progressInfo)
                     End If
 
-                    ' SearchFile starts its rule scan at MatchCount, so each file starts again
+                    ' SearchFile starts its rule scan at RuleIndex, so each file starts again
                     ' from the same rule.
-                    state.MatchCount = state.ReplaceCount
+                    state.RuleIndex = state.FirstRuleIndex
                     found = SearchFile(filePath, state, True)
 
                     If found > 0 Then
-                        state.Marker += found
-                        state.StartIndex += 1
+                        state.TotalMatchCount += found
+                        state.MatchedFileCount += 1
                     Else
 
                         ' A file without matches is flagged so later calls pass over it.
-                        If state.IncludeSubfolders = True And state.UseRegex = False Then
-                            _fileSkipped(state.Depth) = True
+                        If state.Replace = True And state.MarkedFiles = False Then
+                            _fileSkipped(state.FileIndex) = True
                         End If
 
                     End If
@@ -322,25 +322,25 @@ Module SearchEngine
                 Catch
                     ' Any failure flags the file and logs its path to Buffer, and the loop moves
                     ' on.
-                    _fileSkipped(state.Depth) = True
+                    _fileSkipped(state.FileIndex) = True
                     state.Buffer += StringResolver.ResolveString(918920039) & filePath & StringResolver.ResolveString(918927034)
                 End Try
             End If
 
-            state.Depth += 1
+            state.FileIndex += 1
 
         End While
 
-        If state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And state.IncludeSubfolders = True Then
-            progressInfo.Key = StringResolver.ResolveString(918938763) & state.Depth & StringResolver.ResolveString(918926406) & state.Offset
+        If state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And state.Replace = True Then
+            progressInfo.Key = StringResolver.ResolveString(918938763) & state.FileIndex & StringResolver.ResolveString(918926406) & state.TotalFiles
             worker.ReportProgress(100, progressInfo)
         Else
-            progressInfo.Key = StringResolver.ResolveString(918919993) & state.Depth & StringResolver.ResolveString(918926406) & state.Offset
+            progressInfo.Key = StringResolver.ResolveString(918919993) & state.FileIndex & StringResolver.ResolveString(918926406) & state.TotalFiles
             worker.ReportProgress(100, progressInfo)
         End If
 
         ' The collected preview is handed back as RTF before the box is disposed.
-        If AppState.PreviewAll = True And state.ReportProgress = True Then
+        If AppState.PreviewAll = True And state.ShowPreview = True Then
             state.Header = _previewBox.Rtf
             _previewBox.Dispose()
         End If
@@ -378,7 +378,7 @@ Module SearchEngine
 
         Try
 
-            ' Clipboard text needs no file; it comes from state.StatusText and info stays Nothing.
+            ' Clipboard text needs no file; it comes from state.ClipboardText and info stays Nothing.
             If state.Source = ReplaceDefaults.SourceType.Folder Or state.Source = ReplaceDefaults.SourceType.SingleFile Then
 
                 If System.IO.File.Exists(filePath) Then
@@ -391,15 +391,15 @@ Module SearchEngine
 
             If failed = False Then
 
-                ' ConfirmEach False searches the whole text at once; True reads line by line
-                ' within LineCount..ErrorCount.
-                If state.ConfirmEach = False Then
+                ' LineMode False searches the whole text at once; True reads line by line
+                ' within FirstLine..LastLine.
+                If state.LineMode = False Then
 
                     If state.Source = ReplaceDefaults.SourceType.Clipboard Then
-                        text = state.StatusText
+                        text = state.ClipboardText
                     Else
-                        If state.SkipHidden = True Then
-                            ' SkipHidden switches both reading and the later write to the binary
+                        If state.BinaryMode = True Then
+                            ' BinaryMode switches both reading and the later write to the binary
                             ' helpers.
                             text = FileIO2.ReadBinaryFile(filePath, failed)
                             encodingName = StringResolver.ResolveString(918938789)
@@ -408,18 +408,18 @@ Module SearchEngine
                         End If
                     End If
 
-                    ruleIndex = state.MatchCount
+                    ruleIndex = state.RuleIndex
                     moreRules = True
                     lastCount = 0
                     If failed = False Then
 
                         Do Until ruleIndex > UBound(state.Rules) Or moreRules = False Or AppState.ReservedFlagB = True
 
-                            ' A rule with an empty Prefix ends the group that began at MatchCount.
+                            ' A rule with an empty Prefix ends the group that began at RuleIndex.
                             If state.Rules(ruleIndex).Prefix <> String.Empty Then
-                                If state.KeepBackup = True Then
-                                    If state.RuleCount > 0 Then
-                                        expression = TextSearch.BuildSearchExpression(text, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                If state.Extract = True Then
+                                    If state.FuzzyType > 0 Then
+                                        expression = TextSearch.BuildSearchExpression(text, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                         ' An empty built expression means this rule adds nothing
                                         ' for this text.
                                         If expression <> String.Empty Then
@@ -429,16 +429,16 @@ Module SearchEngine
                                         found += RegexTextHelper.CollectMatches(text, state.Rules(ruleIndex).Prefix, state.Rules(ruleIndex).Options, matches)
                                     End If
                                 Else
-                                    If state.RuleCount = 0 Then
+                                    If state.FuzzyType = 0 Then
                                         found += state.Rules(ruleIndex).Matcher.Matches(text).Count
                                     Else
-                                        found += TextSearch.CountMatches(text, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                        found += TextSearch.CountMatches(text, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                     End If
                                 End If
 
                                 ' Replacements change text rule by rule, so each rule counts on
                                 ' text already altered by the rules before it.
-                                If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+                                If state.Replace = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
 
                                     If state.Rules(ruleIndex).StopsOnMatch = True Then
                                         ' StopsOnMatch rules replace through their Evaluator; the
@@ -476,10 +476,10 @@ Module SearchEngine
                                 moreRules = False
                             End If
 
-                            ' With IsFirstPass, any rule that adds no matches zeroes the
+                            ' With RequireAllRules, any rule that adds no matches zeroes the
                             ' count and stops, so every rule in the group has to match at least
                             ' once.
-                            If state.IsFirstPass = True And moreRules = True Then
+                            If state.RequireAllRules = True And moreRules = True Then
                                 If found = lastCount Then
                                     found = 0
                                     Exit Do
@@ -507,7 +507,7 @@ Module SearchEngine
                         ' the later write reuses it.
                         fileEncoding = FileIO2.DetectEncoding(filePath, encodingName)
 
-                        If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+                        If state.Replace = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
                             ' ReadLine drops line terminators, so one detected ending is appended
                             ' after every line when output is rebuilt.
                             lineEnding = FileIO2.DetectLineEnding(filePath, fileEncoding)
@@ -522,19 +522,19 @@ Module SearchEngine
                                 line = reader.ReadLine()
                                 lineNumber += 1
 
-                                ' Only lines LineCount..ErrorCount are searched; ErrorCount 0
+                                ' Only lines FirstLine..LastLine are searched; LastLine 0
                                 ' means no upper bound.
-                                If lineNumber >= state.LineCount And (lineNumber <= state.ErrorCount Or state.ErrorCount = 0) Then
+                                If lineNumber >= state.FirstLine And (lineNumber <= state.LastLine Or state.LastLine = 0) Then
 
-                                    ruleIndex = state.MatchCount
+                                    ruleIndex = state.RuleIndex
                                     moreLineRules = True
                                     While ruleIndex <= UBound(state.Rules) And moreLineRules = True
 
                                         If state.Rules(ruleIndex).Prefix <> String.Empty Then
                                             countBefore = found
-                                            If state.KeepBackup = True Then
-                                                If state.RuleCount > 0 Then
-                                                    lineExpression = TextSearch.BuildSearchExpression(line, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                            If state.Extract = True Then
+                                                If state.FuzzyType > 0 Then
+                                                    lineExpression = TextSearch.BuildSearchExpression(line, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                                     If lineExpression <> String.Empty Then
                                                         found += RegexTextHelper.CollectMatches(line, lineExpression, RegexOptions.IgnoreCase, matches)
                                                     End If
@@ -542,14 +542,14 @@ Module SearchEngine
                                                     found += RegexTextHelper.CollectMatches(line, state.Rules(ruleIndex).Prefix, state.Rules(ruleIndex).Options, matches)
                                                 End If
                                             Else
-                                                If state.RuleCount = 0 Then
+                                                If state.FuzzyType = 0 Then
                                                     found += state.Rules(ruleIndex).Matcher.Matches(line).Count
                                                 Else
-                                                    found += TextSearch.CountMatches(line, state.Rules(ruleIndex).Prefix, state.ProcessedCount, state.IsRunning, state.RuleCount)
+                                                    found += TextSearch.CountMatches(line, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                                 End If
                                             End If
 
-                                            If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+                                            If state.Replace = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
 
                                                 If state.Rules(ruleIndex).StopsOnMatch = True Then
                                                     line = state.Rules(ruleIndex).Matcher.Replace(line, state.Rules(ruleIndex).Evaluator)
@@ -568,7 +568,7 @@ Module SearchEngine
                                                 End If
                                             End If
 
-                                            If state.IsFirstPass = True Then
+                                            If state.RequireAllRules = True Then
                                                 If found > countBefore Then
                                                     ruleMatched(ruleIndex) = True
                                                 End If
@@ -592,7 +592,7 @@ Module SearchEngine
 
                                 ' Every line is appended, in range or not, so a rewrite keeps the
                                 ' whole file.
-                                If state.IncludeSubfolders = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
+                                If state.Replace = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
                                     output.Append(line)
                                     output.Append(lineEnding)
                                 End If
@@ -603,7 +603,7 @@ Module SearchEngine
 
                         ' Line mode requires every rule in the array with a non-empty Prefix to
                         ' have matched on some line; otherwise the file counts as zero.
-                        If state.IsFirstPass = True And found > 0 Then
+                        If state.RequireAllRules = True And found > 0 Then
                             allMatched = True
                             Dim lastRule As Integer = UBound(state.Rules)
                             For i As Integer = 0 To lastRule
@@ -624,7 +624,7 @@ Module SearchEngine
 
                     ' text stays empty otherwise, which is why the preview step re-reads the file
                     ' in line mode.
-                    If state.IncludeSubfolders = True Then
+                    If state.Replace = True Then
                         text = output.ToString
                     End If
 
@@ -638,7 +638,7 @@ Module SearchEngine
                 Exit Function
             End If
 
-            If state.IncludeSubfolders = True And found > 0 And state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And failed = False Then
+            If state.Replace = True And found > 0 And state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace And failed = False Then
 
                 If state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile Or state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Or state.Destination = ReplaceDefaults.PasteDestination.NewFileName Then
 
@@ -648,7 +648,7 @@ Module SearchEngine
                         Dim originalTime As Date
                         ' The original write time must be read before the file is moved or deleted
                         ' below.
-                        If state.ShowPreview = True Then
+                        If state.KeepTimeStamps = True Then
                             originalTime = info.LastWriteTime
                         End If
 
@@ -689,20 +689,20 @@ Module SearchEngine
 
                         Dim outputPath As String
                         If state.Destination = ReplaceDefaults.PasteDestination.NewFileInFolder Then
-                            If state.IsPaused = True Then
-                                outputPath = BuildMirroredPath(filePath, state.LastError)
+                            If state.KeepFolderStructure = True Then
+                                outputPath = BuildMirroredPath(filePath, state.OutputFolder)
                             Else
-                                outputPath = System.IO.Path.Combine(state.LastError, System.IO.Path.GetFileName(filePath))
+                                outputPath = System.IO.Path.Combine(state.OutputFolder, System.IO.Path.GetFileName(filePath))
                             End If
                         ElseIf state.Destination = ReplaceDefaults.PasteDestination.NewFileName Then
                             ' Example: prefix "new_" and suffix "_v2" turn C:\a\report.txt into
                             ' C:\a\new_report_v2.txt in the same folder.
-                            outputPath = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(filePath), state.CurrentFile & System.IO.Path.GetFileNameWithoutExtension(filePath) & state.OutputPath & System.IO.Path.GetExtension(filePath))
+                            outputPath = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(filePath), state.NamePrefix & System.IO.Path.GetFileNameWithoutExtension(filePath) & state.NameSuffix & System.IO.Path.GetExtension(filePath))
                         Else
                             outputPath = filePath
                         End If
 
-                        If state.SkipHidden = True Then
+                        If state.BinaryMode = True Then
                             FileIO2.WriteBinaryFile(outputPath, text)
                         Else
                             ' Text detected under this encoding name is written as UTF-8 without
@@ -721,7 +721,7 @@ Module SearchEngine
 
                         ' Restores the pre-write modification time so the change does not show as
                         ' a newer file.
-                        If state.ShowPreview = True Then
+                        If state.KeepTimeStamps = True Then
                             System.IO.File.SetLastWriteTime(outputPath, originalTime)
                         End If
 
@@ -729,9 +729,9 @@ Module SearchEngine
                         ' in binary mode, reusing the old one crashed the icon lookup once the writer was disposed.
                         info = New FileInfo(filePath)
                     Else
-                        ' Read-only files skipped in place are logged and counted in EndIndex.
+                        ' Read-only files skipped in place are logged and counted in ReadOnlyCount.
                         state.Buffer += StringResolver.ResolveString(918938834) & filePath & StringResolver.ResolveString(918927034)
-                        state.EndIndex += 1
+                        state.ReadOnlyCount += 1
                     End If
 
                 ElseIf state.Destination = ReplaceDefaults.PasteDestination.ClipBoard Or state.Destination = ReplaceDefaults.PasteDestination.ScratchPad Then
@@ -754,14 +754,14 @@ Module SearchEngine
 
         Try
             ' ShowAll 3 lists every file, 1 only files with matches, 2 only files without.
-            ' UseRegex lists all, and failures are always listed.
-            If (addToList = True And (AppState.ShowAll = 3 Or (found > 0 And AppState.ShowAll = 1) Or (found = 0 And AppState.ShowAll = 2) Or state.UseRegex = True)) Or failed = True Then
+            ' MarkedFiles lists all, and failures are always listed.
+            If (addToList = True And (AppState.ShowAll = 3 Or (found > 0 And AppState.ShowAll = 1) Or (found = 0 And AppState.ShowAll = 2) Or state.MarkedFiles = True)) Or failed = True Then
 
-                If AppState.PreviewAll = True AndAlso (state.ReportProgress = True And found > 0) Then
+                If AppState.PreviewAll = True AndAlso (state.ShowPreview = True And found > 0) Then
 
                     ' Line mode kept no text unless rewriting, so the file is read again for
                     ' highlighting.
-                    If state.ConfirmEach = True Then
+                    If state.LineMode = True Then
 
                         text = FileIO2.ReadTextFile(filePath, fileEncoding, encodingName, failed, Nothing)
 
@@ -769,15 +769,15 @@ Module SearchEngine
 
                     If failed = False Then
 
-                        If state.IncludeSubfolders = True Then
-                            If state.Options = ReplaceDefaults.MatchOptions.PreviewReplace Or (state.IgnoreCase = False And state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace) Then
+                        If state.Replace = True Then
+                            If state.Options = ReplaceDefaults.MatchOptions.PreviewReplace Or (state.ConfirmReplaceCount = False And state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace) Then
                                 ' previewStart marks where this file's section begins in the
                                 ' preview. It is saved in the item's Tag so the row can find it
                                 ' later.
                                 previewStart = _previewBox.SelectionStart
-                                state.Recursive = True
+                                state.ShowReplacements = True
                                 firstLine = TextSearchHelper.SearchAndHighlight(text, filePath, state, True, _previewBox, found)
-                                state.Recursive = False
+                                state.ShowReplacements = False
                             End If
                         Else
                             previewStart = _previewBox.SelectionStart
@@ -837,7 +837,7 @@ Module SearchEngine
                         item.SubItems.Add(attributes)
 
                         ' Red marks a read-only file that an in-place replace skipped.
-                        If state.IncludeSubfolders = True And state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) And info.IsReadOnly = True Then
+                        If state.Replace = True And state.Destination = ReplaceDefaults.PasteDestination.ReplaceFile And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) And info.IsReadOnly = True Then
                             item.ForeColor = Color.Red
                         End If
 
@@ -858,11 +858,11 @@ Module SearchEngine
 
                     End If
 
-                    If state.ReportProgress = True And AppState.PreviewAll = True Then
+                    If state.ShowPreview = True And AppState.PreviewAll = True Then
                         item.Tag = CStr(previewStart)
                     End If
 
-                    If state.UseRegex = True Then
+                    If state.MarkedFiles = True Then
                         item.Checked = True
                     End If
 
@@ -874,7 +874,7 @@ Module SearchEngine
 
             ' Match text gathered by CollectMatches goes to Log, headed by the path when
             ' ExtractFileNames is set.
-            If state.KeepBackup = True And found > 0 Then
+            If state.Extract = True And found > 0 Then
 
                 If AppState.ExtractFileNames = True Then
                     state.Log.AppendLine(filePath)

@@ -141,10 +141,10 @@ Friend Module TextSearchHelper
     Dim sLeft As String
     Dim sRight As String
     Dim oRegEx As Regex
-    ' MatchCount is the rule index used throughout. It starts at -1 here, and Rules(MatchCount) is
+    ' RuleIndex is the rule index used throughout. It starts at -1 here, and Rules(RuleIndex) is
     ' read below, so ApplyOptions must leave it at a valid index.
     If settings.IsDirty Then
-      settings.MatchCount = -1
+      settings.RuleIndex = -1
       applyAndBelow = True
       If Not SearchEngine.ApplyOptions(settings) Then
         Return 0
@@ -174,25 +174,25 @@ Friend Module TextSearchHelper
       ' And clipboard source). When the whole condition holds, the rule's SearchPattern is
       ' overwritten in place with the escaped ReplaceText, and it stays changed for later calls
       ' that use the same rule.
-      If (settings.IncludeSubfolders And Not settings.Recursive) AndAlso (settings.Destination = PasteDestination.ReplaceFile Or settings.Destination = PasteDestination.ClipBoard And settings.Source = SourceType.Clipboard) AndAlso (Not settings.Rules(settings.MatchCount).UseCaseMode And settings.Rules(settings.MatchCount).ReplaceText <> String.Empty) Then
-        settings.Rules(settings.MatchCount).SearchPattern = RegexTextHelper.EscapeRegexText(settings.Rules(settings.MatchCount).ReplaceText)
+      If (settings.Replace And Not settings.ShowReplacements) AndAlso (settings.Destination = PasteDestination.ReplaceFile Or settings.Destination = PasteDestination.ClipBoard And settings.Source = SourceType.Clipboard) AndAlso (Not settings.Rules(settings.RuleIndex).UseCaseMode And settings.Rules(settings.RuleIndex).ReplaceText <> String.Empty) Then
+        settings.Rules(settings.RuleIndex).SearchPattern = RegexTextHelper.EscapeRegexText(settings.Rules(settings.RuleIndex).ReplaceText)
       End If
-      searchPhrase = settings.Rules(settings.MatchCount).SearchPattern
-      patternOptions = settings.Rules(settings.MatchCount).PatternOptions
+      searchPhrase = settings.Rules(settings.RuleIndex).SearchPattern
+      patternOptions = settings.Rules(settings.RuleIndex).PatternOptions
       ' In whole-text mode the simple-text expression is built once from the full contents. Line
       ' mode rebuilds it for every line in the loop below, from the rule's original pattern.
-      If settings.Scope = SearchScope.SimpleText And Not settings.ConfirmEach Then
-        searchPhrase = TextSearch.BuildSearchExpression(fileContents, searchPhrase, settings.ProcessedCount, settings.IsRunning, settings.RuleCount)
+      If settings.SearchType = SearchScope.SimpleText And Not settings.LineMode Then
+        searchPhrase = TextSearch.BuildSearchExpression(fileContents, searchPhrase, settings.FuzzyTolerance, settings.FuzzyExactMatches, settings.FuzzyType)
         patternOptions = RegexOptions.IgnoreCase
       End If
       ' The file name or full path is written into the rule's ReplaceText, and it stays there for
       ' later files.
-      If settings.Recursive AndAlso filePath <> String.Empty Then
-        If settings.Rules(settings.MatchCount).ReplaceWithFileName Then
-          settings.Rules(settings.MatchCount).ReplaceText = Path.GetFileName(filePath)
+      If settings.ShowReplacements AndAlso filePath <> String.Empty Then
+        If settings.Rules(settings.RuleIndex).ReplaceWithFileName Then
+          settings.Rules(settings.RuleIndex).ReplaceText = Path.GetFileName(filePath)
         End If
-        If settings.Rules(settings.MatchCount).ReplaceWithFilePath Then
-          settings.Rules(settings.MatchCount).ReplaceText = filePath
+        If settings.Rules(settings.RuleIndex).ReplaceWithFilePath Then
+          settings.Rules(settings.RuleIndex).ReplaceText = filePath
         End If
       End If
       lineNumbers = 0
@@ -207,7 +207,7 @@ Friend Module TextSearchHelper
       Dim lastAutoSearchLine As String()
       Dim linesInMatch As String()
       Dim itemLines As String()
-      If settings.ConfirmEach Then
+      If settings.LineMode Then
         followingLineCount = 0
         precedingLineCount = 0
         ' When LinesToPreview is 0 this makes an empty array. That is allowed because the buffer
@@ -235,12 +235,12 @@ Friend Module TextSearchHelper
           While Not (searchTextReader.Peek() = -1) And Not CancelRequested
             currentLine = searchTextReader.ReadLine()
             lineNumbers = lineNumbers + 1
-            ' An ErrorCount of 0 means there is no upper line limit. Lines outside the range are
+            ' A LastLine of 0 means there is no upper line limit. Lines outside the range are
             ' neither searched nor kept as context.
-            If lineNumbers >= settings.LineCount And (lineNumbers <= settings.ErrorCount Or settings.ErrorCount = 0) Then
+            If lineNumbers >= settings.FirstLine And (lineNumbers <= settings.LastLine Or settings.LastLine = 0) Then
               positionOfLastMatchEnd = 0
-              If settings.Scope = SearchScope.SimpleText Then
-                searchPhrase = TextSearch.BuildSearchExpression(currentLine, settings.Rules(settings.MatchCount).SearchPattern, settings.ProcessedCount, settings.IsRunning, settings.RuleCount)
+              If settings.SearchType = SearchScope.SimpleText Then
+                searchPhrase = TextSearch.BuildSearchExpression(currentLine, settings.Rules(settings.RuleIndex).SearchPattern, settings.FuzzyTolerance, settings.FuzzyExactMatches, settings.FuzzyType)
                 patternOptions = RegexOptions.IgnoreCase
                 oRegEx = New Regex(searchPhrase, patternOptions)
               End If
@@ -251,7 +251,7 @@ Friend Module TextSearchHelper
                   rtbBox.AppendText(StringResolver.ResolveString(918927034))
                   rtbBox.SelectionColor = Color.White
                   rtbBox.SelectionBackColor = Color.DarkSalmon
-                  rtbBox.AppendText(StringResolver.ResolveString(918919468) & settings.Rules(settings.MatchCount).RuleNumber.ToString())
+                  rtbBox.AppendText(StringResolver.ResolveString(918919468) & settings.Rules(settings.RuleIndex).RuleNumber.ToString())
                   firstTime = True
                 End If
                 TotalMatches = TotalMatches + results.Count
@@ -327,13 +327,13 @@ Friend Module TextSearchHelper
                       End If
 
                       returnedPortion = rtbBox
-                      If settings.Recursive Then
-                        If settings.Rules(settings.MatchCount).UseCaseMode Then
-                          itemContents = RegexTextHelper.ApplyMatchCase(result, settings.Rules(settings.MatchCount).CaseMode)
+                      If settings.ShowReplacements Then
+                        If settings.Rules(settings.RuleIndex).UseCaseMode Then
+                          itemContents = RegexTextHelper.ApplyMatchCase(result, settings.Rules(settings.RuleIndex).CaseMode)
                         Else
-                          ' In replace mode (Recursive) the preview shows the substituted text,
+                          ' In replace mode (ShowReplacements) the preview shows the substituted text,
                           ' using .NET replacement syntax, instead of the matched text.
-                          itemContents = result.Result(settings.Rules(settings.MatchCount).ReplaceText)
+                          itemContents = result.Result(settings.Rules(settings.RuleIndex).ReplaceText)
                         End If
                       Else
                         itemContents = result.Value
@@ -420,7 +420,7 @@ Friend Module TextSearchHelper
             rtbBox.AppendText(StringResolver.ResolveString(918927034))
             rtbBox.SelectionColor = Color.White
             rtbBox.SelectionBackColor = Color.DarkSalmon
-            rtbBox.AppendText(StringResolver.ResolveString(918919468) & settings.Rules(settings.MatchCount).RuleNumber.ToString())
+            rtbBox.AppendText(StringResolver.ResolveString(918919468) & settings.Rules(settings.RuleIndex).RuleNumber.ToString())
             firstTime = True
           End If
           rtbBox.SelectionFont = AppState.PreviewFont
@@ -546,11 +546,11 @@ Friend Module TextSearchHelper
               End If
             End If
             returnedPortion = rtbBox
-            If settings.Recursive Then
-              If settings.Rules(settings.MatchCount).UseCaseMode Then
-                itemContents = RegexTextHelper.ApplyMatchCase(result, settings.Rules(settings.MatchCount).CaseMode)
+            If settings.ShowReplacements Then
+              If settings.Rules(settings.RuleIndex).UseCaseMode Then
+                itemContents = RegexTextHelper.ApplyMatchCase(result, settings.Rules(settings.RuleIndex).CaseMode)
               Else
-                itemContents = result.Result(settings.Rules(settings.MatchCount).ReplaceText)
+                itemContents = result.Result(settings.Rules(settings.RuleIndex).ReplaceText)
               End If
               If result.Value.Contains(StringResolver.ResolveString(918916547)) OrElse result.Value.Contains(StringResolver.ResolveString(918916561)) Then
                 linesInMatch = StringHelpers.SplitOnLineBreaks(result.Value)
@@ -589,7 +589,7 @@ Friend Module TextSearchHelper
                 End If
                 highlightCount = highlightCount + 1
               Next
-              If settings.Recursive Then
+              If settings.ShowReplacements Then
                 totalQuotedItems = totalQuotedItems + (highlightCount - 1)
                 lineNumberNeeded = lineNumbers
               Else
@@ -652,7 +652,7 @@ Friend Module TextSearchHelper
           rtbBox.AppendText(StringResolver.ResolveString(918927034))
           rtbBox.SelectionColor = Color.White
           rtbBox.SelectionBackColor = Color.DarkSalmon
-          rtbBox.AppendText(StringResolver.ResolveString(918919468) & settings.Rules(settings.MatchCount).RuleNumber.ToString())
+          rtbBox.AppendText(StringResolver.ResolveString(918919468) & settings.Rules(settings.RuleIndex).RuleNumber.ToString())
         End If
         rtbBox.SelectionBackColor = Color.Gray
         rtbBox.SelectionColor = Color.White
@@ -660,16 +660,16 @@ Friend Module TextSearchHelper
       End If
       If settings.IsDirty Then
         ' Only a batch pass (IsDirty) sets applyAndBelow. Otherwise the Do loop runs once, for the
-        ' rule at the caller's MatchCount.
-        If settings.MatchCount + 1 = settings.Rules.Length Then
+        ' rule at the caller's RuleIndex.
+        If settings.RuleIndex + 1 = settings.Rules.Length Then
           applyAndBelow = False
         Else
-          If settings.IncludeSubfolders Then
+          If settings.Replace Then
             ' Each rule's replacement is applied before the next rule runs, so later rules search
             ' already-replaced text. fileContents is ByRef, so the caller's string changes too.
-            fileContents = settings.Rules(settings.MatchCount).RuleRegex.Replace(fileContents, settings.Rules(settings.MatchCount).ReplaceText)
+            fileContents = settings.Rules(settings.RuleIndex).RuleRegex.Replace(fileContents, settings.Rules(settings.RuleIndex).ReplaceText)
           End If
-          settings.MatchCount += 1
+          settings.RuleIndex += 1
         End If
       End If
     Loop While applyAndBelow And Not CancelRequested
@@ -787,14 +787,14 @@ Friend Module TextSearchHelper
       ' Replace mode with both flags set makes SearchAndHighlight show replacements and apply each
       ' rule in turn.
       searchType.Options = MatchOptions.Replace
-      searchType.IncludeSubfolders = True
-      searchType.Recursive = True
-      If searchType.Source = SourceType.Clipboard Then searchType.StatusText = Clipboard.GetText(TextDataFormat.UnicodeText)
+      searchType.Replace = True
+      searchType.ShowReplacements = True
+      If searchType.Source = SourceType.Clipboard Then searchType.ClipboardText = Clipboard.GetText(TextDataFormat.UnicodeText)
       My.Forms.MainForm.Cursor = Cursors.WaitCursor
 
       Dim searchAllItemsInDocumentAtOnce = False
       If searchType.IsDirty Then
-        searchType.MatchCount = -1
+        searchType.RuleIndex = -1
         searchAllItemsInDocumentAtOnce = True
         If Not SearchEngine.ApplyOptions(searchType) Then
           MsgBox(StringResolver.ResolveString(918919701), MsgBoxStyle.Information, StringResolver.ResolveString(918919775))
@@ -802,22 +802,22 @@ Friend Module TextSearchHelper
         End If
       End If
       If showInScratchPad Then searchType.Destination = PasteDestination.ScratchPad
-      ' If both outputs are requested this one wins, and LastError holds the temp folder the new
+      ' If both outputs are requested this one wins, and OutputFolder holds the temp folder the new
       ' file is written to.
       If compareInDiffApp Then
         searchType.Destination = PasteDestination.NewFileInFolder
-        searchType.LastError = Path.GetTempPath()
+        searchType.OutputFolder = Path.GetTempPath()
       End If
       Do
-        searchType.Marker += SearchEngine.SearchFile(filePath, searchType, False)
-        ' Each further rule is run against the file until ApplyOptions reports no more, and Depth
+        searchType.TotalMatchCount += SearchEngine.SearchFile(filePath, searchType, False)
+        ' Each further rule is run against the file until ApplyOptions reports no more, and FileIndex
         ' is reset for each pass.
         If searchType.IsDirty Then
           searchAllItemsInDocumentAtOnce = SearchEngine.ApplyOptions(searchType)
-          If searchAllItemsInDocumentAtOnce Then searchType.Depth = 0
+          If searchAllItemsInDocumentAtOnce Then searchType.FileIndex = 0
         End If
       Loop While searchAllItemsInDocumentAtOnce
-      If searchType.Marker > 0 Then
+      If searchType.TotalMatchCount > 0 Then
         If showInScratchPad Then
           If My.Forms.ScratchPadForm.Visible Then
             My.Forms.ScratchPadForm.BringToFront()
@@ -831,7 +831,7 @@ Friend Module TextSearchHelper
           If AppState.DiffApp <> String.Empty Then
             ' The original file and its rewritten copy in the temp folder share a name, which is
             ' what lets them be compared.
-            StringHelpers.LaunchWithArguments(filePath, Path.Combine(searchType.LastError, Path.GetFileName(filePath)))
+            StringHelpers.LaunchWithArguments(filePath, Path.Combine(searchType.OutputFolder, Path.GetFileName(filePath)))
           Else
             MsgBox(StringResolver.ResolveString(918919783), MsgBoxStyle.Information)
             My.Forms.OptionsForm.ShowDialog(My.Forms.MainForm)
