@@ -1652,7 +1652,7 @@ Friend NotInheritable Class MainForm
                     isBuilt = True
                     variationIndex = CInt(lvsi.Tag)
                     variation = AppState.Sessions.VariationProperty(variationIndex)
-                    AppState.ExtraFilters(index).Pattern = variation.VariationName
+                    AppState.ExtraFilters(index).VariationName = variation.VariationName
                     ' Index keeps the task's list position, since unchecked tasks leave gaps in
                     ' the ExtraFilters numbering.
                     AppState.ExtraFilters(index).Index = lvsi.Index
@@ -1690,7 +1690,7 @@ Friend NotInheritable Class MainForm
                         End If
                     Else
                         isPlainText = True
-                        AppState.ExtraFilters(index).Prefix = lvsi.SubItems(2).Text
+                        AppState.ExtraFilters(index).SearchPattern = lvsi.SubItems(2).Text
                         options = lvsi.SubItems(4).Text
 
                         If options.Contains("m") Then
@@ -1702,9 +1702,9 @@ Friend NotInheritable Class MainForm
                         replaceIndex = CInt(lvsi.SubItems(3).Tag)
 
                         ' This is the same literal-text rule as in the panel: index 0, or 1 or 2
-                        ' with match case off, keeps SubItems(3) as the label.
+                        ' with match case off, keeps SubItems(3) as the ReplaceText.
                         If replaceIndex > 0 And Not (replaceIndex < 3 And Not isPlainText) Then
-                            AppState.ExtraFilters(index).Label = String.Empty
+                            AppState.ExtraFilters(index).ReplaceText = String.Empty
 
                             If isPlainText Then
                                 ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex)
@@ -1714,13 +1714,13 @@ Friend NotInheritable Class MainForm
                                 ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex - 4)
                             End If
                         Else
-                            AppState.ExtraFilters(index).Label = lvsi.SubItems(3).Text
+                            AppState.ExtraFilters(index).ReplaceText = lvsi.SubItems(3).Text
                         End If
 
                         If Not isPlainText Then
-                            isBuilt = ConvertPatternForMode(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Label, AppState.ExtraFilters(index).Options, options.Contains("c"), options.Contains("s"), options.Contains("a"), replaceIndex)
+                            isBuilt = ConvertPatternForMode(AppState.ExtraFilters(index).SearchPattern, AppState.ExtraFilters(index).ReplaceText, AppState.ExtraFilters(index).Options, options.Contains("c"), options.Contains("s"), options.Contains("a"), replaceIndex)
                         Else
-                            isBuilt = BuildRegexOptions(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Label, AppState.ExtraFilters(index).Options, options.Contains("a"), options.Contains("w"), options.Contains("d"), False)
+                            isBuilt = BuildRegexOptions(AppState.ExtraFilters(index).SearchPattern, AppState.ExtraFilters(index).ReplaceText, AppState.ExtraFilters(index).Options, options.Contains("a"), options.Contains("w"), options.Contains("d"), False)
                         End If
 
                         isFirstVariation = False
@@ -1728,7 +1728,7 @@ Friend NotInheritable Class MainForm
                         If isBuilt Then
                             ' An invalid pattern makes the Regex constructor throw, and the Catch
                             ' below then fails the whole preparation.
-                            AppState.ExtraFilters(index).Matcher = New Regex(AppState.ExtraFilters(index).Prefix, AppState.ExtraFilters(index).Options)
+                            AppState.ExtraFilters(index).Matcher = New Regex(AppState.ExtraFilters(index).SearchPattern, AppState.ExtraFilters(index).Options)
                         End If
                     End If
 
@@ -1752,29 +1752,29 @@ Friend NotInheritable Class MainForm
 
     ''' <summary>
     ''' Only ever sets flags to True and never clears them, so it expects a freshly ReDim'd rule.
-    ''' Modes 3 to 5 install a match evaluator. Any other value sets Priority alone.
+    ''' Modes 3 to 5 install a match evaluator. Any other value sets ReplaceMode alone.
     ''' </summary>
-    Private Sub ApplyPatternMode(ByRef arguments As ReplaceDefaults.RegexRule, ByVal myCase As Integer)
-        arguments.Priority = myCase
-        Select Case arguments.Priority
+    Private Sub ApplyPatternMode(ByRef rule As ReplaceDefaults.RegexRule, ByVal replaceMode As Integer)
+        rule.ReplaceMode = replaceMode
+        Select Case rule.ReplaceMode
 
             Case 1
-                arguments.IsEnabled = True
+                rule.ReplaceWithFileName = True
 
             Case 2
-                arguments.IsLiteral = True
+                rule.ReplaceWithFilePath = True
 
             Case 3
-                arguments.Evaluator = AddressOf RegexTextHelper.LowerMatchValue
-                arguments.StopsOnMatch = True
+                rule.Evaluator = AddressOf RegexTextHelper.LowerMatchValue
+                rule.UseEvaluator = True
 
             Case 4
-                arguments.Evaluator = AddressOf RegexTextHelper.UpperMatchValue
-                arguments.StopsOnMatch = True
+                rule.Evaluator = AddressOf RegexTextHelper.UpperMatchValue
+                rule.UseEvaluator = True
 
             Case 5
-                arguments.Evaluator = AddressOf RegexTextHelper.ProperCaseMatchValue
-                arguments.StopsOnMatch = True
+                rule.Evaluator = AddressOf RegexTextHelper.ProperCaseMatchValue
+                rule.UseEvaluator = True
 
         End Select
     End Sub
@@ -1925,18 +1925,18 @@ Friend NotInheritable Class MainForm
                 ' Tasks are told apart by variation name; anything other than "Plain text" counts
                 ' as special. Example status: "Task list: list.ttx", then "2 special task(s), 3
                 ' replacement task(s)".
-                If AppState.ExtraFilters(i).Pattern <> "Plain text" Then
+                If AppState.ExtraFilters(i).VariationName <> "Plain text" Then
                     specialCount += 1
-                ElseIf AppState.ExtraFilters(i).Priority < 1 Then
+                ElseIf AppState.ExtraFilters(i).ReplaceMode < 1 Then
                     ' Process runs one find/replace pair per index from 1 on. Special tasks and
-                    ' the file name, path and case modes (Priority 1 to 5) have no such pair.
+                    ' the file name, path and case modes (ReplaceMode 1 to 5) have no such pair.
                     pairIndex = If(MainMod.BatchFT Is Nothing, 1, MainMod.BatchFT.Length)
                     ReDim Preserve MainMod.BatchFT(pairIndex), MainMod.BatchRT(pairIndex), MainMod.BatchRXOpts(pairIndex)
-                    MainMod.BatchFT(pairIndex) = AppState.ExtraFilters(i).Prefix
+                    MainMod.BatchFT(pairIndex) = AppState.ExtraFilters(i).SearchPattern
                     ' Process applies the special-character rules to each pair, so an expression task
                     ' (without the "m" option) hands on its replacement as typed.
                     With lvTasks.Items(AppState.ExtraFilters(i).Index)
-                        MainMod.BatchRT(pairIndex) = If(.SubItems(4).Text.Contains("m"), AppState.ExtraFilters(i).Label, .SubItems(3).Text)
+                        MainMod.BatchRT(pairIndex) = If(.SubItems(4).Text.Contains("m"), AppState.ExtraFilters(i).ReplaceText, .SubItems(3).Text)
                     End With
                     MainMod.BatchRXOpts(pairIndex) = AppState.ExtraFilters(i).Options
                 End If

@@ -50,17 +50,17 @@ Partial Friend Module ReplaceDefaults
     ''' </summary>
     Public Structure RegexRule
         Dim Index As Integer
-        Dim Pattern As String
+        Dim VariationName As String
         Dim Replacement As String
-        Dim Prefix As String
+        Dim SearchPattern As String
         Dim Suffix As String
-        Dim Label As String
+        Dim ReplaceText As String
         Dim Options As System.Text.RegularExpressions.RegexOptions
         Dim Matcher As Regex
-        Dim Priority As Integer
-        Dim IsEnabled As Boolean
-        Dim IsLiteral As Boolean
-        Dim StopsOnMatch As Boolean
+        Dim ReplaceMode As Integer
+        Dim ReplaceWithFileName As Boolean
+        Dim ReplaceWithFilePath As Boolean
+        Dim UseEvaluator As Boolean
         Dim Evaluator As MatchEvaluator
     End Structure
 

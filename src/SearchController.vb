@@ -41,10 +41,10 @@ Module SearchController
 
             ' Because And does not short-circuit, Rules(0) is read on every run, so
             ' ReadSearchOptions must leave at least one rule. The prompt appears only when the
-            ' replacement Label is empty and no pattern-mode flag is set. Answering No returns
+            ' rule's ReplaceText is empty and no pattern-mode flag is set. Answering No returns
             ' without setting Session.
-            If arguments.Replace And Not AppState.ArgSkipPreview And arguments.Rules(0).Label = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).IsEnabled Or arguments.Rules(0).IsLiteral Or arguments.Rules(0).StopsOnMatch) Then
-                If MsgBox(arguments.Rules(0).Prefix & StringResolver.ResolveString(918938661), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+            If arguments.Replace And Not AppState.ArgSkipPreview And arguments.Rules(0).ReplaceText = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).ReplaceWithFileName Or arguments.Rules(0).ReplaceWithFilePath Or arguments.Rules(0).UseEvaluator) Then
+                If MsgBox(arguments.Rules(0).SearchPattern & StringResolver.ResolveString(918938661), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
 
             If arguments.Source = ReplaceDefaults.SourceType.Folder Then
@@ -383,24 +383,24 @@ Module SearchController
                     ' A fresh single rule each time, so no flags or matcher carry over from an
                     ' earlier run.
                     ReDim arguments.Rules(0)
-                    arguments.Rules(0).Prefix = My.Forms.GetMainForm().FindInput().Text
-                    ' Suffix is copied before ConvertPatternForMode rewrites Prefix through ByRef,
+                    arguments.Rules(0).SearchPattern = My.Forms.GetMainForm().FindInput().Text
+                    ' Suffix is copied before ConvertPatternForMode rewrites SearchPattern through ByRef,
                     ' so Suffix keeps the text as typed.
-                    arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
+                    arguments.Rules(0).Suffix = arguments.Rules(0).SearchPattern
 
-                    arguments.Rules(0).Label = My.Forms.GetMainForm().ReplaceInput().Text
+                    arguments.Rules(0).ReplaceText = My.Forms.GetMainForm().ReplaceInput().Text
                     ' Indexes above 4 also select a pattern mode. For example, index 6 gives mode
-                    ' 2 (IsLiteral) and is also passed whole below as replaceCase 6.
+                    ' 2 (ReplaceWithFilePath) and is also passed whole below as replaceCase 6.
                     If My.Forms.GetMainForm().PageSelector().SelectedIndex > 4 Then
                         ApplyPatternMode(arguments.Rules(0), My.Forms.GetMainForm().PageSelector().SelectedIndex - 4)
                     End If
 
 
-                    If ConvertPatternForMode(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, My.Forms.GetMainForm().ConfirmCheck().Checked, My.Forms.GetMainForm().GetCheckBoxTwo().Checked, My.Forms.GetMainForm().GetCheckBoxThree().Checked, My.Forms.GetMainForm().PageSelector().SelectedIndex) Then
+                    If ConvertPatternForMode(arguments.Rules(0).SearchPattern, arguments.Rules(0).ReplaceText, arguments.Rules(0).Options, My.Forms.GetMainForm().ConfirmCheck().Checked, My.Forms.GetMainForm().GetCheckBoxTwo().Checked, My.Forms.GetMainForm().GetCheckBoxThree().Checked, My.Forms.GetMainForm().PageSelector().SelectedIndex) Then
 
                         ' An invalid pattern makes the Regex constructor throw, and the outer
                         ' catch reports it.
-                        arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).Prefix, arguments.Rules(0).Options)
+                        arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).SearchPattern, arguments.Rules(0).Options)
                     Else
                         Return False
                     End If
@@ -421,15 +421,15 @@ Module SearchController
                         End If
                     End If
                     ReDim arguments.Rules(0)
-                    arguments.Rules(0).Prefix = My.Forms.GetMainForm().TransformFindInput().Text
-                    arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
-                    arguments.Rules(0).Label = My.Forms.GetMainForm().GetTextBoxTwo().Text
+                    arguments.Rules(0).SearchPattern = My.Forms.GetMainForm().TransformFindInput().Text
+                    arguments.Rules(0).Suffix = arguments.Rules(0).SearchPattern
+                    arguments.Rules(0).ReplaceText = My.Forms.GetMainForm().GetTextBoxTwo().Text
 
                     ApplyPatternMode(arguments.Rules(0), My.Forms.GetMainForm().GetThemeCombo().SelectedIndex)
 
-                    If BuildRegexOptions(arguments.Rules(0).Prefix, arguments.Rules(0).Label, arguments.Rules(0).Options, My.Forms.GetMainForm().GetCheckBoxFour().Checked, My.Forms.GetMainForm().GetCheckBoxSix().Checked, My.Forms.GetMainForm().GetCheckBoxFive().Checked, False) Then
+                    If BuildRegexOptions(arguments.Rules(0).SearchPattern, arguments.Rules(0).ReplaceText, arguments.Rules(0).Options, My.Forms.GetMainForm().GetCheckBoxFour().Checked, My.Forms.GetMainForm().GetCheckBoxSix().Checked, My.Forms.GetMainForm().GetCheckBoxFive().Checked, False) Then
 
-                        arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).Prefix, arguments.Rules(0).Options)
+                        arguments.Rules(0).Matcher = New Regex(arguments.Rules(0).SearchPattern, arguments.Rules(0).Options)
                     Else
                         Return False
                     End If
@@ -442,8 +442,8 @@ Module SearchController
                         Return False
                     End If
                     ReDim arguments.Rules(0)
-                    arguments.Rules(0).Prefix = My.Forms.GetMainForm().SearchInput().Text
-                    arguments.Rules(0).Suffix = arguments.Rules(0).Prefix
+                    arguments.Rules(0).SearchPattern = My.Forms.GetMainForm().SearchInput().Text
+                    arguments.Rules(0).Suffix = arguments.Rules(0).SearchPattern
 
                 Case ReplaceDefaults.SearchScope.changeFileNamePath
                     If AppState.ExtraFilters Is Nothing Then

@@ -69,7 +69,7 @@ Module SearchEngine
 
         Dim rule As ReplaceDefaults.RegexRule
 
-        ' On a resumed call, first skip a run of rules whose Pattern is the first stop keyword,
+        ' On a resumed call, first skip a run of rules whose VariationName is the first stop keyword,
         ' then step back one so the main loop reads the first other rule. Example: RuleIndex 2,
         ' rules 3 and 4 are that keyword, rule 5 is not; this ends at 4 and the loop below starts
         ' at 5.
@@ -78,7 +78,7 @@ Module SearchEngine
             While state.RuleIndex < state.Rules.Length - 1
                 state.RuleIndex += 1
                 rule = state.Rules(state.RuleIndex)
-                If rule.Pattern <> StringResolver.ResolveString(918924685) Then
+                If rule.VariationName <> StringResolver.ResolveString(918924685) Then
                     state.RuleIndex -= 1
                     Exit While
                 End If
@@ -93,7 +93,7 @@ Module SearchEngine
             state.RuleIndex += 1
             rule = state.Rules(state.RuleIndex)
 
-            Select Case rule.Pattern
+            Select Case rule.VariationName
 
                 Case StringResolver.ResolveString(918924685)
                     ApplyOptions = True
@@ -415,24 +415,24 @@ Module SearchEngine
 
                         Do Until ruleIndex > UBound(state.Rules) Or moreRules = False Or AppState.ReservedFlagB = True
 
-                            ' A rule with an empty Prefix ends the group that began at RuleIndex.
-                            If state.Rules(ruleIndex).Prefix <> String.Empty Then
+                            ' A rule with an empty SearchPattern ends the group that began at RuleIndex.
+                            If state.Rules(ruleIndex).SearchPattern <> String.Empty Then
                                 If state.Extract = True Then
                                     If state.FuzzyType > 0 Then
-                                        expression = TextSearch.BuildSearchExpression(text, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
+                                        expression = TextSearch.BuildSearchExpression(text, state.Rules(ruleIndex).SearchPattern, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                         ' An empty built expression means this rule adds nothing
                                         ' for this text.
                                         If expression <> String.Empty Then
                                             found += RegexTextHelper.CollectMatches(text, expression, RegexOptions.IgnoreCase, matches)
                                         End If
                                     Else
-                                        found += RegexTextHelper.CollectMatches(text, state.Rules(ruleIndex).Prefix, state.Rules(ruleIndex).Options, matches)
+                                        found += RegexTextHelper.CollectMatches(text, state.Rules(ruleIndex).SearchPattern, state.Rules(ruleIndex).Options, matches)
                                     End If
                                 Else
                                     If state.FuzzyType = 0 Then
                                         found += state.Rules(ruleIndex).Matcher.Matches(text).Count
                                     Else
-                                        found += TextSearch.CountMatches(text, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
+                                        found += TextSearch.CountMatches(text, state.Rules(ruleIndex).SearchPattern, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                     End If
                                 End If
 
@@ -440,31 +440,31 @@ Module SearchEngine
                                 ' text already altered by the rules before it.
                                 If state.Replace = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
 
-                                    If state.Rules(ruleIndex).StopsOnMatch = True Then
-                                        ' StopsOnMatch rules replace through their Evaluator; the
-                                        ' others use Label as a fixed replacement string.
+                                    If state.Rules(ruleIndex).UseEvaluator = True Then
+                                        ' UseEvaluator rules replace through their Evaluator; the
+                                        ' others use ReplaceText as a fixed replacement string.
                                         text = state.Rules(ruleIndex).Matcher.Replace(text, state.Rules(ruleIndex).Evaluator)
                                     Else
                                         If state.Source = ReplaceDefaults.SourceType.Clipboard Then
-                                            If state.Rules(ruleIndex).IsEnabled = True Or state.Rules(ruleIndex).IsLiteral = True Then
+                                            If state.Rules(ruleIndex).ReplaceWithFileName = True Or state.Rules(ruleIndex).ReplaceWithFilePath = True Then
                                                 ' info is Nothing for clipboard text, so a fixed
                                                 ' label is used here in place of a file name.
-                                                state.Rules(ruleIndex).Label = StringResolver.ResolveString(918919653)
+                                                state.Rules(ruleIndex).ReplaceText = StringResolver.ResolveString(918919653)
                                             End If
                                         Else
-                                            If state.Rules(ruleIndex).IsEnabled = True Then
-                                                state.Rules(ruleIndex).Label = info.Name
+                                            If state.Rules(ruleIndex).ReplaceWithFileName = True Then
+                                                state.Rules(ruleIndex).ReplaceText = info.Name
                                             End If
 
-                                            ' Checked after IsEnabled, so IsLiteral wins and the
-                                            ' full path replaces the name. Label is stored back on
-                                            ' the rule and carries over to later files.
-                                            If state.Rules(ruleIndex).IsLiteral = True Then
-                                                state.Rules(ruleIndex).Label = filePath
+                                            ' Checked after ReplaceWithFileName, so ReplaceWithFilePath
+                                            ' wins and the full path replaces the name. ReplaceText is
+                                            ' stored back on the rule and carries over to later files.
+                                            If state.Rules(ruleIndex).ReplaceWithFilePath = True Then
+                                                state.Rules(ruleIndex).ReplaceText = filePath
                                             End If
                                         End If
 
-                                        text = state.Rules(ruleIndex).Matcher.Replace(text, state.Rules(ruleIndex).Label)
+                                        text = state.Rules(ruleIndex).Matcher.Replace(text, state.Rules(ruleIndex).ReplaceText)
 
                                     End If
 
@@ -530,40 +530,40 @@ Module SearchEngine
                                     moreLineRules = True
                                     While ruleIndex <= UBound(state.Rules) And moreLineRules = True
 
-                                        If state.Rules(ruleIndex).Prefix <> String.Empty Then
+                                        If state.Rules(ruleIndex).SearchPattern <> String.Empty Then
                                             countBefore = found
                                             If state.Extract = True Then
                                                 If state.FuzzyType > 0 Then
-                                                    lineExpression = TextSearch.BuildSearchExpression(line, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
+                                                    lineExpression = TextSearch.BuildSearchExpression(line, state.Rules(ruleIndex).SearchPattern, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                                     If lineExpression <> String.Empty Then
                                                         found += RegexTextHelper.CollectMatches(line, lineExpression, RegexOptions.IgnoreCase, matches)
                                                     End If
                                                 Else
-                                                    found += RegexTextHelper.CollectMatches(line, state.Rules(ruleIndex).Prefix, state.Rules(ruleIndex).Options, matches)
+                                                    found += RegexTextHelper.CollectMatches(line, state.Rules(ruleIndex).SearchPattern, state.Rules(ruleIndex).Options, matches)
                                                 End If
                                             Else
                                                 If state.FuzzyType = 0 Then
                                                     found += state.Rules(ruleIndex).Matcher.Matches(line).Count
                                                 Else
-                                                    found += TextSearch.CountMatches(line, state.Rules(ruleIndex).Prefix, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
+                                                    found += TextSearch.CountMatches(line, state.Rules(ruleIndex).SearchPattern, state.FuzzyTolerance, state.FuzzyExactMatches, state.FuzzyType)
                                                 End If
                                             End If
 
                                             If state.Replace = True And (state.Options = ReplaceDefaults.MatchOptions.SearchAndReplace Or state.IsDirty = True) Then
 
-                                                If state.Rules(ruleIndex).StopsOnMatch = True Then
+                                                If state.Rules(ruleIndex).UseEvaluator = True Then
                                                     line = state.Rules(ruleIndex).Matcher.Replace(line, state.Rules(ruleIndex).Evaluator)
                                                 Else
 
-                                                    If state.Rules(ruleIndex).IsEnabled = True Then
-                                                        state.Rules(ruleIndex).Label = info.Name
+                                                    If state.Rules(ruleIndex).ReplaceWithFileName = True Then
+                                                        state.Rules(ruleIndex).ReplaceText = info.Name
                                                     End If
 
-                                                    If state.Rules(ruleIndex).IsLiteral = True Then
-                                                        state.Rules(ruleIndex).Label = filePath
+                                                    If state.Rules(ruleIndex).ReplaceWithFilePath = True Then
+                                                        state.Rules(ruleIndex).ReplaceText = filePath
                                                     End If
 
-                                                    line = state.Rules(ruleIndex).Matcher.Replace(line, state.Rules(ruleIndex).Label)
+                                                    line = state.Rules(ruleIndex).Matcher.Replace(line, state.Rules(ruleIndex).ReplaceText)
 
                                                 End If
                                             End If
@@ -601,13 +601,13 @@ Module SearchEngine
 
                         End Using
 
-                        ' Line mode requires every rule in the array with a non-empty Prefix to
+                        ' Line mode requires every rule in the array with a non-empty SearchPattern to
                         ' have matched on some line; otherwise the file counts as zero.
                         If state.RequireAllRules = True And found > 0 Then
                             allMatched = True
                             Dim lastRule As Integer = UBound(state.Rules)
                             For i As Integer = 0 To lastRule
-                                If state.Rules(i).Prefix <> String.Empty And ruleMatched(i) = False Then
+                                If state.Rules(i).SearchPattern <> String.Empty And ruleMatched(i) = False Then
                                     allMatched = False
                                     Exit For
                                 End If
