@@ -521,16 +521,16 @@ Partial Friend NotInheritable Class MainForm3
     ''' </summary>
     Private Sub RunPasteWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim queued As ReplaceDefaults.QueuedOperation
-        Dim attempts As Integer
+        Dim firstMatchLine As Integer
         Dim preview As RichTextBox
 
         queued = CType(e.Argument, ReplaceDefaults.QueuedOperation)
         preview = New RichTextBox()
         Try
             preview.Font = AppState.PreviewFont
-            attempts = TextSearchHelper.SearchAndHighlight(queued.TargetPath, queued.SourcePath, queued.Operation, False, preview, 0)
+            firstMatchLine = TextSearchHelper.SearchAndHighlight(queued.FileText, queued.FilePath, queued.Operation, False, preview, 0)
             queued.Operation.Header = preview.Rtf
-            queued.Attempts = attempts
+            queued.FirstMatchLine = firstMatchLine
             e.Result = queued
         Finally
             preview.Dispose()
@@ -549,10 +549,10 @@ Partial Friend NotInheritable Class MainForm3
                 GetLogoPicture.Visible = False
                 If ResultList.SelectedItems.Count > 0 Then
                     queued = CType(e.Result, ReplaceDefaults.QueuedOperation)
-                    ' The attempt count is kept in the Tag of the third column of the selected
+                    ' The first matching line is kept in the Tag of the third column of the selected
                     ' row.
-                    ResultList.SelectedItems(0).SubItems(2).Tag = queued.Attempts
-                    queued.TargetPath = String.Empty
+                    ResultList.SelectedItems(0).SubItems(2).Tag = queued.FirstMatchLine
+                    queued.FileText = String.Empty
                     LogTextBox.Rtf = queued.Operation.Header
                     LogTextBox.SelectionStart = 0
                     If HasConflict Then
@@ -564,9 +564,9 @@ Partial Friend NotInheritable Class MainForm3
                         GetHelpButton.Enabled = False
                         GetButtonFive.Enabled = False
                         If HasConflict Then
-                            StatusLabel.Text = StringResolver.ResolveString(918889298) & queued.SourcePath
+                            StatusLabel.Text = StringResolver.ResolveString(918889298) & queued.FilePath
                         Else
-                            StatusLabel.Text = StringResolver.ResolveString(918891679) & queued.SourcePath
+                            StatusLabel.Text = StringResolver.ResolveString(918891679) & queued.FilePath
                         End If
                     Else
                         hitCount = TextSearchHelper.TotalMatches
@@ -577,14 +577,14 @@ Partial Friend NotInheritable Class MainForm3
                         End If
                         If hitCount > 0 Then
                             If HasConflict Or queued.Operation.ShowReplacements Then
-                                StatusLabel.Text = StringResolver.ResolveString(918891683) & CStr(TextSearchHelper.StartHit) & StringResolver.ResolveString(918944117) & CStr(TextSearchHelper.HitLimit) & StringResolver.ResolveString(918920008) & CStr(hitCount) & StringResolver.ResolveString(918888600) & queued.SourcePath
+                                StatusLabel.Text = StringResolver.ResolveString(918891683) & CStr(TextSearchHelper.StartHit) & StringResolver.ResolveString(918944117) & CStr(TextSearchHelper.HitLimit) & StringResolver.ResolveString(918920008) & CStr(hitCount) & StringResolver.ResolveString(918888600) & queued.FilePath
                                 StatusLabel.BackColor = Color.PaleVioletRed
                             Else
-                                StatusLabel.Text = StringResolver.ResolveString(918891741) & CStr(TextSearchHelper.StartHit) & StringResolver.ResolveString(918944117) & CStr(TextSearchHelper.HitLimit) & StringResolver.ResolveString(918920008) & CStr(hitCount) & StringResolver.ResolveString(918888600) & queued.SourcePath
+                                StatusLabel.Text = StringResolver.ResolveString(918891741) & CStr(TextSearchHelper.StartHit) & StringResolver.ResolveString(918944117) & CStr(TextSearchHelper.HitLimit) & StringResolver.ResolveString(918920008) & CStr(hitCount) & StringResolver.ResolveString(918888600) & queued.FilePath
                                 StatusLabel.BackColor = Color.LightSteelBlue
                             End If
                         Else
-                            StatusLabel.Text = queued.SourcePath
+                            StatusLabel.Text = queued.FilePath
                             StatusLabel.BackColor = Color.LightSteelBlue
                         End If
                         ' GetHelpButton is enabled only when more matches exist than one page

@@ -38,9 +38,9 @@ Partial Friend Module ReplaceDefaults
 
     Public Structure QueuedOperation
         Dim Operation As OperationState
-        Dim SourcePath As String
-        Dim TargetPath As String
-        Dim Attempts As Integer
+        Dim FilePath As String
+        Dim FileText As String
+        Dim FirstMatchLine As Integer
     End Structure
 
     ''' <summary>

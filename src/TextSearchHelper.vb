@@ -47,7 +47,7 @@ Friend Module TextSearchHelper
         ' Val reads non-numeric text as 0, which skips the load.
         If Val(My.Forms.MainForm.settings.SelectedItems(0).SubItems(2).Text) > 0 Then
           If searchType.Source <> SourceType.Clipboard Then
-            fileInfo.SourcePath = Path.Combine(
+            fileInfo.FilePath = Path.Combine(
                My.Forms.MainForm.settings.SelectedItems(0).SubItems(1).Text,
                My.Forms.MainForm.settings.SelectedItems(0).Text
              )
@@ -55,16 +55,16 @@ Friend Module TextSearchHelper
             My.Forms.MainForm.lastResult.Enabled = False
             My.Forms.MainForm.Cursor = Cursors.WaitCursor
             If My.Forms.MainForm.checkBoxDetectCharacterCode.Checked Then
-              ' TargetPath carries the text to search, not a path.
-              fileInfo.TargetPath = FileIO2.ReadBinaryFile(fileInfo.SourcePath, False)
+              ' FileText carries the text to search.
+              fileInfo.FileText = FileIO2.ReadBinaryFile(fileInfo.FilePath, False)
             Else
-              fileInfo.TargetPath = FileIO2.ReadTextFile(
-              fileInfo.SourcePath, Nothing, String.Empty, False, Nothing
+              fileInfo.FileText = FileIO2.ReadTextFile(
+              fileInfo.FilePath, Nothing, String.Empty, False, Nothing
             )
             End If
           Else
-            fileInfo.SourcePath = StringResolver.ResolveString(918919653)
-            fileInfo.TargetPath = Clipboard.GetText()
+            fileInfo.FilePath = StringResolver.ResolveString(918919653)
+            fileInfo.FileText = Clipboard.GetText()
           End If
           fileInfo.Operation = searchType
           ' A preview caller gets the loaded text back without the worker being started.
@@ -92,7 +92,7 @@ Friend Module TextSearchHelper
     HitLimit = 1
     ' Operation here is the shared RecentFilterOptions, so rule changes made by the search stay in
     ' it. HitLimit 1 stops after the first hit.
-    Dim lastLineWithResult = SearchAndHighlight(fileInfo.TargetPath, fileInfo.SourcePath, fileInfo.Operation, False, rtbTemp, 0)
+    Dim lastLineWithResult = SearchAndHighlight(fileInfo.FileText, fileInfo.FilePath, fileInfo.Operation, False, rtbTemp, 0)
     fileInfo.Operation.Header = Nothing
     rtbTemp.Dispose()
     Return lastLineWithResult
