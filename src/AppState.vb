@@ -61,30 +61,30 @@ Friend Module AppState
     Public ReservedFlag As Boolean
     Public ReservedCount As Integer
     Public ReservedFlagE As Boolean = False
-    Public RecentFilterOptions As ReplaceDefaults.OperationState = New ReplaceDefaults.OperationState
+    Public LastSearch As ReplaceDefaults.OperationState = New ReplaceDefaults.OperationState
     Public ReservedIndex As Integer
     Public ReservedTextA As String
-    Public ReservedTextB As String
-    Public ReservedTextC As String
+    Public LibraryPattern As String
+    Public LibraryReplacement As String
     Public ReservedTextD As String
 
     Public ClosingForms As Boolean
-    Public ReservedFlagB As Boolean
+    Public StopRequested As Boolean
     Public ReservedFlagC As Boolean
-    Public ReservedFlagD As Boolean = False
+    Public FileCacheUpToDate As Boolean = False
     Public FormLocation As Point
     Public FormSize As Size
     Public ReservedNumber As Integer
-    Public Sessions As SessionState = New SessionState
-    Public ExtraFilters() As ReplaceDefaults.RegexRule
+    Public VariationTypes As SessionState = New SessionState
+    Public TaskRules() As ReplaceDefaults.RegexRule
     Public OpenFailed As Boolean
-    Public ReservedNumberB As Integer
+    Public FindReplaceTarget As Integer
     Public MovePause As Boolean
 
     Public ArgsHandled As Boolean = False
     Public ArgFindRequested As Boolean = False
     Public ArgReplaceRequested As Boolean = False
-    Public ArgSkipPreview As Boolean = False
+    Public ArgUnattended As Boolean = False
     Public ArgEditorTextSet As Boolean = False
     Public PendingArgA As String = String.Empty
     Public PendingArgB As String = String.Empty
@@ -138,7 +138,7 @@ Friend Module AppState
                             End If
 
                         Case "-shoutadmin"
-                            ArgSkipPreview = True
+                            ArgUnattended = True
                             ArgsHandled = True
 
                         Case "-tab1"

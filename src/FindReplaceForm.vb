@@ -456,9 +456,9 @@ Friend Class FindReplaceForm
     'renvoie les réglages vers la fenêtre appelante
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
 
-        ' ReservedNumberB picks the destination: 0 is the main form, 1 is the task list.
+        ' FindReplaceTarget picks the destination: 0 is the main form, 1 is the task list.
         ' Any other value copies nothing and only hides this form.
-        If AppState.ReservedNumberB = 0 Then
+        If AppState.FindReplaceTarget = 0 Then
 
             RepForm.RE_FindCombo.Text = PatternBox.Text
             RepForm.RE_ReplaceCombo.Text = ReplacementBox.Text
@@ -467,7 +467,7 @@ Friend Class FindReplaceForm
             RepForm.RE_SL_Chk.Checked = WholeWordCheck.Checked
             RepForm.TabControl2.SelectedIndex = 1
 
-        ElseIf AppState.ReservedNumberB = 1 Then
+        ElseIf AppState.FindReplaceTarget = 1 Then
 
             MainForm.txtFind.Text = PatternBox.Text
             MainForm.txtReplace.Text = ReplacementBox.Text

@@ -113,7 +113,7 @@ Friend NotInheritable Class MainForm
             Next
             cmbSelectNumber.SelectedIndex = 0
 
-            With AppState.Sessions
+            With AppState.VariationTypes
                 .AddVariationType("Plain text", "Simple characters, excluding special characters listed above, such as ""a"", ""triple pack"", ""z"" etc. (except quotation marks). To enter any value click ""Escape sequence"" button.", False, False, False)
                 .AddVariationType("Numbers", "To enter any value click ""Escape sequence"" button.", True, False, True)
                 .AddVariationType("Anything", "To enter any value click ""Escape sequence"" button.", True, False, True)
@@ -141,8 +141,8 @@ Friend NotInheritable Class MainForm
             End With
 
             With cmbActionType.Items
-                For i As Integer = 0 To AppState.Sessions.Count() - 1
-                    .Add(AppState.Sessions.Name(i))
+                For i As Integer = 0 To AppState.VariationTypes.Count() - 1
+                    .Add(AppState.VariationTypes.Name(i))
                 Next
             End With
 
@@ -282,8 +282,8 @@ Friend NotInheritable Class MainForm
             End If
         End If
 
-        ' Clearing ExtraFilters and BatchFT leaves no prepared filters from the old list.
-        AppState.ExtraFilters = Nothing
+        ' Clearing TaskRules and BatchFT leaves no prepared filters from the old list.
+        AppState.TaskRules = Nothing
         MainMod.BatchFT = Nothing
         _hasUnsavedChanges = False
         loadedFile = String.Empty
@@ -404,7 +404,7 @@ Friend NotInheritable Class MainForm
                 tlpTop.Enabled = True
 
                 ' Tag is the variation index, which is also the cmbActionType index because the
-                ' combo is filled in Sessions order. Setting it first shows the matching fields
+                ' combo is filled in VariationTypes order. Setting it first shows the matching fields
                 ' through cmbActionType_SelectedIndexChanged.
                 variationIndex = CInt(lvTasks.SelectedItems(0).Tag)
                 cmbActionType.SelectedIndex = variationIndex
@@ -797,7 +797,7 @@ Friend NotInheritable Class MainForm
                     For Each lvsi As ListViewItem In lvTasks.Items
                         Dim variationIndex As Integer = CInt(lvsi.Tag)
 
-                        actionMenuData = AppState.Sessions.VariationProperty(variationIndex)
+                        actionMenuData = AppState.VariationTypes.VariationProperty(variationIndex)
 
                         'Node start
                         .WriteStartElement("variation")
@@ -916,7 +916,7 @@ Friend NotInheritable Class MainForm
                             If xmlCA.Name = "type" Then
                                 ' The type is read from the first attribute, not from xmlCA, so
                                 ' "type" must come first, as SaveTextTaskAs writes it.
-                                cvp = AppState.Sessions.VariationProperty(xmlCAC(0).Value)
+                                cvp = AppState.VariationTypes.VariationProperty(xmlCAC(0).Value)
                             End If
 
                             If xmlCA.Name = "enabled" Then
@@ -1213,7 +1213,7 @@ Friend NotInheritable Class MainForm
             If lvsirowcount <= 1 Then
 
                 cntActionIndex = cmbActionType.SelectedIndex
-                actionMenuData = AppState.Sessions.VariationProperty(cntActionIndex)
+                actionMenuData = AppState.VariationTypes.VariationProperty(cntActionIndex)
 
                 Dim findText As String = String.Empty
                 changeTypeText = String.Empty
@@ -1611,7 +1611,7 @@ Friend NotInheritable Class MainForm
             txtRegExpression.Visible = True
             lblRegExpression.Visible = True
 
-            Dim variations As SessionState.VariationData = AppState.Sessions.VariationProperty(cmbActionType.SelectedIndex)
+            Dim variations As SessionState.VariationData = AppState.VariationTypes.VariationProperty(cmbActionType.SelectedIndex)
             lblRegExpression.Enabled = variations.IsCreatedVariation
             txtRegExpression.Enabled = variations.IsCreatedVariation
             If Not variations.IsCreatedVariation Then
@@ -1639,7 +1639,7 @@ Friend NotInheritable Class MainForm
             ' The array is sized for every task first, then trimmed at the end to the checked
             ' ones. With no tasks it is empty and the method returns False; with none checked it
             ' also ends empty but returns isValid.
-            ReDim AppState.ExtraFilters(lvTasks.Items.Count - 1)
+            ReDim AppState.TaskRules(lvTasks.Items.Count - 1)
 
             If lvTasks.Items.Count = 0 Then
                 Return False
@@ -1651,15 +1651,15 @@ Friend NotInheritable Class MainForm
                 If lvsi.Checked Then
                     isBuilt = True
                     variationIndex = CInt(lvsi.Tag)
-                    variation = AppState.Sessions.VariationProperty(variationIndex)
-                    AppState.ExtraFilters(index).VariationName = variation.VariationName
+                    variation = AppState.VariationTypes.VariationProperty(variationIndex)
+                    AppState.TaskRules(index).VariationName = variation.VariationName
                     ' Index keeps the task's list position, since unchecked tasks leave gaps in
-                    ' the ExtraFilters numbering.
-                    AppState.ExtraFilters(index).Index = lvsi.Index
+                    ' the TaskRules numbering.
+                    AppState.TaskRules(index).Index = lvsi.Index
 
                     If variationIndex > 0 Then
                         If variation.IsCreatedVariation Then
-                            AppState.ExtraFilters(index).Replacement = lvsi.SubItems(4).Text
+                            AppState.TaskRules(index).Replacement = lvsi.SubItems(4).Text
                         End If
 
                         ' isFirstVariation turns False after the first checked plain text task, so
@@ -1672,7 +1672,7 @@ Friend NotInheritable Class MainForm
                         If variation.VariationName = "Uppercases only" Then
                             ' Both comma-separated parts of the replacement are checked for
                             ' file-name characters; Exit For keeps it to one message per task.
-                            fileNameParts = AppState.ExtraFilters(index).Replacement.Split(","c)
+                            fileNameParts = AppState.TaskRules(index).Replacement.Split(","c)
 
                             For Each invalidChar As Char In IO.Path.GetInvalidFileNameChars()
                                 If fileNameParts(0).Contains(CStr(invalidChar)) Then
@@ -1690,7 +1690,7 @@ Friend NotInheritable Class MainForm
                         End If
                     Else
                         isPlainText = True
-                        AppState.ExtraFilters(index).SearchPattern = lvsi.SubItems(2).Text
+                        AppState.TaskRules(index).SearchPattern = lvsi.SubItems(2).Text
                         options = lvsi.SubItems(4).Text
 
                         If options.Contains("m") Then
@@ -1704,23 +1704,23 @@ Friend NotInheritable Class MainForm
                         ' This is the same literal-text rule as in the panel: index 0, or 1 or 2
                         ' with match case off, keeps SubItems(3) as the ReplaceText.
                         If replaceIndex > 0 And Not (replaceIndex < 3 And Not isPlainText) Then
-                            AppState.ExtraFilters(index).ReplaceText = String.Empty
+                            AppState.TaskRules(index).ReplaceText = String.Empty
 
                             If isPlainText Then
-                                ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex)
+                                ApplyPatternMode(AppState.TaskRules(index), replaceIndex)
                             Else
                                 ' With match case off the index counts in OptionNames, which runs
                                 ' 4 ahead of ShortOptionNames; subtracting 4 brings it back.
-                                ApplyPatternMode(AppState.ExtraFilters(index), replaceIndex - 4)
+                                ApplyPatternMode(AppState.TaskRules(index), replaceIndex - 4)
                             End If
                         Else
-                            AppState.ExtraFilters(index).ReplaceText = lvsi.SubItems(3).Text
+                            AppState.TaskRules(index).ReplaceText = lvsi.SubItems(3).Text
                         End If
 
                         If Not isPlainText Then
-                            isBuilt = ConvertPatternForMode(AppState.ExtraFilters(index).SearchPattern, AppState.ExtraFilters(index).ReplaceText, AppState.ExtraFilters(index).Options, options.Contains("c"), options.Contains("s"), options.Contains("a"), replaceIndex)
+                            isBuilt = ConvertPatternForMode(AppState.TaskRules(index).SearchPattern, AppState.TaskRules(index).ReplaceText, AppState.TaskRules(index).Options, options.Contains("c"), options.Contains("s"), options.Contains("a"), replaceIndex)
                         Else
-                            isBuilt = BuildRegexOptions(AppState.ExtraFilters(index).SearchPattern, AppState.ExtraFilters(index).ReplaceText, AppState.ExtraFilters(index).Options, options.Contains("a"), options.Contains("w"), options.Contains("d"), False)
+                            isBuilt = BuildRegexOptions(AppState.TaskRules(index).SearchPattern, AppState.TaskRules(index).ReplaceText, AppState.TaskRules(index).Options, options.Contains("a"), options.Contains("w"), options.Contains("d"), False)
                         End If
 
                         isFirstVariation = False
@@ -1728,7 +1728,7 @@ Friend NotInheritable Class MainForm
                         If isBuilt Then
                             ' An invalid pattern makes the Regex constructor throw, and the Catch
                             ' below then fails the whole preparation.
-                            AppState.ExtraFilters(index).Matcher = New Regex(AppState.ExtraFilters(index).SearchPattern, AppState.ExtraFilters(index).Options)
+                            AppState.TaskRules(index).Matcher = New Regex(AppState.TaskRules(index).SearchPattern, AppState.TaskRules(index).Options)
                         End If
                     End If
 
@@ -1741,7 +1741,7 @@ Friend NotInheritable Class MainForm
                 End If
             Next
 
-            ReDim Preserve AppState.ExtraFilters(index - 1)
+            ReDim Preserve AppState.TaskRules(index - 1)
             Return isValid
 
         Catch ex As Exception
@@ -1921,24 +1921,24 @@ Friend NotInheritable Class MainForm
 
         If PrepareFilters() Then
             MainMod.BatchFT = Nothing
-            For i = 0 To AppState.ExtraFilters.Length - 1
+            For i = 0 To AppState.TaskRules.Length - 1
                 ' Tasks are told apart by variation name; anything other than "Plain text" counts
                 ' as special. Example status: "Task list: list.ttx", then "2 special task(s), 3
                 ' replacement task(s)".
-                If AppState.ExtraFilters(i).VariationName <> "Plain text" Then
+                If AppState.TaskRules(i).VariationName <> "Plain text" Then
                     specialCount += 1
-                ElseIf AppState.ExtraFilters(i).ReplaceMode < 1 Then
+                ElseIf AppState.TaskRules(i).ReplaceMode < 1 Then
                     ' Process runs one find/replace pair per index from 1 on. Special tasks and
                     ' the file name, path and case modes (ReplaceMode 1 to 5) have no such pair.
                     pairIndex = If(MainMod.BatchFT Is Nothing, 1, MainMod.BatchFT.Length)
                     ReDim Preserve MainMod.BatchFT(pairIndex), MainMod.BatchRT(pairIndex), MainMod.BatchRXOpts(pairIndex)
-                    MainMod.BatchFT(pairIndex) = AppState.ExtraFilters(i).SearchPattern
+                    MainMod.BatchFT(pairIndex) = AppState.TaskRules(i).SearchPattern
                     ' Process applies the special-character rules to each pair, so an expression task
                     ' (without the "m" option) hands on its replacement as typed.
-                    With lvTasks.Items(AppState.ExtraFilters(i).Index)
-                        MainMod.BatchRT(pairIndex) = If(.SubItems(4).Text.Contains("m"), AppState.ExtraFilters(i).ReplaceText, .SubItems(3).Text)
+                    With lvTasks.Items(AppState.TaskRules(i).Index)
+                        MainMod.BatchRT(pairIndex) = If(.SubItems(4).Text.Contains("m"), AppState.TaskRules(i).ReplaceText, .SubItems(3).Text)
                     End With
-                    MainMod.BatchRXOpts(pairIndex) = AppState.ExtraFilters(i).Options
+                    MainMod.BatchRXOpts(pairIndex) = AppState.TaskRules(i).Options
                 End If
             Next
 
@@ -1948,7 +1948,7 @@ Friend NotInheritable Class MainForm
                 statusText = statusText & specialCount.ToString() & " special task(s), "
             End If
 
-            statusText = statusText & (AppState.ExtraFilters.Length - specialCount) & " replacement task(s)"
+            statusText = statusText & (AppState.TaskRules.Length - specialCount) & " replacement task(s)"
 
             With RepForm
                 .BatchLbl.Text = statusText
@@ -1966,7 +1966,7 @@ Friend NotInheritable Class MainForm
     End Function
 
     Private Sub btnFindReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindReplace.Click
-        AppState.ReservedNumberB = 1
+        AppState.FindReplaceTarget = 1
 
         If FindReplaceForm.Visible Then
             FindReplaceForm.BringToFront()

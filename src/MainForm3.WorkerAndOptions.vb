@@ -306,7 +306,7 @@ Partial Friend NotInheritable Class MainForm3
 
         ElseIf state.Options = ReplaceDefaults.MatchOptions.continueSearchInFiles Then
             UpdateListItems()
-            If state.Replace And state.TotalMatchCount > 0 And Not AppState.ReservedFlagB Then   ' a search result was found... refresh the screen 
+            If state.Replace And state.TotalMatchCount > 0 And Not AppState.StopRequested Then   ' a search result was found... refresh the screen 
                 If state.ShowPreview Then
 
                     If AppState.PreviewAll Then
@@ -324,9 +324,9 @@ Partial Friend NotInheritable Class MainForm3
                             ' ShowReplacements is set only while the first item is being selected, so
                             ' handlers raised by that selection see it. It is cleared straight
                             ' after.
-                            AppState.RecentFilterOptions.ShowReplacements = True
+                            AppState.LastSearch.ShowReplacements = True
                             ResultList.Items.Item(0).Selected = True
-                            AppState.RecentFilterOptions.ShowReplacements = False
+                            AppState.LastSearch.ShowReplacements = False
                             ' HasConflict marks the preview as coming from the first pass. The
                             ' paste completion handler colours the status PaleVioletRed while it
                             ' is set.
@@ -405,9 +405,9 @@ Partial Friend NotInheritable Class MainForm3
 
         If state.Options = ReplaceDefaults.MatchOptions.Done Then
             ResultPresenter.ShowResult(state)
-            ' With ArgSkipPreview, the session value becomes the process exit code and the form
+            ' With ArgUnattended, the session value becomes the process exit code and the form
             ' closes as soon as the results are shown.
-            If AppState.ArgSkipPreview Then
+            If AppState.ArgUnattended Then
                 Environment.ExitCode = CInt(state.Session)
                 Me.Close()
             End If

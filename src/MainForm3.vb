@@ -62,7 +62,7 @@ Partial Friend NotInheritable Class MainForm3
         ' CancelAsync only requests a stop; the worker has to observe CancellationPending for it
         ' to end.
         Worker.CancelAsync()
-        AppState.ReservedFlagB = True
+        AppState.StopRequested = True
     End Sub
 
     Private Sub OnClearPathClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -316,7 +316,7 @@ Partial Friend NotInheritable Class MainForm3
                     End If
                 Next
                 FolderPathsInput.Text = dirPath
-                AppState.ReservedFlagD = False
+                AppState.FileCacheUpToDate = False
             End If
         Catch
             MsgBox("Cannot add folder to search location.")
@@ -329,11 +329,11 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Private Sub ClearModifiedOnClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub ClearModifiedOnKeyUp(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub OnSingleFileDropped(ByVal sender As System.Object, ByVal e As DragEventArgs)
@@ -356,19 +356,19 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     Private Sub ClearModifiedOnTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub ClearModifiedOnLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub ClearModifiedOnRelease(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub ClearModifiedOnEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub OnSourceIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -399,24 +399,24 @@ Partial Friend NotInheritable Class MainForm3
         End If
         ' Cleared before the dialog opens so that a value found here afterwards can only have come
         ' from this dialog session.
-        AppState.ReservedTextB = Nothing
-        AppState.ReservedTextC = Nothing
+        AppState.LibraryPattern = Nothing
+        AppState.LibraryReplacement = Nothing
         My.Forms.ProfileDialog.ShowDialog(Me)
         ' In VB a String compared with <> Nothing is also False for an empty string, so an empty
         ' find text from the dialog is treated like a cancel and the inputs stay as they were.
-        If AppState.ReservedTextB <> Nothing Then
+        If AppState.LibraryPattern <> Nothing Then
             ' The option state at close, not the tab that was open, decides which set of inputs
             ' receives the result, and the tab is switched to match.
             If My.Forms.ProfileDialog.SecondProfileOption.Checked Then
-                SetInputTwo.Text = AppState.ReservedTextB
-                GetTextBoxTwo.Text = AppState.ReservedTextC
+                SetInputTwo.Text = AppState.LibraryPattern
+                GetTextBoxTwo.Text = AppState.LibraryReplacement
                 GetCheckBoxFour.Checked = My.Forms.ProfileDialog.SharedOptionCheck.Checked
                 GetCheckBoxFive.Checked = My.Forms.ProfileDialog.SecondOptionACheck.Checked
                 GetCheckBoxSix.Checked = My.Forms.ProfileDialog.SecondOptionBCheck.Checked
                 GetTabControlTwo.SelectedIndex = 1
             Else
-                SetInputKey.Text = AppState.ReservedTextB
-                FourthInput.Text = AppState.ReservedTextC
+                SetInputKey.Text = AppState.LibraryPattern
+                FourthInput.Text = AppState.LibraryReplacement
                 GetCheckBoxThree.Checked = My.Forms.ProfileDialog.SharedOptionCheck.Checked
                 GetCheckBoxTwo.Checked = My.Forms.ProfileDialog.FirstOptionACheck.Checked
                 ConfirmCheck.Checked = My.Forms.ProfileDialog.FirstOptionBCheck.Checked
@@ -483,7 +483,7 @@ Partial Friend NotInheritable Class MainForm3
             AppState.ScanSubs = False
         End If
 
-        AppState.ReservedFlagD = False
+        AppState.FileCacheUpToDate = False
     End Sub
 
     Private Sub ShowLogWindow(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -641,10 +641,10 @@ Partial Friend NotInheritable Class MainForm3
         ExtraActionButton.Enabled = True
 
         ' All three buttons start enabled and are then turned off per tab: tab 2 disables the
-        ' extra action, tab 0 disables stop, and tab 3 with no ExtraFilters disables all three.
+        ' extra action, tab 0 disables stop, and tab 3 with no TaskRules disables all three.
         If GetTabControlTwo.SelectedIndex = 2 Then ExtraActionButton.Enabled = False
         If GetTabControlTwo.SelectedIndex = 0 Then StopButton.Enabled = False
-        If GetTabControlTwo.SelectedIndex = 3 AndAlso AppState.ExtraFilters Is Nothing Then
+        If GetTabControlTwo.SelectedIndex = 3 AndAlso AppState.TaskRules Is Nothing Then
             PauseButton.Enabled = False
             StopButton.Enabled = False
             ExtraActionButton.Enabled = False
@@ -652,7 +652,7 @@ Partial Friend NotInheritable Class MainForm3
         If GetMainTabs.SelectedTab IsNot SettingsTab Then RefreshAllCommand.Enabled = True Else RefreshAllCommand.Enabled = False
 
         ' Apply stays off for a single-file scope; otherwise it is off while PreviewAll is set.
-        If AppState.RecentFilterOptions.SearchType = ReplaceDefaults.SearchScope.SingleFile Then
+        If AppState.LastSearch.SearchType = ReplaceDefaults.SearchScope.SingleFile Then
             GetApplyButton.Enabled = False
         Else
             GetApplyButton.Enabled = Not AppState.PreviewAll

@@ -1,7 +1,7 @@
 Module ResultPresenter
     ''' <summary>
     ''' Changes fields of SearchParams (Replace, Session, Log) and then stores it as
-    ''' AppState.RecentFilterOptions. The clipboard and scratch pad steps read Log before it is
+    ''' AppState.LastSearch. The clipboard and scratch pad steps read Log before it is
     ''' emptied, so that order must hold.
     ''' </summary>
     Public Sub ShowResult(ByRef SearchParams As ReplaceDefaults.OperationState)
@@ -34,7 +34,7 @@ Module ResultPresenter
                 ' Clearing Replace on a cancelled run sends every later branch (summary
                 ' text, clipboard, scratch pad, log file) down the non-subfolder path. It must
                 ' stay ahead of those tests.
-                If AppState.ReservedFlagB And SearchParams.Options > 0 Then
+                If AppState.StopRequested And SearchParams.Options > 0 Then
                     SearchParams.Replace = False
                 End If
                 My.Forms.MainForm3.Thumbnail.Image = ImageResources.GetBitmap15()
@@ -49,7 +49,7 @@ Module ResultPresenter
                 ' Buffer is shown only when it holds text and the preview is not skipped. It is
                 ' also written to the log further down.
                 If Not SearchParams.Buffer = String.Empty Then
-                    If Not AppState.ArgSkipPreview Then
+                    If Not AppState.ArgUnattended Then
                         MsgBox(SearchParams.Buffer)
                     End If
                 End If
@@ -98,7 +98,7 @@ Module ResultPresenter
                 End If
                 My.Forms.MainForm3.StatusLabelOne.Text = strMessage & strStopped
 
-                If AppState.ReservedFlagB Then
+                If AppState.StopRequested Then
                     MsgBox(StringResolver.ResolveString(918937939))
                 End If
 
@@ -108,7 +108,7 @@ Module ResultPresenter
 
                 ' The summary box appears only for runs that did not paste to the clipboard or
                 ' scratch pad, had TotalMatchCount above zero, and were not told to skip the preview.
-                If Not (SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Or SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard) And SearchParams.TotalMatchCount > 0 AndAlso Not AppState.ArgSkipPreview Then
+                If Not (SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Or SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard) And SearchParams.TotalMatchCount > 0 AndAlso Not AppState.ArgUnattended Then
                     MsgBox(strMessage, MsgBoxStyle.Information, StringResolver.ResolveString(918938120))
                 End If
             Else
@@ -216,9 +216,9 @@ Module ResultPresenter
 
             ' reset the output for the next search
             SearchParams.Log.Length = 0
-            ' This is stored after Log was emptied, so RecentFilterOptions never carries the
+            ' This is stored after Log was emptied, so LastSearch never carries the
             ' previous run's log text.
-            AppState.RecentFilterOptions = SearchParams
+            AppState.LastSearch = SearchParams
             ' enable the controls again
             My.Forms.MainForm3.SetControlsEnabled(True)
 
@@ -227,12 +227,12 @@ Module ResultPresenter
                 My.Forms.MainForm3.ResultList.Items.Item(0).Selected = True
             End If
 
-            AppState.ReservedFlagB = False
+            AppState.StopRequested = False
             If SearchParams.Replace And AppState.LogToFile Then
                 Dim _logString As New System.Text.StringBuilder
 
                 If SearchParams.IsDirty Then
-                    _logString.AppendLine(StringResolver.ResolveString(918938512) & AppState.ExtraFilters.Length & StringResolver.ResolveString(918938556))
+                    _logString.AppendLine(StringResolver.ResolveString(918938512) & AppState.TaskRules.Length & StringResolver.ResolveString(918938556))
                 End If
 
                 _logString.AppendLine(StringResolver.ResolveString(918938571) & SearchParams.Source.ToString)

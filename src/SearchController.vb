@@ -8,7 +8,7 @@ Module SearchController
         Try
             ' Returns without a message and without setting Session.
             If AppState.ReservedCount = 0 Then Exit Sub
-            AppState.ReservedFlagB = False
+            AppState.StopRequested = False
 
             ReplaceDefaults.ListItems = New List(Of ListViewItem)
 
@@ -23,7 +23,7 @@ Module SearchController
                 arguments.RuleIndex = -1
 
                 If Not SearchEngine.ApplyOptions(arguments) Then
-                    If Not AppState.ArgSkipPreview Then
+                    If Not AppState.ArgUnattended Then
                         MsgBox(StringResolver.ResolveString(918919701), MsgBoxStyle.Information, StringResolver.ResolveString(918919775))
                     End If
                     arguments.Session = ReplaceDefaults.ReplaceSession.StopDueToError
@@ -43,7 +43,7 @@ Module SearchController
             ' ReadSearchOptions must leave at least one rule. The prompt appears only when the
             ' rule's ReplaceText is empty and no pattern-mode flag is set. Answering No returns
             ' without setting Session.
-            If arguments.Replace And Not AppState.ArgSkipPreview And arguments.Rules(0).ReplaceText = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).ReplaceWithFileName Or arguments.Rules(0).ReplaceWithFilePath Or arguments.Rules(0).UseEvaluator) Then
+            If arguments.Replace And Not AppState.ArgUnattended And arguments.Rules(0).ReplaceText = String.Empty And Not (arguments.IsDirty Or arguments.Rules(0).ReplaceWithFileName Or arguments.Rules(0).ReplaceWithFilePath Or arguments.Rules(0).UseEvaluator) Then
                 If MsgBox(arguments.Rules(0).SearchPattern & StringResolver.ResolveString(918938661), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
 
@@ -55,13 +55,13 @@ Module SearchController
                 If arguments.ExcludeFilter = String.Empty Then arguments.ExcludeFilter = My.Forms.GetMainForm().TitleInput().Text
 
                 If arguments.StartPath = String.Empty Then
-                    If Not AppState.ArgSkipPreview Then
+                    If Not AppState.ArgUnattended Then
                         MsgBox(StringResolver.ResolveString(918938727), MsgBoxStyle.Information)
                     End If
                     arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                     Exit Sub
                 ElseIf arguments.FileTypeFilter = String.Empty Then
-                    If Not AppState.ArgSkipPreview Then
+                    If Not AppState.ArgUnattended Then
                         MsgBox(StringResolver.ResolveString(918939010), MsgBoxStyle.Information)
                     End If
                     arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
@@ -80,7 +80,7 @@ Module SearchController
 
                 ' For a single file, StartPath holds the file path.
                 If Not IO.File.Exists(arguments.StartPath) Then
-                    If Not AppState.ArgSkipPreview Then
+                    If Not AppState.ArgUnattended Then
                         MsgBox(StringResolver.ResolveString(918939082), MsgBoxStyle.Information)
                     End If
                     arguments.Session = ReplaceDefaults.ReplaceSession.singleFileNotFound
@@ -102,7 +102,7 @@ Module SearchController
 
             If arguments.Source = ReplaceDefaults.SourceType.Clipboard Then
                 If My.Forms.GetMainForm().UpdateClipboardStatus() = 0 Then
-                    If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939109), MsgBoxStyle.Information)
+                    If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939109), MsgBoxStyle.Information)
                     arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                     Exit Sub
                 End If
@@ -126,7 +126,7 @@ Module SearchController
                     If My.Forms.GetMainForm().OptionTwo().Checked Then
                         arguments.Destination = ReplaceDefaults.PasteDestination.ReplaceFile
                     ElseIf My.Forms.GetMainForm().OptionOne().Checked And Trim(My.Forms.GetMainForm().ContentInput().Text) = String.Empty Then
-                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938904), MsgBoxStyle.Information)
+                        If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918938904), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
                         Exit Sub
                     ElseIf My.Forms.GetMainForm().OptionOne().Checked Then
@@ -139,7 +139,7 @@ Module SearchController
                         arguments.NamePrefix = My.Forms.GetMainForm().GetNameTextBox().Text
                         arguments.NameSuffix = My.Forms.GetMainForm().GetPathTextBox().Text
                         If arguments.NamePrefix = String.Empty And arguments.NameSuffix = String.Empty Then
-                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938929), MsgBoxStyle.Information)
+                            If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918938929), MsgBoxStyle.Information)
                             arguments.Session = ReplaceDefaults.ReplaceSession.notAllowed
                             Exit Sub
                         End If
@@ -154,7 +154,7 @@ Module SearchController
                         Try
                             Directory.CreateDirectory(arguments.OutputFolder)
                         Catch ex As Exception
-                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918928685) & ex.Message, MsgBoxStyle.OkOnly)
+                            If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918928685) & ex.Message, MsgBoxStyle.OkOnly)
                             arguments.Session = ReplaceDefaults.ReplaceSession.InvalidFolderInFolder
                             Exit Sub
                         End Try
@@ -179,7 +179,7 @@ Module SearchController
                 ' A clipboard source may only write to the clipboard or the scratch pad. Any other
                 ' destination, None included, is rejected.
                 If arguments.Source = ReplaceDefaults.SourceType.Clipboard And Not (arguments.Destination = ReplaceDefaults.PasteDestination.ClipBoard Or arguments.Destination = ReplaceDefaults.PasteDestination.ScratchPad) Then
-                    If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918938996), MsgBoxStyle.Information)
+                    If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918938996), MsgBoxStyle.Information)
                     arguments.Session = ReplaceDefaults.ReplaceSession.notAllowed
                     Exit Sub
                 End If
@@ -250,7 +250,7 @@ Module SearchController
                     myIndex += 1
                 Next
 
-                AppState.ReservedFlagD = False
+                AppState.FileCacheUpToDate = False
                 arguments.TotalFiles = myIndex
                 arguments.Length = myIndex
 
@@ -271,7 +271,7 @@ Module SearchController
             My.Forms.GetMainForm().GetToolTip().SetToolTip(My.Forms.GetMainForm().Thumbnail(), StringResolver.ResolveString(918939149))
 
             AppState.IsSearching = True
-            AppState.RecentFilterOptions = arguments
+            AppState.LastSearch = arguments
 
             ' Started last, after all state is in place. RunWorkerAsync throws if the worker is
             ' still busy, and that lands in the catch below as OtherError.
@@ -280,7 +280,7 @@ Module SearchController
         Catch ex As Exception
             ' Controls disabled above are not re-enabled on this path.
             My.Forms.GetMainForm().Cursor = Cursors.Arrow
-            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939164) & Err.Description, MsgBoxStyle.Exclamation)
+            If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939164) & Err.Description, MsgBoxStyle.Exclamation)
             arguments.Session = ReplaceDefaults.ReplaceSession.OtherError
         End Try
 
@@ -289,7 +289,7 @@ Module SearchController
 
     ''' <summary>
     ''' Returns False when the run must stop. Most failures set Session to emptyBox. A missing
-    ''' ExtraFilters and a rejected pattern return False without touching Session.
+    ''' TaskRules and a rejected pattern return False without touching Session.
     ''' </summary>
     Function ReadSearchOptions(ByRef arguments As ReplaceDefaults.OperationState) As Boolean
 
@@ -347,7 +347,7 @@ Module SearchController
 
                         'Check the values are set OK
                         If arguments.FirstLine > arguments.LastLine Then
-                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939193), MsgBoxStyle.Exclamation)
+                            If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939193), MsgBoxStyle.Exclamation)
                             arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                             Return False
                         End If
@@ -371,12 +371,12 @@ Module SearchController
 
                 Case ReplaceDefaults.SearchScope.filter
                     If My.Forms.GetMainForm().FindInput().Text = String.Empty Then
-                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939216), MsgBoxStyle.Information)
+                        If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939216), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
                     If arguments.LineMode AndAlso (My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().FindInput().Text.Contains(StringResolver.ResolveString(918916561))) Then
-                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939535), MsgBoxStyle.Information)
+                        If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939535), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
@@ -408,14 +408,14 @@ Module SearchController
 
                 Case ReplaceDefaults.SearchScope.transform
                     If My.Forms.GetMainForm().TransformFindInput().Text = String.Empty Then
-                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939571), MsgBoxStyle.Information)
+                        If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939571), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
                     ' This check is skipped when RegExIndented is set.
                     If arguments.LineMode And Not AppState.RegExIndented Then
                         If My.Forms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916547)) Or My.Forms.GetMainForm().TransformFindInput().Text.Contains(StringResolver.ResolveString(918916561)) Then
-                            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939628), MsgBoxStyle.Information)
+                            If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939628), MsgBoxStyle.Information)
                             arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                             Return False
                         End If
@@ -437,7 +437,7 @@ Module SearchController
 
                 Case ReplaceDefaults.SearchScope.prune
                     If My.Forms.GetMainForm().SearchInput().Text = String.Empty Then
-                        If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939412), MsgBoxStyle.Information)
+                        If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939412), MsgBoxStyle.Information)
                         arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
                         Return False
                     End If
@@ -446,18 +446,18 @@ Module SearchController
                     arguments.Rules(0).Suffix = arguments.Rules(0).SearchPattern
 
                 Case ReplaceDefaults.SearchScope.changeFileNamePath
-                    If AppState.ExtraFilters Is Nothing Then
+                    If AppState.TaskRules Is Nothing Then
                         Return False
                     End If
                     ' Clone gives Rules its own array, so resizing or reassigning Rules leaves
-                    ' ExtraFilters as it was. IsDirty makes StartSearch call ApplyOptions.
-                    arguments.Rules = DirectCast(AppState.ExtraFilters.Clone, ReplaceDefaults.RegexRule())
+                    ' TaskRules as it was. IsDirty makes StartSearch call ApplyOptions.
+                    arguments.Rules = DirectCast(AppState.TaskRules.Clone, ReplaceDefaults.RegexRule())
                     arguments.IsDirty = True
             End Select
 
 
         Catch ex As Exception
-            If Not AppState.ArgSkipPreview Then MsgBox(StringResolver.ResolveString(918939459) & ex.Message)
+            If Not AppState.ArgUnattended Then MsgBox(StringResolver.ResolveString(918939459) & ex.Message)
             arguments.Session = ReplaceDefaults.ReplaceSession.emptyBox
             Return False
         End Try

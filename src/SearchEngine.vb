@@ -245,8 +245,8 @@ Module SearchEngine
     End Function
 
     ''' <summary>
-    ''' Walks files from state.FileIndex to state.TotalFiles - 1 and stops early once AppState.ReservedFlagB
-    ''' is set. FileIndex is left one past the last file visited.
+    ''' Walks files from state.FileIndex to state.TotalFiles - 1 and stops early once
+    ''' AppState.StopRequested is set. FileIndex is left one past the last file visited.
     ''' </summary>
     Sub RunSearch(ByRef worker As BackgroundWorker, ByRef state As ReplaceDefaults.OperationState)
 
@@ -264,7 +264,7 @@ Module SearchEngine
             _previewBox.Font = AppState.PreviewFont
         End If
 
-        While state.FileIndex <= state.TotalFiles - 1 And AppState.ReservedFlagB = False
+        While state.FileIndex <= state.TotalFiles - 1 And AppState.StopRequested = False
 
             ' Progress is throttled to at most one report per half second.
             If Now - lastReport > interval Then
@@ -349,7 +349,7 @@ Module SearchEngine
 
     ''' <summary>
     ''' Returns the match count for one file or clipboard text. It returns -1 on an unexpected error
-    ''' and 0 when ReservedFlagB stops the search; a count of 0 means no write takes place.
+    ''' and 0 when StopRequested stops the search; a count of 0 means no write takes place.
     ''' </summary>
     Public Function SearchFile(ByRef filePath As String, ByRef state As ReplaceDefaults.OperationState, ByVal addToList As Boolean) As Integer
 
@@ -413,7 +413,7 @@ Module SearchEngine
                     lastCount = 0
                     If failed = False Then
 
-                        Do Until ruleIndex > UBound(state.Rules) Or moreRules = False Or AppState.ReservedFlagB = True
+                        Do Until ruleIndex > UBound(state.Rules) Or moreRules = False Or AppState.StopRequested = True
 
                             ' A rule with an empty SearchPattern ends the group that began at RuleIndex.
                             If state.Rules(ruleIndex).SearchPattern <> String.Empty Then
@@ -517,7 +517,7 @@ Module SearchEngine
                         ' open for writing.
                         Using reader As New StreamReader(New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), fileEncoding)
 
-                            Do While reader.Peek > -1 And AppState.ReservedFlagB = False
+                            Do While reader.Peek > -1 And AppState.StopRequested = False
 
                                 line = reader.ReadLine()
                                 lineNumber += 1
@@ -633,7 +633,7 @@ Module SearchEngine
             End If
 
             ' Returning here skips both the write and the list entry.
-            If AppState.ReservedFlagB = True Then
+            If AppState.StopRequested = True Then
                 SearchFile = 0
                 Exit Function
             End If

@@ -1,7 +1,7 @@
 ''' <summary>
-''' The task list's variation types (MainForm, through AppState.Sessions). Types keep the order in
-''' which they are added, so a type's ID is its index; they are also found by name, which is how
-''' saved task files name them.
+''' The task list's variation types (MainForm, through AppState.VariationTypes). Types keep the
+''' order in which they are added, so a type's ID is its index; they are also found by name, which
+''' is how saved task files name them.
 ''' </summary>
 Friend Class SessionState
 

@@ -22,12 +22,12 @@ Friend Module TextSearchHelper
         Return Nothing
       End If
 
-      ' RecentFilterOptions is shared, so when searchAllFiles is set the passed searchType is
+      ' LastSearch is shared, so when searchAllFiles is set the passed searchType is
       ' ignored.
-      If searchAllFiles Then searchType = AppState.RecentFilterOptions
+      If searchAllFiles Then searchType = AppState.LastSearch
 
       If searchType.Rules Is Nothing Then Return Nothing
-      If AppState.ArgSkipPreview Then
+      If AppState.ArgUnattended Then
         Return Nothing
       End If
 
@@ -42,7 +42,7 @@ Friend Module TextSearchHelper
       End If
 
       If My.Forms.MainForm.settings.SelectedItems.Count = 1 Then
-        AppState.ReservedFlagB = False
+        AppState.StopRequested = False
 
         ' Val reads non-numeric text as 0, which skips the load.
         If Val(My.Forms.MainForm.settings.SelectedItems(0).SubItems(2).Text) > 0 Then
@@ -90,7 +90,7 @@ Friend Module TextSearchHelper
     Dim rtbTemp As New RichTextBox
     StartHit = 1
     HitLimit = 1
-    ' Operation here is the shared RecentFilterOptions, so rule changes made by the search stay in
+    ' Operation here is the shared LastSearch, so rule changes made by the search stay in
     ' it. HitLimit 1 stops after the first hit.
     Dim lastLineWithResult = SearchAndHighlight(fileInfo.FileText, fileInfo.FilePath, fileInfo.Operation, False, rtbTemp, 0)
     fileInfo.Operation.Header = Nothing
@@ -350,7 +350,7 @@ Friend Module TextSearchHelper
                       returnedPortion = Nothing
                       positionOfLastMatchEnd = result.Index + result.Value.Length
                     End If
-                    If AppState.ReservedFlagB OrElse matchesShown = HitLimit Then Exit For
+                    If AppState.StopRequested OrElse matchesShown = HitLimit Then Exit For
                   Next
                   lastLineRead = Mid(currentLine, positionOfLastMatchEnd + 1, AppState.EndPreview)
                   With rtbBox
@@ -610,7 +610,7 @@ Friend Module TextSearchHelper
             returnedPortion = Nothing
             positionOfLastMatchEnd = result.Index + result.Value.Length
             matchesShown = matchesShown + 1
-            If AppState.ReservedFlagB Or CancelRequested Then Exit For
+            If AppState.StopRequested Or CancelRequested Then Exit For
           Next
           lastLineRead = Mid(fileContents, positionOfLastMatchEnd + 1, AppState.EndPreview)
           bEscapeHTMLString = False
