@@ -35,7 +35,7 @@ Friend NotInheritable Class MainForm
     ''' <summary>
     ''' See lvTasks_ItemCheck.
     ''' </summary>
-    Private isKeyDown As Boolean = False
+    Private isSelecting As Boolean = False
 
     ''' <summary>
     ''' At most one preview window, bound to either txtFind or txtReplace.
@@ -203,7 +203,7 @@ Friend NotInheritable Class MainForm
     ''' handles Esc.
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        isKeyDown = False
+        isSelecting = False
 
         Me.Hide()
 
@@ -335,7 +335,7 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub lvTasks_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvTasks.KeyDown
-        isKeyDown = False
+        isSelecting = False
 
         ' Delete removes the selection like the Remove button.
         If e.KeyCode = Keys.Delete Then
@@ -355,7 +355,7 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub lvTasks_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvTasks.MouseUp
-        isKeyDown = False
+        isSelecting = False
     End Sub
 
     ''' <summary>
@@ -367,10 +367,10 @@ Friend NotInheritable Class MainForm
                                 Handles lvTasks.ItemCheck
         If isFormLoadAllowItemCallFromControls Then Exit Sub
 
-        ' isKeyDown is set by ItemSelectionChanged and cleared by KeyDown, MouseUp, OK and Cancel.
+        ' isSelecting is set by ItemSelectionChanged and cleared by KeyDown, MouseUp, OK and Cancel.
         ' A check change that arrives between a selection change and the next key press or mouse
         ' release is therefore undone.
-        If isKeyDown Then e.NewValue = e.CurrentValue
+        If isSelecting Then e.NewValue = e.CurrentValue
 
         If Control.ModifierKeys And Keys.Shift Then
             If Control.ModifierKeys And Keys.Control Then
@@ -392,11 +392,11 @@ Friend NotInheritable Class MainForm
 
         Dim variationIndex As Integer
         Dim isMatchCaseChecked As Boolean
-        Dim repeat As Integer
+        Dim replaceIndex As Integer
 
         Try
 
-            isKeyDown = True
+            isSelecting = True
 
             ' ItemSelectionChanged fires for each item selected or deselected, so the panel is
             ' refilled from the current selection rather than from e.Item.
@@ -456,18 +456,18 @@ Friend NotInheritable Class MainForm
                     txtFind.Text = lvsi.SubItems(2).Text
 
                     If lvsi.SubItems(3).Tag IsNot Nothing Then
-                        Integer.TryParse(lvsi.SubItems(3).Tag.ToString(), repeat)
+                        Integer.TryParse(lvsi.SubItems(3).Tag.ToString(), replaceIndex)
                     End If
 
                     ' cbMatchCase is set above first because its CheckedChanged handler refills
                     ' this list with the other option names. Selecting the stored index afterwards
                     ' keeps it from being shifted by 4.
-                    cmbSelectNumber.SelectedIndex = repeat
+                    cmbSelectNumber.SelectedIndex = replaceIndex
 
                     ' The stored replacement text is shown only when it is literal: index 0, or
                     ' index 1 or 2 with match case off. Any other index stands for a predefined
                     ' option, and the box is emptied.
-                    If repeat > 0 And Not ((repeat < 3) And (isMatchCaseChecked = False)) Then
+                    If replaceIndex > 0 And Not ((replaceIndex < 3) And (isMatchCaseChecked = False)) Then
                         txtReplace.Text = String.Empty
                     Else
                         txtReplace.Text = lvsi.SubItems(3).Text
@@ -891,13 +891,13 @@ Friend NotInheritable Class MainForm
 
             cvp.VariationName = String.Empty
 
-            Dim CurrentElement As XmlDocument = New XmlDocument()
+            Dim xmlDoc As XmlDocument = New XmlDocument()
             ' With no resolver, external DTDs and entities named in the file are not fetched
             ' during Load.
-            CurrentElement.XmlResolver = Nothing
-            CurrentElement.Load(file)
+            xmlDoc.XmlResolver = Nothing
+            xmlDoc.Load(file)
 
-            Dim xmlCurrentXmlNode As XmlNode = CurrentElement.DocumentElement
+            Dim xmlCurrentXmlNode As XmlNode = xmlDoc.DocumentElement
 
             Dim i As Integer = 0
 
@@ -1043,12 +1043,12 @@ Friend NotInheritable Class MainForm
         Try
             Dim line As String
             Dim mode As Integer = 0
-            Dim controlMark As Integer = -1
-            Dim m1, m2, m3, m4 As String()
+            Dim taskIndex As Integer = -1
+            Dim findTexts, replaceTexts, optionTexts, noteTexts As String()
 
             Dim itemLVSI As ListViewItem
 
-            ReDim m1(0), m2(0), m3(0), m4(0)
+            ReDim findTexts(0), replaceTexts(0), optionTexts(0), noteTexts(0)
             Using reader As New IO.StreamReader(file)
                 Do Until reader.EndOfStream
 
@@ -1056,11 +1056,11 @@ Friend NotInheritable Class MainForm
 
                     If line = "[Find]" Then
                         mode = 1
-                        controlMark += 1
-                        ReDim Preserve m1(controlMark)
-                        ReDim Preserve m2(controlMark)
-                        ReDim Preserve m3(controlMark)
-                        ReDim Preserve m4(controlMark)
+                        taskIndex += 1
+                        ReDim Preserve findTexts(taskIndex)
+                        ReDim Preserve replaceTexts(taskIndex)
+                        ReDim Preserve optionTexts(taskIndex)
+                        ReDim Preserve noteTexts(taskIndex)
                     ElseIf line = "[Replace]" Then
                         mode = 2
                     ElseIf line = "[Options]" Then
@@ -1078,20 +1078,20 @@ Friend NotInheritable Class MainForm
                                 ' Find and replace lines are joined with CRLF. The test is false
                                 ' while the field is still Nothing or empty, so blank lines before
                                 ' the first text line of a section are dropped.
-                                If m1(controlMark) <> String.Empty Then
-                                    m1(controlMark) &= vbCrLf
+                                If findTexts(taskIndex) <> String.Empty Then
+                                    findTexts(taskIndex) &= vbCrLf
                                 End If
-                                m1(controlMark) &= line
+                                findTexts(taskIndex) &= line
                             Case 2
-                                If m2(controlMark) <> String.Empty Then
-                                    m2(controlMark) &= vbCrLf
+                                If replaceTexts(taskIndex) <> String.Empty Then
+                                    replaceTexts(taskIndex) &= vbCrLf
                                 End If
-                                m2(controlMark) &= line
+                                replaceTexts(taskIndex) &= line
                             Case 3
                                 ' Options and note lines are concatenated with no separator.
-                                m3(controlMark) &= line
+                                optionTexts(taskIndex) &= line
                             Case 4
-                                m4(controlMark) &= line
+                                noteTexts(taskIndex) &= line
                         End Select
                     End If
                 Loop
@@ -1099,15 +1099,15 @@ Friend NotInheritable Class MainForm
 
             Me.lvTasks.Items.Clear()
 
-            If controlMark > -1 Then
-                For i As Integer = 0 To controlMark
+            If taskIndex > -1 Then
+                For i As Integer = 0 To taskIndex
                     itemLVSI = New ListViewItem
                     itemLVSI.Text = CStr(i)
                     itemLVSI.SubItems.Add("Plain text")
-                    itemLVSI.SubItems.Add(m1(i))
-                    itemLVSI.SubItems.Add(m2(i))
-                    itemLVSI.SubItems.Add(m3(i))
-                    itemLVSI.SubItems.Add(m4(i))
+                    itemLVSI.SubItems.Add(findTexts(i))
+                    itemLVSI.SubItems.Add(replaceTexts(i))
+                    itemLVSI.SubItems.Add(optionTexts(i))
+                    itemLVSI.SubItems.Add(noteTexts(i))
                     Me.lvTasks.Items.Add(itemLVSI)
                     ' Tag 0 marks the plain text variation; every task from this format is plain
                     ' text and checked.
@@ -1353,39 +1353,39 @@ Friend NotInheritable Class MainForm
         AddTasks()
     End Sub
 
-    Private Function ReadLvsiProperty(ByVal findText As String) As String
+    Private Function ReadLvsiProperty(ByVal currentOptions As String) As String
         Dim variations As String = String.Empty
 
         ' Rebuilds the option letters from the check boxes. VB evaluates And before Or, so each
-        ' test reads "Checked, or Indeterminate and findText already has the letter", and an
+        ' test reads "Checked, or Indeterminate and currentOptions already has the letter", and an
         ' Indeterminate box keeps each task's own setting. For "m" the wanted state is Unchecked,
-        ' since "m" marks match case off. Example: findText "ms", cbMatchCase and cbSkipControl
+        ' since "m" marks match case off. Example: currentOptions "ms", cbMatchCase and cbSkipControl
         ' Indeterminate, cbMatchCharacters Checked and cbWordBegining Unchecked gives "msc".
-        If cbMatchCase.CheckState = CheckState.Unchecked Or cbMatchCase.CheckState = CheckState.Indeterminate And findText.Contains("m") Then
+        If cbMatchCase.CheckState = CheckState.Unchecked Or cbMatchCase.CheckState = CheckState.Indeterminate And currentOptions.Contains("m") Then
             variations &= "m"
 
-            If cbSkipControl.CheckState = CheckState.Checked Or cbSkipControl.CheckState = CheckState.Indeterminate And findText.Contains("s") Then
+            If cbSkipControl.CheckState = CheckState.Checked Or cbSkipControl.CheckState = CheckState.Indeterminate And currentOptions.Contains("s") Then
                 variations &= "s"
             End If
 
-            If cbMatchCharacters.CheckState = CheckState.Checked Or cbMatchCharacters.CheckState = CheckState.Indeterminate And findText.Contains("c") Then
+            If cbMatchCharacters.CheckState = CheckState.Checked Or cbMatchCharacters.CheckState = CheckState.Indeterminate And currentOptions.Contains("c") Then
                 variations &= "c"
             End If
         End If
 
         ' "d" and "w" only go with match case on, and "s" and "c" only with it off, matching the
         ' boxes that cbMatchCase_CheckStateChanged enables.
-        If cbMatchCase.CheckState = CheckState.Checked Or cbMatchCase.CheckState = CheckState.Indeterminate And Not findText.Contains("m") Then
-            If cbAllVariations.CheckState = CheckState.Checked Or cbAllVariations.CheckState = CheckState.Indeterminate And findText.Contains("d") Then
+        If cbMatchCase.CheckState = CheckState.Checked Or cbMatchCase.CheckState = CheckState.Indeterminate And Not currentOptions.Contains("m") Then
+            If cbAllVariations.CheckState = CheckState.Checked Or cbAllVariations.CheckState = CheckState.Indeterminate And currentOptions.Contains("d") Then
                 variations &= "d"
             End If
 
-            If cbWholeWord.CheckState = CheckState.Checked Or cbWholeWord.CheckState = CheckState.Indeterminate And findText.Contains("w") Then
+            If cbWholeWord.CheckState = CheckState.Checked Or cbWholeWord.CheckState = CheckState.Indeterminate And currentOptions.Contains("w") Then
                 variations &= "w"
             End If
         End If
 
-        If cbWordBegining.CheckState = CheckState.Checked Or cbWordBegining.CheckState = CheckState.Indeterminate And findText.Contains("a") Then
+        If cbWordBegining.CheckState = CheckState.Checked Or cbWordBegining.CheckState = CheckState.Indeterminate And currentOptions.Contains("a") Then
             variations &= "a"
         End If
 
@@ -1909,7 +1909,7 @@ Friend NotInheritable Class MainForm
     End Function
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        isKeyDown = False
+        isSelecting = False
         ApplyTaskList()
     End Sub
 
