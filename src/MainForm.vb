@@ -1359,8 +1359,9 @@ Friend NotInheritable Class MainForm
         ' Rebuilds the option letters from the check boxes. VB evaluates And before Or, so each
         ' test reads "Checked, or Indeterminate and currentOptions already has the letter", and an
         ' Indeterminate box keeps each task's own setting. For "m" the wanted state is Unchecked,
-        ' since "m" marks match case off. Example: currentOptions "ms", cbMatchCase and cbSkipControl
-        ' Indeterminate, cbMatchCharacters Checked and cbWordBegining Unchecked gives "msc".
+        ' since "m" marks match case off. Example: currentOptions "ms", cbMatchCase and
+        ' cbSkipControl Indeterminate, cbMatchCharacters Checked and cbWordBegining Unchecked gives
+        ' "msc".
         If cbMatchCase.CheckState = CheckState.Unchecked Or cbMatchCase.CheckState = CheckState.Indeterminate And currentOptions.Contains("m") Then
             variations &= "m"
 
