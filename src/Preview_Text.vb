@@ -311,11 +311,6 @@ Module Preview_Text
 
                         Next
 
-                        ' Moves the current line to the last line the match spans, so a later
-                        ' match there counts as the same line.
-                        PrevCurrMatchLineNo = CInt(CurrMatchLineNo + (Strings.Len(m.Value) - Strings.Len(Replace(m.Value, LineSep, ""))) / LineSepLen)
-
-
                     Else
                         .SelectionColor = HiLiteForeColour
                         .SelectionFont = FontPrevHigh
@@ -326,10 +321,13 @@ Module Preview_Text
                         End If
                         .SelectedText = matchString2
                         .SelectionFont = FontNm
-                        PrevCurrMatchLineNo = CInt(CurrMatchLineNo + (Strings.Len(m.Value) - Strings.Len(Replace(m.Value, LineSep, ""))) / LineSepLen)
 
                     End If
                 End With
+
+                ' Moves the current line to the last file line the match spans, so a later match
+                ' there counts as the same line.
+                PrevCurrMatchLineNo = CInt(CurrMatchLineNo + (Strings.Len(m.Value) - Strings.Len(Replace(m.Value, LineSep, ""))) / LineSepLen)
 
                 ' 0-based index just past this match, where the next gap or trailing context
                 ' starts.
