@@ -184,8 +184,8 @@ nextFile:
             If MsgBox("Do you wish to move " & CStr(Me.ListBox1.Items.Count) & " file(s) to this folder?", MsgBoxStyle.OkCancel, "Move Files") = MsgBoxResult.Ok Then
                 Try
                     Dim NbF As Integer = 0 'Counter of moved files
-                    ' Set before any RepForm.ListView1 update. The reset after the Try runs even when
-                    ' an error is caught.
+                    ' Set before any RepForm.ListView1 update. The reset after the Try runs even
+                    ' when an error is caught.
                     AppState.MovePause = True 'Prevents EndEdit during MainForm.refreshListfromFolder call
                     For Each item As String In Me.ListBox1.Items
                         Dim strsource As String = item

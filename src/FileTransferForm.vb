@@ -4,9 +4,9 @@ Imports Microsoft.VisualBasic.FileIO
 Public Class FileTransferForm
 
     ''' <summary>
-    ''' Main-list indices of the rows shown in FileList, in the same order, so selIndexes(i) belongs to
-    ''' FileList.Items(i). A value of -1 marks a row whose file operation failed, so it stays in the
-    ''' main list.
+    ''' Main-list indices of the rows shown in FileList, in the same order, so selIndexes(i) belongs
+    ''' to FileList.Items(i). A value of -1 marks a row whose file operation failed, so it stays in
+    ''' the main list.
     ''' </summary>
     Dim selIndexes As Integer()
 
@@ -251,8 +251,8 @@ Public Class FileTransferForm
 
                     For Each sf As String In FileList.Items
 
-                        ' The index goes up before any file test, so it stays in step with selIndexes
-                        ' even when a file is missing or skipped.
+                        ' The index goes up before any file test, so it stays in step with
+                        ' selIndexes even when a file is missing or skipped.
                         inc += 1
 
                         If File.Exists(sf) Then
@@ -283,8 +283,8 @@ Public Class FileTransferForm
                         End If
                     Next
 
-                    ' Mark every row first and remove afterwards. The indices in selIndexes refer to the
-                    ' list as it was, and removing rows straight away would shift them.
+                    ' Mark every row first and remove afterwards. The indices in selIndexes refer to
+                    ' the list as it was, and removing rows straight away would shift them.
                     For i As Integer = 0 To selIndexes.Length - 1
                         If selIndexes(i) > -1 Then
                             ' Rows are tagged through their folder column. Any main-list row whose
@@ -349,7 +349,8 @@ Public Class FileTransferForm
 
                     For Each sf As String In FileList.Items
 
-                        ' Incremented before the delete, so a failure marks the right selIndexes entry.
+                        ' Incremented before the delete, so a failure marks the right selIndexes
+                        ' entry.
                         itemIdx += 1
 
                         Try

@@ -11,8 +11,8 @@ Public Class FolderViewer
 
             MyTreeView.Nodes.Clear()
             FolderSelLbl.Text = My.Resources.id_1088745598
-            ' SelectionCount must be zero before any node is checked, because AfterCheck only adds to
-            ' it and subtracts from it.
+            ' SelectionCount must be zero before any node is checked, because AfterCheck only adds
+            ' to it and subtracts from it.
             SelectionCount = 0
 
             'load Desktop folder

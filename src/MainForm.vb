@@ -74,10 +74,10 @@ Friend NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' One-time setup: column layout, autocomplete history from RepForm's regular expression boxes, the option list and the
-    ''' variation types. The AddVariationType order sets each type's index, and index 0, "Plain
-    ''' text", is what every "= 0" test in this form means. cmbActionType is filled in the same
-    ''' order, so its index equals the item Tag.
+    ''' One-time setup: column layout, autocomplete history from RepForm's regular expression
+    ''' boxes, the option list and the variation types. The AddVariationType order sets each type's
+    ''' index, and index 0, "Plain text", is what every "= 0" test in this form means.
+    ''' cmbActionType is filled in the same order, so its index equals the item Tag.
     ''' </summary>
     Private Sub fillListViewHeaders()
         Try
@@ -404,8 +404,8 @@ Friend NotInheritable Class MainForm
                 tlpTop.Enabled = True
 
                 ' Tag is the variation index, which is also the cmbActionType index because the
-                ' combo is filled in VariationTypes order. Setting it first shows the matching fields
-                ' through cmbActionType_SelectedIndexChanged.
+                ' combo is filled in VariationTypes order. Setting it first shows the matching
+                ' fields through cmbActionType_SelectedIndexChanged.
                 variationIndex = CInt(lvTasks.SelectedItems(0).Tag)
                 cmbActionType.SelectedIndex = variationIndex
 

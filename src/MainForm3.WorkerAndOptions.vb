@@ -321,8 +321,8 @@ Partial Friend NotInheritable Class MainForm3
                         TextSearchHelper.StartHit = 1
                         TextSearchHelper.HitLimit = AppState.LinePreview
                         If ResultList.Items.Count > 0 Then
-                            ' ShowReplacements is set only while the first item is being selected, so
-                            ' handlers raised by that selection see it. It is cleared straight
+                            ' ShowReplacements is set only while the first item is being selected,
+                            ' so handlers raised by that selection see it. It is cleared straight
                             ' after.
                             AppState.LastSearch.ShowReplacements = True
                             ResultList.Items.Item(0).Selected = True

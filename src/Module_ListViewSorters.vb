@@ -10,7 +10,8 @@ Module ListViewColSorter
     ''' </summary>
     ''' <param name="ListViewToSort">The listview whose column's are to be sorted.</param>
     ''' <param name="ColumnNumber">The Column to be sorted</param>
-    ''' <param name="Resort">Boolean: If true, the last sort order is repeated; if false, the sort order is toggled.</param>
+    ''' <param name="Resort">Boolean: If true, the last sort order is repeated; if false, the sort
+    ''' order is toggled.</param>
     ''' <param name="ForceSort">Boolean: For sorting blank columns. NB Dates that are blank are  too easily confused with Strings </param>
     ''' <remarks>
     '''     There are four column-specific custom sorter classes, one for each data type: string, 

@@ -100,8 +100,9 @@ Public Class PortableSettingsProvider
                 'Create new document
                 m_SettingsXML = New XmlDocument()
 
-                ' Any load failure, whether the file is missing or malformed, yields a document
-                ' with just a declaration and the root. The next save replaces a missing or malformed file with it.
+                ' Any load failure, whether the file is missing or malformed, yields a document with
+                ' just a declaration and the root. The next save replaces a missing or malformed
+                ' file with it.
                 Try
                     'Load document
                     m_SettingsXML.Load(Path.Combine(GetAppSettingsPath, GetAppSettingsFilename))

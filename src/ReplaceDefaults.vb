@@ -152,7 +152,8 @@ Partial Friend Module ReplaceDefaults
     End Enum
 
     ''' <summary>
-    ''' The search tab's index; StringSearch, the text tab's 0, is the value of a new OperationState.
+    ''' The search tab's index; StringSearch, the text tab's 0, is the value of a new
+    ''' OperationState.
     ''' </summary>
     Public Enum SearchScope As Integer
         StringSearch = 0

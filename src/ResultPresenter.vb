@@ -107,7 +107,8 @@ Module ResultPresenter
                 End If
 
                 ' The summary box appears only for runs that did not paste to the clipboard or
-                ' scratch pad, had TotalMatchCount above zero, and were not told to skip the preview.
+                ' scratch pad, had TotalMatchCount above zero, and were not told to skip the
+                ' preview.
                 If Not (SearchParams.Destination = ReplaceDefaults.PasteDestination.ScratchPad Or SearchParams.Destination = ReplaceDefaults.PasteDestination.ClipBoard) And SearchParams.TotalMatchCount > 0 AndAlso Not AppState.ArgUnattended Then
                     MsgBox(strMessage, MsgBoxStyle.Information, StringResolver.ResolveString(918938120))
                 End If

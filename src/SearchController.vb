@@ -87,7 +87,8 @@ Module SearchController
                     Exit Sub
                 End If
                 ' A one-element list (upper bound 0) in the same three-array layout the folder
-                ' branch builds. TotalFiles and Length equal the entry count, as at the folder branch.
+                ' branch builds. TotalFiles and Length equal the entry count, as at the folder
+                ' branch.
                 ClipboardReader.l_SingleFileNamePath = New String(0) {}
                 ClipboardReader.l_SingleFileIndex = New Integer(0) {}
 
@@ -384,8 +385,8 @@ Module SearchController
                     ' earlier run.
                     ReDim arguments.Rules(0)
                     arguments.Rules(0).SearchPattern = My.Forms.GetMainForm().FindInput().Text
-                    ' Suffix is copied before ConvertPatternForMode rewrites SearchPattern through ByRef,
-                    ' so Suffix keeps the text as typed.
+                    ' Suffix is copied before ConvertPatternForMode rewrites SearchPattern through
+                    ' ByRef, so Suffix keeps the text as typed.
                     arguments.Rules(0).Suffix = arguments.Rules(0).SearchPattern
 
                     arguments.Rules(0).ReplaceText = My.Forms.GetMainForm().ReplaceInput().Text

@@ -69,10 +69,10 @@ Module SearchEngine
 
         Dim rule As ReplaceDefaults.RegexRule
 
-        ' On a resumed call, first skip a run of rules whose VariationName is the first stop keyword,
-        ' then step back one so the main loop reads the first other rule. Example: RuleIndex 2,
-        ' rules 3 and 4 are that keyword, rule 5 is not; this ends at 4 and the loop below starts
-        ' at 5.
+        ' On a resumed call, first skip a run of rules whose VariationName is the first stop
+        ' keyword, then step back one so the main loop reads the first other rule. Example:
+        ' RuleIndex 2, rules 3 and 4 are that keyword, rule 5 is not; this ends at 4 and the loop
+        ' below starts at 5.
         If state.RuleIndex > -1 Then
 
             While state.RuleIndex < state.Rules.Length - 1
@@ -274,8 +274,8 @@ Module SearchEngine
                 If state.TotalFiles = 1 Then
                     percent = 100
                 Else
-                    ' Example: FileIndex 49 with TotalFiles 100 gives 49 / 99 * 100 = 49.49, reported as
-                    ' 49.
+                    ' Example: FileIndex 49 with TotalFiles 100 gives 49 / 99 * 100 = 49.49,
+                    ' reported as 49.
                     percent = CInt((state.FileIndex / (state.TotalFiles - 1)) * 100)
                 End If
 
@@ -378,7 +378,8 @@ Module SearchEngine
 
         Try
 
-            ' Clipboard text needs no file; it comes from state.ClipboardText and info stays Nothing.
+            ' Clipboard text needs no file; it comes from state.ClipboardText and info stays
+            ' Nothing.
             If state.Source = ReplaceDefaults.SourceType.Folder Or state.Source = ReplaceDefaults.SourceType.SingleFile Then
 
                 If System.IO.File.Exists(filePath) Then
@@ -415,7 +416,8 @@ Module SearchEngine
 
                         Do Until ruleIndex > UBound(state.Rules) Or moreRules = False Or AppState.StopRequested = True
 
-                            ' A rule with an empty SearchPattern ends the group that began at RuleIndex.
+                            ' A rule with an empty SearchPattern ends the group that began at
+                            ' RuleIndex.
                             If state.Rules(ruleIndex).SearchPattern <> String.Empty Then
                                 If state.Extract = True Then
                                     If state.FuzzyType > 0 Then
@@ -456,9 +458,10 @@ Module SearchEngine
                                                 state.Rules(ruleIndex).ReplaceText = info.Name
                                             End If
 
-                                            ' Checked after ReplaceWithFileName, so ReplaceWithFilePath
-                                            ' wins and the full path replaces the name. ReplaceText is
-                                            ' stored back on the rule and carries over to later files.
+                                            ' Checked after ReplaceWithFileName, so
+                                            ' ReplaceWithFilePath wins and the full path replaces
+                                            ' the name. ReplaceText is stored back on the rule and
+                                            ' carries over to later files.
                                             If state.Rules(ruleIndex).ReplaceWithFilePath = True Then
                                                 state.Rules(ruleIndex).ReplaceText = filePath
                                             End If
@@ -601,8 +604,8 @@ Module SearchEngine
 
                         End Using
 
-                        ' Line mode requires every rule in the array with a non-empty SearchPattern to
-                        ' have matched on some line; otherwise the file counts as zero.
+                        ' Line mode requires every rule in the array with a non-empty SearchPattern
+                        ' to have matched on some line; otherwise the file counts as zero.
                         If state.RequireAllRules = True And found > 0 Then
                             allMatched = True
                             Dim lastRule As Integer = UBound(state.Rules)
@@ -725,8 +728,9 @@ Module SearchEngine
                             System.IO.File.SetLastWriteTime(outputPath, originalTime)
                         End If
 
-                        ' A new FileInfo is taken after the write: with different source and destination encodings
-                        ' in binary mode, reusing the old one crashed the icon lookup once the writer was disposed.
+                        ' A new FileInfo is taken after the write: with different source and
+                        ' destination encodings in binary mode, reusing the old one crashed the icon
+                        ' lookup once the writer was disposed.
                         info = New FileInfo(filePath)
                     Else
                         ' Read-only files skipped in place are logged and counted in ReadOnlyCount.

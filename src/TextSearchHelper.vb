@@ -331,8 +331,8 @@ Friend Module TextSearchHelper
                         If settings.Rules(settings.RuleIndex).UseCaseMode Then
                           itemContents = RegexTextHelper.ApplyMatchCase(result, settings.Rules(settings.RuleIndex).CaseMode)
                         Else
-                          ' In replace mode (ShowReplacements) the preview shows the substituted text,
-                          ' using .NET replacement syntax, instead of the matched text.
+                          ' In replace mode (ShowReplacements) the preview shows the substituted
+                          ' text, using .NET replacement syntax, instead of the matched text.
                           itemContents = result.Result(settings.Rules(settings.RuleIndex).ReplaceText)
                         End If
                       Else
@@ -810,8 +810,8 @@ Friend Module TextSearchHelper
       End If
       Do
         searchType.TotalMatchCount += SearchEngine.SearchFile(filePath, searchType, False)
-        ' Each further rule is run against the file until ApplyOptions reports no more, and FileIndex
-        ' is reset for each pass.
+        ' Each further rule is run against the file until ApplyOptions reports no more, and
+        ' FileIndex is reset for each pass.
         If searchType.IsDirty Then
           searchAllItemsInDocumentAtOnce = SearchEngine.ApplyOptions(searchType)
           If searchAllItemsInDocumentAtOnce Then searchType.FileIndex = 0

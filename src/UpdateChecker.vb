@@ -15,7 +15,8 @@ Module UpdateChecker
                 downloadError = String.Empty
             End Using
         Catch ex As Exception
-            ' An empty value makes CheckForUpdate skip the version check; the error is kept for non-silent checks.
+            ' An empty value makes CheckForUpdate skip the version check; the error is kept for
+            ' non-silent checks.
             latestVersion = String.Empty
             downloadError = ex.Message
         End Try
