@@ -200,7 +200,8 @@ Module Process
                 If MarkedFiles = True Then
                     Dim ItmCnt As Integer = 0
                     ' The list of checked items is rebuilt into PathLogger, each file with its own
-                    ' folder slot, before the ListView is cleared.
+                    ' folder slot, before the ListView is cleared. With none checked, it is empty.
+                    ReDim PathLogger.aFilenames(0)
                     For Each Itm As ListViewItem In RepForm.ListView1.CheckedItems
                         ReDim Preserve PathLogger.aFilenames(ItmCnt)
                         ReDim Preserve PathLogger.aPointers(ItmCnt)
