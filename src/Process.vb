@@ -7,7 +7,7 @@ Module Process
        System.Runtime.InteropServices.LayoutKind.Sequential, _
        CharSet:=System.Runtime.InteropServices.CharSet.Auto)> _
     Private Structure SHFILEINFO
-        Public hIcon As Integer
+        Public hIcon As IntPtr
         Public iIcon As Integer
         Public dwAttributes As Integer
         <System.Runtime.InteropServices.MarshalAs( _
@@ -463,7 +463,7 @@ Module Process
                         ' of the same type reuse the type name still held in FileInfoType.
                         If LastInpExt <> Path.GetExtension(InpFile) Then
                             SHGetFileInfo(InpFile, 0, _
-                                 FileInfoType, Len(FileInfoType), SHGFI_TYPENAME)
+                                 FileInfoType, System.Runtime.InteropServices.Marshal.SizeOf(FileInfoType), SHGFI_TYPENAME)
                             LastInpExt = Path.GetExtension(InpFile)
                         End If
                         With RepForm.ListView1

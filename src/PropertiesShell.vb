@@ -11,7 +11,7 @@ Module PropertiesShell
         ' The native call checks cbSize against the structure it expects.
         SHE.cbSize = Marshal.SizeOf(SHE)
         SHE.lpVerb = "properties"
-        SHE.hwnd = My.Forms.RepForm.Handle.ToInt32
+        SHE.hwnd = My.Forms.RepForm.Handle
         SHE.lpFile = FileName
         SHE.nShow = SW_SHOW
         SHE.fMask = ShellExecuteInfoFlags.SEE_MASK_INVOKEIDLIST

@@ -10,7 +10,7 @@ Public Structure SHELLEXECUTEINFO
     ' ENumeration 
     Public fMask As ShellExecuteInfoFlags
     ' HANDLE     hwnd;
-    Public hwnd As Integer
+    Public hwnd As IntPtr
     ' LPCTSTR    lpVerb;
     <MarshalAs(UnmanagedType.LPTStr)> Public lpVerb As String
     ' LPCTSTR    lpFile;
@@ -22,29 +22,29 @@ Public Structure SHELLEXECUTEINFO
     ' int        nShow;
     Public nShow As Integer
     '  HINSTANCE hInstApp;
-    Public hInstApp As ShellExecuteErrors
+    Public hInstApp As IntPtr
     ' PVOID lpIDList;
-    Public lpIDList As Integer
+    Public lpIDList As IntPtr
     ' LPCTSTR    lpClass;
     <MarshalAs(UnmanagedType.LPTStr)> Public lpClass As String
     ' HKEY       hkeyClass;
-    Public hkeyClass As Integer
+    Public hkeyClass As IntPtr
     ' DWORD      dwHotKey;
     Public dwHotKey As Integer
     ' HANDLE     hIcon;
-    Public hIcon As Integer
+    Public hIcon As IntPtr
     ''' <summary>
     ''' hMonitor and hIcon share one slot in the native union, so this property reads and writes
     ''' hIcon.
     ''' </summary>
-    Public Property hMonitor() As Integer
+    Public Property hMonitor() As IntPtr
         Get
             Return hIcon
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As IntPtr)
             hIcon = value
         End Set
     End Property
     ' HANDLE     hProcess;
-    Public hProcess As Integer
+    Public hProcess As IntPtr
 End Structure
