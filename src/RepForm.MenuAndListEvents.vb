@@ -584,11 +584,12 @@ Partial Friend Class RepForm
                 PrintLine(iFileNum, "")
 
                 ' Each row is the item text followed by each subitem, with a comma before every
-                ' subitem.
+                ' subitem. Each field is quoted, with its own quotes doubled, so a comma or quote
+                ' in a name keeps to its column.
                 For i = 0 To ListView1.Items.Count - 1
-                    Print(iFileNum, ListView1.Items.Item(i).Text)
+                    Print(iFileNum, """" & ListView1.Items.Item(i).Text.Replace("""", """""") & """")
                     For j = 1 To ListView1.Items.Item(i).SubItems.Count - 1
-                        Print(iFileNum, "," & ListView1.Items.Item(i).SubItems.Item(j).Text)
+                        Print(iFileNum, ",""" & ListView1.Items.Item(i).SubItems.Item(j).Text.Replace("""", """""") & """")
                     Next j
                     PrintLine(iFileNum, "")
                 Next

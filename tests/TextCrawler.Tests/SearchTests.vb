@@ -237,13 +237,14 @@ Public Class SearchTests
 
     <Fact>
     Public Sub ExportsWriteTheListedResults()
-        Dim Form = Ready(0, "a.txt", "zz zz", "b.txt", "zz")
+        Dim Form = Ready(0, "a, b.txt", "zz zz", "b.txt", "zz")
         Form.FindText.Text = "zz"
         Run(Form.FindBtn)
         Dim Csv = Path.Combine(Form.StartDir.Text, "list.csv")
         Typing(Csv, Sub() Form.mExportMatch.PerformClick())
         Assert.Equal({"File Name,Path,Matches,File Size,Modified,File Type,Encoding"}, File.ReadAllLines(Csv).Take(1))
         Assert.Equal(3, File.ReadAllLines(Csv).Length)
+        Assert.Contains("""a, b.txt"",""" & Form.StartDir.Text & """,""2"",", File.ReadAllText(Csv))
         Dim Rtf = Path.Combine(Form.StartDir.Text, "detail.rtf")
         Typing(Rtf, Sub() Form.mExportDetail.PerformClick())
         Assert.Contains("zz", File.ReadAllText(Rtf))
