@@ -33,12 +33,13 @@ Partial Friend NotInheritable Class MainForm3
                     Next
                     PrintLine(fileNo, String.Empty)
                     For i = 0 To ResultList.Items.Count - 1
-                        ' Cells are wrapped in double quotes, but the header row is written bare.
-                        Print(fileNo, enclosingChar & ResultList.Items(i).Text & enclosingChar)
+                        ' Cells are wrapped in double quotes, their own quotes doubled, but the
+                        ' header row is written bare.
+                        Print(fileNo, enclosingChar & ResultList.Items(i).Text.Replace(enclosingChar, enclosingChar & enclosingChar) & enclosingChar)
                         ' Starts at 1 because SubItems(0) holds the same text as the item itself,
                         ' already written above.
                         For j = 1 To ResultList.Items(i).SubItems.Count - 1
-                            Print(fileNo, "," & enclosingChar & ResultList.Items(i).SubItems(j).Text & enclosingChar)
+                            Print(fileNo, "," & enclosingChar & ResultList.Items(i).SubItems(j).Text.Replace(enclosingChar, enclosingChar & enclosingChar) & enclosingChar)
                         Next
                         PrintLine(fileNo, String.Empty)
                     Next
